@@ -981,7 +981,7 @@ L0:
   ''' Reads print grid size and margins for one program section of SuClient.ini next to the
   ''' executable.
   ''' </summary>
-  Public Sub PageSetupRead(Prog As String, Row As String, Col As String, Optional ByVal pTop As String = "", Optional ByVal pLeft As String = "")
+  Public Sub PageSetupRead(Prog As String, ByRef Row As String, ByRef Col As String, Optional ByRef pTop As String = "", Optional ByRef pLeft As String = "")
     Dim pFile As String = (Application.StartupPath & "\SuClient.ini")
 
     ' A missing, zero or non-numeric count falls back to 140 across and 100 down.
@@ -1062,7 +1062,7 @@ L0:
     Return o.saveStart(myCon, WSREC, WKSREC, snbLine, stbLine, slbLine, snAuto, usrR, Hanbang, BasePath)
   End Function
 
-  Public Sub TongJangInfoSearch(Num As String, Bank As String, Account As String, AcctName As String)
+  Public Sub TongJangInfoSearch(Num As String, ByRef Bank As String, ByRef Account As String, ByRef AcctName As String)
     Dim strSql As String
     Dim rs As DataTable
 

@@ -1,0 +1,1552 @@
+' Stand-in for FarPoint Spread for Windows Forms (FarPoint.Win / FarPoint.Win.Spread): a small working grid control
+' (sheets, sparse cells, columns/rows, headers, painting, scrolling, click events) plus the appearance-only types
+' that the Designer files set. Written from the callers only.
+
+Imports System.ComponentModel
+Imports System.Drawing
+Imports System.Windows.Forms
+
+Namespace FarPoint.Win
+
+    Public Enum VisualStyles
+        Auto
+        [On]
+        Off
+    End Enum
+
+End Namespace
+
+Namespace FarPoint.Win.Spread.Model
+
+    Public Enum ReferenceStyle
+        A1
+        R1C1
+    End Enum
+
+    Public Enum SelectionUnit
+        Cell
+        Row
+        Column
+    End Enum
+
+End Namespace
+
+Namespace FarPoint.Win.Spread.CellType
+
+    ''' <summary>Base of all cell types; turns a cell value into the text shown.</summary>
+    Public Class BaseCellType
+        Public Overridable Function FormatValue(value As Object) As String
+            If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
+            Return Convert.ToString(value)
+        End Function
+    End Class
+
+    Public Class GeneralCellType
+        Inherits BaseCellType
+    End Class
+
+    Public Class FilterBarCellType
+        Inherits BaseCellType
+        Public Property FormatString As String
+    End Class
+
+    ' Header renderers: appearance only.
+    Public Class HeaderRenderer
+        Public Property Name As String
+        Public Property PictureZoomEffect As Boolean
+        Public Property TextRotationAngle As Double
+        Public Property ZoomFactor As Single = 1
+    End Class
+
+    Public Class ColumnHeaderRenderer
+        Inherits HeaderRenderer
+    End Class
+
+    Public Class RowHeaderRenderer
+        Inherits HeaderRenderer
+    End Class
+
+End Namespace
+
+Namespace FarPoint.Win.Spread
+
+    Public Enum CellHorizontalAlignment
+        General
+        Left
+        Center
+        Right
+    End Enum
+
+    Public Enum CellVerticalAlignment
+        General
+        Top
+        Center
+        Bottom
+    End Enum
+
+    Public Enum ScrollBarPolicy
+        AsNeeded
+        Always
+        Never
+    End Enum
+
+    Public Enum NonEmptyItemFlag
+        Data = 1
+    End Enum
+
+#Region "Appearance-only types (set by Designer files)"
+
+    Public Class DefaultFocusIndicatorRenderer
+    End Class
+
+    Public Class DefaultScrollBarRenderer
+    End Class
+
+    Public Class DefaultSelectionRenderer
+    End Class
+
+    Public Class FpScrollBarButtonCollection
+        Public Sub New(buttons As String)
+            Me.Buttons = buttons
+        End Sub
+        Public ReadOnly Property Buttons As String
+    End Class
+
+    ''' <summary>Settings of one of the grid's scroll bars (the grid draws its own bars).</summary>
+    Public Class SpreadScrollBarInfo
+        Public Property Buttons As FpScrollBarButtonCollection
+        Public Property Name As String
+        Public Property Renderer As Object
+        Public Property TabIndex As Integer
+    End Class
+
+    Public Class NamedStyle
+        Public Sub New()
+        End Sub
+        Public Sub New(name As String)
+            Me.Name = name
+        End Sub
+        Public Property Name As String
+        Public Property Parent As String
+        Public Property BackColor As Color
+        Public Property ForeColor As Color
+        Public Property HorizontalAlignment As CellHorizontalAlignment
+        Public Property VerticalAlignment As CellVerticalAlignment
+        Public Property NoteIndicatorColor As Color
+        Public Property Renderer As Object
+        Public Property CellType As Global.FarPoint.Win.Spread.CellType.BaseCellType
+        Public Property VisualStyles As Global.FarPoint.Win.VisualStyles
+    End Class
+
+    Public Class StatusBarSkin
+        Public Property Name As String
+        Public Property BackColor As Color
+        Public Property ForeColor As Color
+        Public Property Font As Font
+        Public Property ZoomButtonHoverColor As Color
+        Public Property ZoomSliderColor As Color
+        Public Property ZoomSliderHoverColor As Color
+        Public Property ZoomSliderTrackColor As Color
+    End Class
+
+    Public Class SpreadSkin
+        Public Property Name As String
+        Public Property ColumnFooterDefaultStyle As NamedStyle
+        Public Property ColumnHeaderDefaultStyle As NamedStyle
+        Public Property CornerDefaultStyle As NamedStyle
+        Public Property DefaultStyle As NamedStyle
+        Public Property FilterBarDefaultStyle As NamedStyle
+        Public Property FilterBarHeaderDefaultStyle As NamedStyle
+        Public Property RowHeaderDefaultStyle As NamedStyle
+        Public Property FocusRenderer As Object
+        Public Property ScrollBarRenderer As Object
+        Public Property SelectionRenderer As Object
+        Public Property StatusBarSkin As StatusBarSkin
+    End Class
+
+#End Region
+
+#Region "Events"
+
+    Public Class CellClickEventArgs
+        Inherits EventArgs
+        Public Sub New(row As Integer, column As Integer, button As MouseButtons, columnHeader As Boolean, rowHeader As Boolean)
+            Me.Row = row
+            Me.Column = column
+            Me.Button = button
+            Me.ColumnHeader = columnHeader
+            Me.RowHeader = rowHeader
+        End Sub
+        Public ReadOnly Property Row As Integer
+        Public ReadOnly Property Column As Integer
+        Public ReadOnly Property Button As MouseButtons
+        Public ReadOnly Property ColumnHeader As Boolean
+        Public ReadOnly Property RowHeader As Boolean
+    End Class
+
+#End Region
+
+#Region "Cells"
+
+    ''' <summary>Style settings that a cell, a row or a column may carry (unset = Nothing).</summary>
+    Friend Class CellStyle
+        Public BackColor As Color?
+        Public ForeColor As Color?
+        Public Locked As Boolean?
+        Public HorizontalAlignment As CellHorizontalAlignment?
+        Public VerticalAlignment As CellVerticalAlignment?
+        Public Font As Font
+        Public CellType As Global.FarPoint.Win.Spread.CellType.BaseCellType
+    End Class
+
+    Friend Class CellData
+        Inherits CellStyle
+        Public Value As Object
+        Public Tag As Object
+        Public ColumnSpan As Integer = 1
+        Public RowSpan As Integer = 1
+    End Class
+
+    ''' <summary>The cells of one sheet area, stored sparsely; Item(r, c) hands out Cell objects that read/write the store.</summary>
+    Public Class CellCollection
+        Private ReadOnly _sheet As SheetView
+        Private ReadOnly _isData As Boolean
+        Private ReadOnly _store As New Dictionary(Of (Integer, Integer), CellData)
+
+        Friend Sub New(sheet As SheetView, isData As Boolean)
+            _sheet = sheet
+            _isData = isData
+        End Sub
+
+        Default Public ReadOnly Property Item(row As Integer, column As Integer) As Cell
+            Get
+                Return New Cell(Me, row, column)
+            End Get
+        End Property
+
+        ''' <summary>Cells row..row2, column..column2 (inclusive).</summary>
+        Default Public ReadOnly Property Item(row As Integer, column As Integer, row2 As Integer, column2 As Integer) As CellRange
+            Get
+                Return New CellRange(Me, row, column, row2, column2)
+            End Get
+        End Property
+
+        Public Function [Get](row As Integer, column As Integer) As Cell
+            Return Item(row, column)
+        End Function
+
+        Friend Function Data(row As Integer, column As Integer, create As Boolean) As CellData
+            If row < 0 OrElse column < 0 Then Return Nothing
+            Dim d As CellData = Nothing
+            If Not _store.TryGetValue((row, column), d) AndAlso create Then
+                d = New CellData()
+                _store((row, column)) = d
+            End If
+            Return d
+        End Function
+
+        ' Looks a style setting up on the cell, then (data area only) its row, then its column.
+        Friend Function Pick(Of T As Structure)(row As Integer, column As Integer, f As Func(Of CellStyle, T?), dflt As T) As T
+            For Each st In StylesOf(row, column)
+                Dim v = f(st)
+                If v.HasValue Then Return v.Value
+            Next
+            Return dflt
+        End Function
+
+        Friend Function PickRef(Of T As Class)(row As Integer, column As Integer, f As Func(Of CellStyle, T)) As T
+            For Each st In StylesOf(row, column)
+                Dim v = f(st)
+                If v IsNot Nothing Then Return v
+            Next
+            Return Nothing
+        End Function
+
+        Private Iterator Function StylesOf(row As Integer, column As Integer) As IEnumerable(Of CellStyle)
+            Dim d = Data(row, column, False)
+            If d IsNot Nothing Then Yield d
+            If Not _isData Then Return
+            Dim r = _sheet.Rows.Find(row)
+            If r IsNot Nothing Then Yield r.Style
+            Dim c = _sheet.Columns.Find(column)
+            If c IsNot Nothing Then Yield c.Style
+        End Function
+
+        Friend Sub Changed()
+            _sheet.Changed(False)
+        End Sub
+
+        ''' <summary>Drops the data of every cell at or beyond the given row (or column when byColumn).</summary>
+        Friend Sub DropFrom(index As Integer, byColumn As Boolean)
+            Dim gone As New List(Of (Integer, Integer))
+            For Each k In _store.Keys
+                If If(byColumn, k.Item2, k.Item1) >= index Then gone.Add(k)
+            Next
+            For Each k In gone
+                _store.Remove(k)
+            Next
+        End Sub
+
+        Friend Sub Clear()
+            _store.Clear()
+        End Sub
+
+        Friend Function LastNonEmptyRow(rowLimit As Integer) As Integer
+            Dim last = -1
+            For Each kv In _store
+                Dim v = kv.Value.Value
+                If kv.Key.Item1 < rowLimit AndAlso kv.Key.Item1 > last AndAlso
+                   Not (v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso CStr(v) = "")) Then
+                    last = kv.Key.Item1
+                End If
+            Next
+            Return last
+        End Function
+    End Class
+
+    Public Class Cell
+        Private ReadOnly _cells As CellCollection
+
+        Friend Sub New(cells As CellCollection, row As Integer, column As Integer)
+            _cells = cells
+            Me.Row = row
+            Me.Column = column
+        End Sub
+
+        Public ReadOnly Property Row As Integer
+        Public ReadOnly Property Column As Integer
+
+        Private Function Data() As CellData
+            Return _cells.Data(Row, Column, False)
+        End Function
+
+        Private Sub Edit(change As Action(Of CellData))
+            Dim d = _cells.Data(Row, Column, True)
+            If d Is Nothing Then Return
+            change(d)
+            _cells.Changed()
+        End Sub
+
+        Public Property Value As Object
+            Get
+                Dim d = Data()
+                Return If(d Is Nothing, Nothing, d.Value)
+            End Get
+            Set(v As Object)
+                Edit(Sub(d) d.Value = v)
+            End Set
+        End Property
+
+        ''' <summary>The value as shown (via the cell type); setting it stores the string as the value.</summary>
+        Public Property Text As String
+            Get
+                Dim ct = CellType
+                If ct Is Nothing Then ct = New Global.FarPoint.Win.Spread.CellType.BaseCellType()
+                Return ct.FormatValue(Value)
+            End Get
+            Set(v As String)
+                Value = v
+            End Set
+        End Property
+
+        Public Property Tag As Object
+            Get
+                Dim d = Data()
+                Return If(d Is Nothing, Nothing, d.Tag)
+            End Get
+            Set(v As Object)
+                Edit(Sub(d) d.Tag = v)
+            End Set
+        End Property
+
+        Public Property ColumnSpan As Integer
+            Get
+                Dim d = Data()
+                Return If(d Is Nothing, 1, d.ColumnSpan)
+            End Get
+            Set(v As Integer)
+                Edit(Sub(d) d.ColumnSpan = v)
+            End Set
+        End Property
+
+        Public Property RowSpan As Integer
+            Get
+                Dim d = Data()
+                Return If(d Is Nothing, 1, d.RowSpan)
+            End Get
+            Set(v As Integer)
+                Edit(Sub(d) d.RowSpan = v)
+            End Set
+        End Property
+
+        ' The style getters below return the effective setting (cell, else row, else column).
+        Public Property BackColor As Color
+            Get
+                Return _cells.Pick(Row, Column, Function(s) s.BackColor, Color.Empty)
+            End Get
+            Set(v As Color)
+                Edit(Sub(d) d.BackColor = v)
+            End Set
+        End Property
+
+        Public Property ForeColor As Color
+            Get
+                Return _cells.Pick(Row, Column, Function(s) s.ForeColor, Color.Empty)
+            End Get
+            Set(v As Color)
+                Edit(Sub(d) d.ForeColor = v)
+            End Set
+        End Property
+
+        Public Property Locked As Boolean
+            Get
+                Return _cells.Pick(Row, Column, Function(s) s.Locked, False)
+            End Get
+            Set(v As Boolean)
+                Edit(Sub(d) d.Locked = v)
+            End Set
+        End Property
+
+        Public Property HorizontalAlignment As CellHorizontalAlignment
+            Get
+                Return _cells.Pick(Row, Column, Function(s) s.HorizontalAlignment, CellHorizontalAlignment.General)
+            End Get
+            Set(v As CellHorizontalAlignment)
+                Edit(Sub(d) d.HorizontalAlignment = v)
+            End Set
+        End Property
+
+        Public Property VerticalAlignment As CellVerticalAlignment
+            Get
+                Return _cells.Pick(Row, Column, Function(s) s.VerticalAlignment, CellVerticalAlignment.General)
+            End Get
+            Set(v As CellVerticalAlignment)
+                Edit(Sub(d) d.VerticalAlignment = v)
+            End Set
+        End Property
+
+        Public Property Font As Font
+            Get
+                Return _cells.PickRef(Row, Column, Function(s) s.Font)
+            End Get
+            Set(v As Font)
+                Edit(Sub(d) d.Font = v)
+            End Set
+        End Property
+
+        Public Property CellType As Global.FarPoint.Win.Spread.CellType.BaseCellType
+            Get
+                Return _cells.PickRef(Row, Column, Function(s) s.CellType)
+            End Get
+            Set(v As Global.FarPoint.Win.Spread.CellType.BaseCellType)
+                Edit(Sub(d) d.CellType = v)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A block of cells; getters read the first cell, setters write every cell.</summary>
+    Public Class CellRange
+        Private ReadOnly _cells As CellCollection
+        Private ReadOnly _r1, _c1, _r2, _c2 As Integer
+
+        Friend Sub New(cells As CellCollection, row As Integer, column As Integer, row2 As Integer, column2 As Integer)
+            _cells = cells
+            _r1 = Math.Min(row, row2) : _r2 = Math.Max(row, row2)
+            _c1 = Math.Min(column, column2) : _c2 = Math.Max(column, column2)
+        End Sub
+
+        Private ReadOnly Property First As Cell
+            Get
+                Return _cells(_r1, _c1)
+            End Get
+        End Property
+
+        Private Sub Apply(change As Action(Of Cell))
+            For r = _r1 To _r2
+                For c = _c1 To _c2
+                    change(_cells(r, c))
+                Next
+            Next
+        End Sub
+
+        Public Property Value As Object
+            Get
+                Return First.Value
+            End Get
+            Set(v As Object)
+                Apply(Sub(x) x.Value = v)
+            End Set
+        End Property
+
+        Public Property Text As String
+            Get
+                Return First.Text
+            End Get
+            Set(v As String)
+                Apply(Sub(x) x.Text = v)
+            End Set
+        End Property
+
+        Public Property Tag As Object
+            Get
+                Return First.Tag
+            End Get
+            Set(v As Object)
+                Apply(Sub(x) x.Tag = v)
+            End Set
+        End Property
+
+        Public Property BackColor As Color
+            Get
+                Return First.BackColor
+            End Get
+            Set(v As Color)
+                Apply(Sub(x) x.BackColor = v)
+            End Set
+        End Property
+
+        Public Property ForeColor As Color
+            Get
+                Return First.ForeColor
+            End Get
+            Set(v As Color)
+                Apply(Sub(x) x.ForeColor = v)
+            End Set
+        End Property
+
+        Public Property Locked As Boolean
+            Get
+                Return First.Locked
+            End Get
+            Set(v As Boolean)
+                Apply(Sub(x) x.Locked = v)
+            End Set
+        End Property
+
+        Public Property HorizontalAlignment As CellHorizontalAlignment
+            Get
+                Return First.HorizontalAlignment
+            End Get
+            Set(v As CellHorizontalAlignment)
+                Apply(Sub(x) x.HorizontalAlignment = v)
+            End Set
+        End Property
+
+        Public Property VerticalAlignment As CellVerticalAlignment
+            Get
+                Return First.VerticalAlignment
+            End Get
+            Set(v As CellVerticalAlignment)
+                Apply(Sub(x) x.VerticalAlignment = v)
+            End Set
+        End Property
+
+        Public Property Font As Font
+            Get
+                Return First.Font
+            End Get
+            Set(v As Font)
+                Apply(Sub(x) x.Font = v)
+            End Set
+        End Property
+
+        Public Property CellType As Global.FarPoint.Win.Spread.CellType.BaseCellType
+            Get
+                Return First.CellType
+            End Get
+            Set(v As Global.FarPoint.Win.Spread.CellType.BaseCellType)
+                Apply(Sub(x) x.CellType = v)
+            End Set
+        End Property
+    End Class
+
+#End Region
+
+#Region "Rows and columns"
+
+    ''' <summary>What a Row and a Column have in common: a size, visibility and style settings for its cells.</summary>
+    Public MustInherit Class SheetLine
+        Friend ReadOnly Sheet As SheetView
+        Friend ReadOnly Style As New CellStyle
+        Friend ReadOnly DefaultLine As SheetLine    ' Nothing for the Default line itself
+        Friend SizeValue As Single = -1              ' -1: take the Default line's size
+        Private _visible As Boolean = True
+
+        Friend Sub New(sheet As SheetView, index As Integer, defaultLine As SheetLine)
+            Me.Sheet = sheet
+            Me.Index = index
+            Me.DefaultLine = defaultLine
+        End Sub
+
+        Public ReadOnly Property Index As Integer
+        Public Property Resizable As Boolean = True
+
+        Friend Property Size As Single
+            Get
+                If SizeValue >= 0 OrElse DefaultLine Is Nothing Then Return SizeValue
+                Return DefaultLine.Size
+            End Get
+            Set(v As Single)
+                SizeValue = Math.Max(0, v)
+                Sheet.Changed(True)
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(v As Boolean)
+                _visible = v
+                Sheet.Changed(True)
+            End Set
+        End Property
+
+        Public Property BackColor As Color
+            Get
+                Return Style.BackColor.GetValueOrDefault()
+            End Get
+            Set(v As Color)
+                Style.BackColor = v
+                Sheet.Changed(False)
+            End Set
+        End Property
+
+        Public Property ForeColor As Color
+            Get
+                Return Style.ForeColor.GetValueOrDefault()
+            End Get
+            Set(v As Color)
+                Style.ForeColor = v
+                Sheet.Changed(False)
+            End Set
+        End Property
+
+        Public Property Locked As Boolean
+            Get
+                Return Style.Locked.GetValueOrDefault()
+            End Get
+            Set(v As Boolean)
+                Style.Locked = v
+            End Set
+        End Property
+
+        Public Property HorizontalAlignment As CellHorizontalAlignment
+            Get
+                Return Style.HorizontalAlignment.GetValueOrDefault()
+            End Get
+            Set(v As CellHorizontalAlignment)
+                Style.HorizontalAlignment = v
+                Sheet.Changed(False)
+            End Set
+        End Property
+
+        Public Property VerticalAlignment As CellVerticalAlignment
+            Get
+                Return Style.VerticalAlignment.GetValueOrDefault()
+            End Get
+            Set(v As CellVerticalAlignment)
+                Style.VerticalAlignment = v
+                Sheet.Changed(False)
+            End Set
+        End Property
+
+        Public Property CellType As Global.FarPoint.Win.Spread.CellType.BaseCellType
+            Get
+                Return Style.CellType
+            End Get
+            Set(v As Global.FarPoint.Win.Spread.CellType.BaseCellType)
+                Style.CellType = v
+                Sheet.Changed(False)
+            End Set
+        End Property
+    End Class
+
+    Public Class Column
+        Inherits SheetLine
+
+        Friend Sub New(sheet As SheetView, index As Integer, defaultLine As SheetLine)
+            MyBase.New(sheet, index, defaultLine)
+        End Sub
+
+        Public Property Width As Single
+            Get
+                Return Size
+            End Get
+            Set(v As Single)
+                Size = v
+            End Set
+        End Property
+
+        ''' <summary>The text of this column in the bottom column-header row.</summary>
+        Public Property Label As String
+            Get
+                If Index < 0 Then Return ""
+                Return Sheet.HeaderText(Sheet.ColumnHeader.RowCount - 1, Index)
+            End Get
+            Set(v As String)
+                If Index >= 0 Then Sheet.ColumnHeader.Cells(Sheet.ColumnHeader.RowCount - 1, Index).Value = v
+            End Set
+        End Property
+    End Class
+
+    Public Class Row
+        Inherits SheetLine
+
+        Friend Sub New(sheet As SheetView, index As Integer, defaultLine As SheetLine)
+            MyBase.New(sheet, index, defaultLine)
+        End Sub
+
+        Public Property Height As Single
+            Get
+                Return Size
+            End Get
+            Set(v As Single)
+                Size = v
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>Rows or columns, created on first use; Default holds the size used by the others.</summary>
+    Public Class SheetLineCollection(Of T As SheetLine)
+        Private ReadOnly _items As New Dictionary(Of Integer, T)
+        Private ReadOnly _count As Func(Of Integer)
+        Private ReadOnly _make As Func(Of Integer, T)
+
+        Friend Sub New(count As Func(Of Integer), make As Func(Of Integer, T), defaultSize As Single)
+            _count = count
+            _make = make
+            [Default] = make(-1)
+            [Default].SizeValue = defaultSize
+        End Sub
+
+        Public ReadOnly Property [Default] As T
+
+        Default Public ReadOnly Property Item(index As Integer) As T
+            Get
+                Dim line As T = Nothing
+                If Not _items.TryGetValue(index, line) Then
+                    line = _make(index)
+                    _items(index) = line
+                End If
+                Return line
+            End Get
+        End Property
+
+        Public Function [Get](index As Integer) As T
+            Return Item(index)
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return _count()
+            End Get
+        End Property
+
+        Friend Function Find(index As Integer) As T
+            Dim line As T = Nothing
+            _items.TryGetValue(index, line)
+            Return line
+        End Function
+
+        ''' <summary>Size on screen (0 when hidden).</summary>
+        Friend Function SizeOf(index As Integer) As Single
+            Dim line As SheetLine = Find(index)
+            If line Is Nothing Then line = [Default]
+            Return If(line.Visible, line.Size, 0)
+        End Function
+
+        Friend Function TotalSize() As Single
+            Dim n = Count
+            Dim dflt = SizeOf(-1)
+            Dim total = n * dflt
+            For Each i In _items.Keys
+                If i < n Then total += SizeOf(i) - dflt
+            Next
+            Return total
+        End Function
+
+        Friend Sub DropFrom(index As Integer)
+            Dim gone As New List(Of Integer)
+            For Each i In _items.Keys
+                If i >= index Then gone.Add(i)
+            Next
+            For Each i In gone
+                _items.Remove(i)
+            Next
+        End Sub
+    End Class
+
+#End Region
+
+#Region "Sheet"
+
+    ''' <summary>A header, footer or filter-bar area; here only its default style (appearance).</summary>
+    Public Class SheetArea
+        Public Property DefaultStyle As New NamedStyle
+    End Class
+
+    Public Class ColumnHeaderArea
+        Inherits SheetArea
+        Private ReadOnly _sheet As SheetView
+        Private _rowCount As Integer = 1
+        Private _visible As Boolean = True
+
+        Friend Sub New(sheet As SheetView)
+            _sheet = sheet
+            Cells = New CellCollection(sheet, False)
+            Rows = New SheetLineCollection(Of Row)(Function() _rowCount, Function(i) New Row(sheet, i, If(i < 0, Nothing, Rows.Default)), 20)
+        End Sub
+
+        Public ReadOnly Property Cells As CellCollection
+        Public ReadOnly Property Rows As SheetLineCollection(Of Row)
+
+        ''' <summary>The header shares the sheet's columns (and so their widths).</summary>
+        Public ReadOnly Property Columns As SheetLineCollection(Of Column)
+            Get
+                Return _sheet.Columns
+            End Get
+        End Property
+
+        Public Property RowCount As Integer
+            Get
+                Return _rowCount
+            End Get
+            Set(v As Integer)
+                v = Math.Max(0, v)
+                If v < _rowCount Then Cells.DropFrom(v, False) : Rows.DropFrom(v)
+                _rowCount = v
+                _sheet.Changed(True)
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(v As Boolean)
+                _visible = v
+                _sheet.Changed(True)
+            End Set
+        End Property
+    End Class
+
+    Public Class RowHeaderArea
+        Inherits SheetArea
+        Private ReadOnly _sheet As SheetView
+        Private _columnCount As Integer = 1
+        Private _visible As Boolean = True
+
+        Friend Sub New(sheet As SheetView)
+            _sheet = sheet
+            Columns = New SheetLineCollection(Of Column)(Function() _columnCount, Function(i) New Column(sheet, i, If(i < 0, Nothing, Columns.Default)), 35)
+        End Sub
+
+        Public ReadOnly Property Columns As SheetLineCollection(Of Column)
+
+        ''' <summary>The row header shares the sheet's rows (and so their heights).</summary>
+        Public ReadOnly Property Rows As SheetLineCollection(Of Row)
+            Get
+                Return _sheet.Rows
+            End Get
+        End Property
+
+        Public Property ColumnCount As Integer
+            Get
+                Return _columnCount
+            End Get
+            Set(v As Integer)
+                v = Math.Max(0, v)
+                If v < _columnCount Then Columns.DropFrom(v)
+                _columnCount = v
+                _sheet.Changed(True)
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(v As Boolean)
+                _visible = v
+                _sheet.Changed(True)
+            End Set
+        End Property
+    End Class
+
+    Public Class SheetView
+        Implements ISupportInitialize
+
+        Friend Owner As FpSpread
+        Private _rowCount, _columnCount, _activeRow, _activeColumn As Integer
+        Private _cells As CellCollection
+        Private _columns As SheetLineCollection(Of Column)
+        Private _rows As SheetLineCollection(Of Row)
+        Private _columnHeader As ColumnHeaderArea
+        Private _rowHeader As RowHeaderArea
+        Private _resetting As Boolean
+
+        Public Sub New()
+            Reset()
+        End Sub
+
+        ''' <summary>Clears data, rows, columns, headers and settings back to defaults.</summary>
+        Public Sub Reset()
+            _resetting = True
+            _cells = New CellCollection(Me, True)
+            _columns = New SheetLineCollection(Of Column)(Function() _columnCount, Function(i) New Column(Me, i, If(i < 0, Nothing, _columns.Default)), 60)
+            _rows = New SheetLineCollection(Of Row)(Function() _rowCount, Function(i) New Row(Me, i, If(i < 0, Nothing, _rows.Default)), 20)
+            _columnHeader = New ColumnHeaderArea(Me)
+            _rowHeader = New RowHeaderArea(Me)
+            ColumnFooter = New SheetArea()
+            FilterBar = New SheetArea()
+            ColumnFooterSheetCornerStyle = New NamedStyle()
+            FilterBarHeaderStyle = New NamedStyle()
+            SheetCornerStyle = New NamedStyle()
+            SheetName = "Sheet1"
+            ReferenceStyle = Model.ReferenceStyle.A1
+            SelectionUnit = Model.SelectionUnit.Cell
+            SelectionBackColor = Color.Empty
+            SelectionForeColor = Color.Empty
+            _rowCount = 500
+            _columnCount = 26
+            _activeRow = 0
+            _activeColumn = 0
+            _resetting = False
+            Changed(True)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        ''' <summary>Tells the owning grid to repaint (and to redo its scroll bars when the layout changed).</summary>
+        Friend Sub Changed(layout As Boolean)
+            If _resetting OrElse Owner Is Nothing Then Return
+            Owner.SheetChanged(Me, layout)
+        End Sub
+
+        Public ReadOnly Property Cells As CellCollection
+            Get
+                Return _cells
+            End Get
+        End Property
+
+        Public ReadOnly Property Columns As SheetLineCollection(Of Column)
+            Get
+                Return _columns
+            End Get
+        End Property
+
+        Public ReadOnly Property Rows As SheetLineCollection(Of Row)
+            Get
+                Return _rows
+            End Get
+        End Property
+
+        Public ReadOnly Property ColumnHeader As ColumnHeaderArea
+            Get
+                Return _columnHeader
+            End Get
+        End Property
+
+        Public ReadOnly Property RowHeader As RowHeaderArea
+            Get
+                Return _rowHeader
+            End Get
+        End Property
+
+        Public Property ColumnFooter As SheetArea
+        Public Property FilterBar As SheetArea
+        Public Property ColumnFooterSheetCornerStyle As NamedStyle
+        Public Property FilterBarHeaderStyle As NamedStyle
+        Public Property SheetCornerStyle As NamedStyle
+        Public Property SheetName As String
+        Public Property ReferenceStyle As Model.ReferenceStyle
+        Public Property SelectionUnit As Model.SelectionUnit
+        Public Property SelectionBackColor As Color
+        Public Property SelectionForeColor As Color
+
+        ''' <summary>Setting a smaller count drops the data of the rows beyond it.</summary>
+        Public Property RowCount As Integer
+            Get
+                Return _rowCount
+            End Get
+            Set(v As Integer)
+                v = Math.Max(0, v)
+                If v < _rowCount Then
+                    _cells.DropFrom(v, False)
+                    _rows.DropFrom(v)
+                    If _activeRow >= v Then _activeRow = v - 1
+                End If
+                _rowCount = v
+                Changed(True)
+            End Set
+        End Property
+
+        Public Property ColumnCount As Integer
+            Get
+                Return _columnCount
+            End Get
+            Set(v As Integer)
+                v = Math.Max(0, v)
+                If v < _columnCount Then
+                    _cells.DropFrom(v, True)
+                    _columnHeader.Cells.DropFrom(v, True)
+                    _columns.DropFrom(v)
+                    If _activeColumn >= v Then _activeColumn = v - 1
+                End If
+                _columnCount = v
+                Changed(True)
+            End Set
+        End Property
+
+        Public Property ActiveRowIndex As Integer
+            Get
+                Return _activeRow
+            End Get
+            Set(v As Integer)
+                _activeRow = v
+                Changed(False)
+            End Set
+        End Property
+
+        Public Property ActiveColumnIndex As Integer
+            Get
+                Return _activeColumn
+            End Get
+            Set(v As Integer)
+                _activeColumn = v
+                Changed(False)
+            End Set
+        End Property
+
+        ''' <summary>Highest row index (below RowCount) holding a non-empty value; -1 when none.</summary>
+        Public Function GetLastNonEmptyRow(flags As NonEmptyItemFlag) As Integer
+            Return _cells.LastNonEmptyRow(_rowCount)
+        End Function
+
+        ''' <summary>Text shown in a column-header cell; the bottom header row falls back to A, B, ... (or 1, 2, ... in R1C1).</summary>
+        Friend Function HeaderText(headerRow As Integer, column As Integer) As String
+            Dim t = _columnHeader.Cells(headerRow, column).Text
+            If t <> "" OrElse headerRow <> _columnHeader.RowCount - 1 Then Return t
+            If ReferenceStyle = Model.ReferenceStyle.R1C1 Then Return CStr(column + 1)
+            Dim s = ""
+            Dim n = column + 1
+            Do While n > 0
+                s = ChrW(AscW("A"c) + (n - 1) Mod 26) & s
+                n = (n - 1) \ 26
+            Loop
+            Return s
+        End Function
+    End Class
+
+    Public Class SheetViewCollection
+        Inherits System.Collections.ObjectModel.Collection(Of SheetView)
+        Private ReadOnly _spread As FpSpread
+
+        Friend Sub New(spread As FpSpread)
+            _spread = spread
+        End Sub
+
+        Public Sub AddRange(sheets As SheetView())
+            For Each s In sheets
+                Add(s)
+            Next
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As SheetView)
+            item.Owner = _spread
+            MyBase.InsertItem(index, item)
+            _spread.SheetChanged(item, True)
+        End Sub
+
+        Protected Overrides Sub SetItem(index As Integer, item As SheetView)
+            Me(index).Owner = Nothing
+            item.Owner = _spread
+            MyBase.SetItem(index, item)
+            _spread.SheetChanged(item, True)
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            Me(index).Owner = Nothing
+            MyBase.RemoveItem(index)
+            _spread.SheetChanged(Nothing, True)
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            For Each s In Me
+                s.Owner = Nothing
+            Next
+            MyBase.ClearItems()
+            _spread.SheetChanged(Nothing, True)
+        End Sub
+    End Class
+
+#End Region
+
+#Region "Control"
+
+    ''' <summary>The grid control: paints the active sheet, scrolls it, and reports clicks on its cells.</summary>
+    Public Class FpSpread
+        Inherits Control
+        Implements ISupportInitialize
+
+        Public Event CellClick(sender As Object, e As CellClickEventArgs)
+        Public Event CellDoubleClick(sender As Object, e As CellClickEventArgs)
+
+        Private Enum Area
+            None
+            Data
+            ColumnHeader
+            RowHeader
+            Corner
+        End Enum
+
+        Private ReadOnly _vbar As New VScrollBar()
+        Private ReadOnly _hbar As New HScrollBar()
+        Private _activeSheetIndex As Integer
+        Private _initializing, _settingBars As Boolean
+        Private _topRow, _leftColumn As Integer
+        Private _hPolicy, _vPolicy As ScrollBarPolicy
+
+        Public Sub New()
+            SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or
+                     ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+            Sheets = New SheetViewCollection(Me)
+            _vbar.Visible = False
+            _hbar.Visible = False
+            AddHandler _vbar.ValueChanged, Sub()
+                                               If _settingBars Then Return
+                                               _topRow = _vbar.Value
+                                               Invalidate()
+                                           End Sub
+            AddHandler _hbar.ValueChanged, Sub()
+                                               If _settingBars Then Return
+                                               _leftColumn = _hbar.Value
+                                               Invalidate()
+                                           End Sub
+            Controls.Add(_vbar)
+            Controls.Add(_hbar)
+        End Sub
+
+        Public ReadOnly Property Sheets As SheetViewCollection
+        Public ReadOnly Property HorizontalScrollBar As New SpreadScrollBarInfo()
+        Public ReadOnly Property VerticalScrollBar As New SpreadScrollBarInfo()
+        Public Property Skin As SpreadSkin
+        Public Property FocusRenderer As Object
+        Public Property VisualStyles As Global.FarPoint.Win.VisualStyles
+
+        Public Property HorizontalScrollBarPolicy As ScrollBarPolicy
+            Get
+                Return _hPolicy
+            End Get
+            Set(v As ScrollBarPolicy)
+                _hPolicy = v
+                UpdateLayout()
+            End Set
+        End Property
+
+        Public Property VerticalScrollBarPolicy As ScrollBarPolicy
+            Get
+                Return _vPolicy
+            End Get
+            Set(v As ScrollBarPolicy)
+                _vPolicy = v
+                UpdateLayout()
+            End Set
+        End Property
+
+        Public Property ActiveSheetIndex As Integer
+            Get
+                Return _activeSheetIndex
+            End Get
+            Set(v As Integer)
+                _activeSheetIndex = v
+                _topRow = 0
+                _leftColumn = 0
+                UpdateLayout()
+            End Set
+        End Property
+
+        Public Property ActiveSheet As SheetView
+            Get
+                If _activeSheetIndex >= 0 AndAlso _activeSheetIndex < Sheets.Count Then Return Sheets(_activeSheetIndex)
+                Return Nothing
+            End Get
+            Set(v As SheetView)
+                ActiveSheetIndex = Sheets.IndexOf(v)
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _initializing = True
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _initializing = False
+            UpdateLayout()
+        End Sub
+
+        Friend Sub SheetChanged(sheet As SheetView, layout As Boolean)
+            If sheet IsNot Nothing AndAlso sheet IsNot ActiveSheet Then Return
+            If layout Then UpdateLayout() Else Invalidate()
+        End Sub
+
+#Region "Layout and scrolling"
+
+        Private Shared Function HeaderHeight(s As SheetView) As Integer
+            Return If(s.ColumnHeader.Visible, CInt(s.ColumnHeader.Rows.TotalSize()), 0)
+        End Function
+
+        Private Shared Function HeaderWidth(s As SheetView) As Integer
+            Return If(s.RowHeader.Visible, CInt(s.RowHeader.Columns.TotalSize()), 0)
+        End Function
+
+        Private ReadOnly Property DataRight As Integer
+            Get
+                Return ClientSize.Width - If(_vbar.Visible, _vbar.Width, 0)
+            End Get
+        End Property
+
+        Private ReadOnly Property DataBottom As Integer
+            Get
+                Return ClientSize.Height - If(_hbar.Visible, _hbar.Height, 0)
+            End Get
+        End Property
+
+        ''' <summary>Number of lines that fit in avail when the last ones are shown (at least 1).</summary>
+        Private Shared Function FitFromEnd(count As Integer, sizeOf As Func(Of Integer, Single), avail As Integer) As Integer
+            Dim n = 0
+            Dim total As Single = 0
+            For i = count - 1 To 0 Step -1
+                total += sizeOf(i)
+                If total > avail Then Exit For
+                n += 1
+            Next
+            Return Math.Max(1, n)
+        End Function
+
+        ''' <summary>The first line to show so that line last is fully visible.</summary>
+        Private Shared Function FirstToShow(last As Integer, sizeOf As Func(Of Integer, Single), avail As Integer) As Integer
+            Dim total As Single = 0
+            For i = last To 0 Step -1
+                total += sizeOf(i)
+                If total > avail Then Return Math.Min(last, i + 1)
+            Next
+            Return 0
+        End Function
+
+        Private Function SetBar(bar As ScrollBar, count As Integer, fit As Integer, pos As Integer) As Integer
+            pos = Math.Max(0, Math.Min(pos, count - fit))
+            _settingBars = True
+            bar.Value = 0
+            bar.Minimum = 0
+            bar.Maximum = Math.Max(0, count - 1)
+            bar.SmallChange = 1
+            bar.LargeChange = fit
+            bar.Value = pos
+            bar.Enabled = count > fit
+            _settingBars = False
+            Return pos
+        End Function
+
+        ''' <summary>Shows/hides and sizes the scroll bars for the active sheet, then repaints.</summary>
+        Friend Sub UpdateLayout()
+            If _initializing OrElse IsDisposed Then Return
+            Dim s = ActiveSheet
+            Dim w = ClientSize.Width, h = ClientSize.Height
+            Dim needV = False, needH = False
+            If s IsNot Nothing Then
+                Dim availW = w - HeaderWidth(s), availH = h - HeaderHeight(s)
+                Dim totW = s.Columns.TotalSize(), totH = s.Rows.TotalSize()
+                For pass = 1 To 2
+                    needV = _vPolicy = ScrollBarPolicy.Always OrElse
+                            (_vPolicy = ScrollBarPolicy.AsNeeded AndAlso totH > availH - If(needH, SystemInformation.HorizontalScrollBarHeight, 0))
+                    needH = _hPolicy = ScrollBarPolicy.Always OrElse
+                            (_hPolicy = ScrollBarPolicy.AsNeeded AndAlso totW > availW - If(needV, SystemInformation.VerticalScrollBarWidth, 0))
+                Next
+            End If
+            Dim vw = If(needV, SystemInformation.VerticalScrollBarWidth, 0)
+            Dim hh = If(needH, SystemInformation.HorizontalScrollBarHeight, 0)
+            _vbar.SetBounds(w - vw, 0, vw, h - hh)
+            _hbar.SetBounds(0, h - hh, w - vw, hh)
+            _vbar.Visible = needV
+            _hbar.Visible = needH
+            If s Is Nothing Then
+                _topRow = 0
+                _leftColumn = 0
+            Else
+                Dim rowsFit = FitFromEnd(s.RowCount, AddressOf s.Rows.SizeOf, h - hh - HeaderHeight(s))
+                Dim colsFit = FitFromEnd(s.ColumnCount, AddressOf s.Columns.SizeOf, w - vw - HeaderWidth(s))
+                _topRow = SetBar(_vbar, s.RowCount, rowsFit, _topRow)
+                _leftColumn = SetBar(_hbar, s.ColumnCount, colsFit, _leftColumn)
+            End If
+            Invalidate()
+        End Sub
+
+        Private Sub ScrollBarTo(bar As ScrollBar, pos As Integer)
+            If Not bar.Visible Then Return
+            bar.Value = Math.Max(0, Math.Min(pos, bar.Maximum - bar.LargeChange + 1))
+        End Sub
+
+        ''' <summary>Scrolls so that the given cell is in view.</summary>
+        Private Sub ShowCell(row As Integer, column As Integer)
+            Dim s = ActiveSheet
+            If s Is Nothing Then Return
+            If row >= 0 Then
+                Dim first = FirstToShow(row, AddressOf s.Rows.SizeOf, DataBottom - HeaderHeight(s))
+                If row < _topRow Then ScrollBarTo(_vbar, row) Else If _topRow < first Then ScrollBarTo(_vbar, first)
+            End If
+            If column >= 0 Then
+                Dim first = FirstToShow(column, AddressOf s.Columns.SizeOf, DataRight - HeaderWidth(s))
+                If column < _leftColumn Then ScrollBarTo(_hbar, column) Else If _leftColumn < first Then ScrollBarTo(_hbar, first)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnResize(e As EventArgs)
+            MyBase.OnResize(e)
+            UpdateLayout()
+        End Sub
+
+        Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            ScrollBarTo(_vbar, _topRow - Math.Sign(e.Delta) * 3)
+        End Sub
+
+#End Region
+
+#Region "Painting"
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            Dim g = e.Graphics
+            g.Clear(BackColor)
+            Dim s = ActiveSheet
+            If s Is Nothing Then Return
+            Dim top = HeaderHeight(s), left = HeaderWidth(s)
+            Dim right = DataRight, bottom = DataBottom
+
+            ' Visible columns and rows as (index, position, size).
+            Dim cols As New List(Of (Index As Integer, Pos As Integer, Size As Integer))
+            Dim x = left
+            For c = _leftColumn To s.ColumnCount - 1
+                If x >= right Then Exit For
+                Dim cw = CInt(s.Columns.SizeOf(c))
+                If cw > 0 Then cols.Add((c, x, cw))
+                x += cw
+            Next
+            Dim rows As New List(Of (Index As Integer, Pos As Integer, Size As Integer))
+            Dim y = top
+            For r = _topRow To s.RowCount - 1
+                If y >= bottom Then Exit For
+                Dim rh = CInt(s.Rows.SizeOf(r))
+                If rh > 0 Then rows.Add((r, y, rh))
+                y += rh
+            Next
+
+            ' Data area.
+            g.SetClip(New Rectangle(left, top, Math.Max(0, right - left), Math.Max(0, bottom - top)))
+            Using grid As New Pen(Color.FromArgb(208, 215, 229))
+                For Each rr In rows
+                    For Each cc In cols
+                        PaintDataCell(g, s, rr.Index, cc.Index, New Rectangle(cc.Pos, rr.Pos, cc.Size, rr.Size), grid)
+                    Next
+                Next
+            End Using
+
+            ' Column header.
+            If s.ColumnHeader.Visible Then
+                g.SetClip(New Rectangle(left, 0, Math.Max(0, right - left), top))
+                y = 0
+                For hr = 0 To s.ColumnHeader.RowCount - 1
+                    Dim rh = CInt(s.ColumnHeader.Rows.SizeOf(hr))
+                    For Each cc In cols
+                        Dim cell = s.ColumnHeader.Cells(hr, cc.Index)
+                        PaintHeaderCell(g, New Rectangle(cc.Pos, y, cc.Size, rh), s.HeaderText(hr, cc.Index),
+                                        cell.BackColor, cell.ForeColor, cell.HorizontalAlignment, cell.Font)
+                    Next
+                    y += rh
+                Next
+            End If
+
+            ' Row header (row numbers in its last column).
+            If s.RowHeader.Visible Then
+                g.SetClip(New Rectangle(0, top, left, Math.Max(0, bottom - top)))
+                x = 0
+                For hc = 0 To s.RowHeader.ColumnCount - 1
+                    Dim cw = CInt(s.RowHeader.Columns.SizeOf(hc))
+                    For Each rr In rows
+                        Dim t = If(hc = s.RowHeader.ColumnCount - 1, CStr(rr.Index + 1), "")
+                        PaintHeaderCell(g, New Rectangle(x, rr.Pos, cw, rr.Size), t, Color.Empty, Color.Empty, CellHorizontalAlignment.Center, Nothing)
+                    Next
+                    x += cw
+                Next
+            End If
+
+            ' Corner.
+            If left > 0 AndAlso top > 0 Then
+                g.SetClip(New Rectangle(0, 0, left, top))
+                PaintHeaderCell(g, New Rectangle(0, 0, left, top), "", Color.Empty, Color.Empty, CellHorizontalAlignment.Center, Nothing)
+            End If
+            g.ResetClip()
+        End Sub
+
+        ''' <summary>Paints one data cell: back colour (selection for the active row), text, grid lines, focus.</summary>
+        Protected Overridable Sub PaintDataCell(g As Graphics, s As SheetView, row As Integer, column As Integer, rect As Rectangle, grid As Pen)
+            Dim cell = s.Cells(row, column)
+            Dim back = cell.BackColor, fore = cell.ForeColor
+            If back.IsEmpty Then back = SystemColors.Window
+            If fore.IsEmpty Then fore = SystemColors.WindowText
+            If row = s.ActiveRowIndex AndAlso (s.SelectionUnit = Model.SelectionUnit.Row OrElse column = s.ActiveColumnIndex) Then
+                back = If(s.SelectionBackColor.IsEmpty, SystemColors.Highlight, s.SelectionBackColor)
+                fore = If(s.SelectionForeColor.IsEmpty, SystemColors.HighlightText, s.SelectionForeColor)
+            End If
+            Using b As New SolidBrush(back)
+                g.FillRectangle(b, rect)
+            End Using
+            Dim value = cell.Value
+            Dim align = cell.HorizontalAlignment
+            If align = CellHorizontalAlignment.General Then
+                Dim numeric = value IsNot Nothing AndAlso Not TypeOf value Is String AndAlso Not TypeOf value Is Boolean AndAlso IsNumeric(value)
+                align = If(numeric, CellHorizontalAlignment.Right, CellHorizontalAlignment.Left)
+            End If
+            DrawText(g, rect, cell.Text, If(cell.Font, Font), fore, align, cell.VerticalAlignment)
+            g.DrawLine(grid, rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
+            g.DrawLine(grid, rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
+            If Focused AndAlso row = s.ActiveRowIndex AndAlso column = s.ActiveColumnIndex Then
+                ControlPaint.DrawFocusRectangle(g, Rectangle.Inflate(rect, -1, -1))
+            End If
+        End Sub
+
+        Private Sub PaintHeaderCell(g As Graphics, rect As Rectangle, text As String, back As Color, fore As Color,
+                                    align As CellHorizontalAlignment, cellFont As Font)
+            If back.IsEmpty Then back = SystemColors.Control
+            If fore.IsEmpty Then fore = SystemColors.ControlText
+            If align = CellHorizontalAlignment.General Then align = CellHorizontalAlignment.Center
+            Using b As New SolidBrush(back)
+                g.FillRectangle(b, rect)
+            End Using
+            DrawText(g, rect, text, If(cellFont, Font), fore, align, CellVerticalAlignment.Center)
+            Using p As New Pen(SystemColors.ControlDark)
+                g.DrawLine(p, rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
+                g.DrawLine(p, rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
+            End Using
+        End Sub
+
+        Private Shared Sub DrawText(g As Graphics, rect As Rectangle, text As String, f As Font, fore As Color,
+                                    align As CellHorizontalAlignment, valign As CellVerticalAlignment)
+            If String.IsNullOrEmpty(text) Then Return
+            Using sf As New StringFormat(StringFormatFlags.NoWrap), b As New SolidBrush(fore)
+                sf.Trimming = StringTrimming.EllipsisCharacter
+                sf.Alignment = If(align = CellHorizontalAlignment.Right, StringAlignment.Far,
+                               If(align = CellHorizontalAlignment.Center, StringAlignment.Center, StringAlignment.Near))
+                sf.LineAlignment = If(valign = CellVerticalAlignment.Top, StringAlignment.Near,
+                                   If(valign = CellVerticalAlignment.Bottom, StringAlignment.Far, StringAlignment.Center))
+                g.DrawString(text, f, b, New RectangleF(rect.X + 2, rect.Y, rect.Width - 4, rect.Height), sf)
+            End Using
+        End Sub
+
+#End Region
+
+#Region "Mouse and keyboard"
+
+        ''' <summary>Which area, row and column lie under a point of the control.</summary>
+        Private Function HitTest(pt As Point, ByRef row As Integer, ByRef column As Integer) As Area
+            Dim s = ActiveSheet
+            row = -1 : column = -1
+            If s Is Nothing OrElse pt.X >= DataRight OrElse pt.Y >= DataBottom Then Return Area.None
+            Dim top = HeaderHeight(s), left = HeaderWidth(s)
+            Dim inHeaderRow = pt.Y < top, inHeaderColumn = pt.X < left
+            row = If(inHeaderRow, Locate(0, s.ColumnHeader.RowCount, AddressOf s.ColumnHeader.Rows.SizeOf, 0, pt.Y),
+                                  Locate(_topRow, s.RowCount, AddressOf s.Rows.SizeOf, top, pt.Y))
+            column = If(inHeaderColumn, Locate(0, s.RowHeader.ColumnCount, AddressOf s.RowHeader.Columns.SizeOf, 0, pt.X),
+                                        Locate(_leftColumn, s.ColumnCount, AddressOf s.Columns.SizeOf, left, pt.X))
+            If row < 0 OrElse column < 0 Then Return Area.None
+            If inHeaderRow Then Return If(inHeaderColumn, Area.Corner, Area.ColumnHeader)
+            Return If(inHeaderColumn, Area.RowHeader, Area.Data)
+        End Function
+
+        Private Shared Function Locate(first As Integer, count As Integer, sizeOf As Func(Of Integer, Single), start As Integer, pos As Integer) As Integer
+            Dim p As Single = start
+            For i = first To count - 1
+                p += sizeOf(i)
+                If pos < p Then Return i
+            Next
+            Return -1
+        End Function
+
+        Private Function ClickArgs(e As MouseEventArgs) As CellClickEventArgs
+            Dim row, column As Integer
+            Dim a = HitTest(e.Location, row, column)
+            If a = Area.None OrElse a = Area.Corner Then Return Nothing
+            Return New CellClickEventArgs(row, column, e.Button, a = Area.ColumnHeader, a = Area.RowHeader)
+        End Function
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If CanFocus Then Focus()
+            MyBase.OnMouseDown(e)
+            Dim args = ClickArgs(e)
+            If args Is Nothing Then Return
+            If Not args.ColumnHeader AndAlso Not args.RowHeader Then
+                ActiveSheet.ActiveRowIndex = args.Row
+                ActiveSheet.ActiveColumnIndex = args.Column
+                ShowCell(args.Row, args.Column)
+            End If
+            RaiseEvent CellClick(Me, args)
+        End Sub
+
+        Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
+            MyBase.OnMouseDoubleClick(e)
+            Dim args = ClickArgs(e)
+            If args IsNot Nothing Then RaiseEvent CellDoubleClick(Me, args)
+        End Sub
+
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Select Case keyData And Keys.KeyCode
+                Case Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.PageUp, Keys.PageDown
+                    Return True
+            End Select
+            Return MyBase.IsInputKey(keyData)
+        End Function
+
+        ''' <summary>Raises KeyDown; unless a handler handled it, arrow/page keys move the active cell.</summary>
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            Dim s = ActiveSheet
+            If e.Handled OrElse s Is Nothing OrElse s.RowCount = 0 OrElse s.ColumnCount = 0 Then Return
+            Dim r = s.ActiveRowIndex, c = s.ActiveColumnIndex
+            Dim page = Math.Max(1, _vbar.LargeChange)
+            Select Case e.KeyCode
+                Case Keys.Up : r -= 1
+                Case Keys.Down : r += 1
+                Case Keys.Left : c -= 1
+                Case Keys.Right : c += 1
+                Case Keys.PageUp : r -= page
+                Case Keys.PageDown : r += page
+                Case Else : Return
+            End Select
+            s.ActiveRowIndex = Math.Max(0, Math.Min(r, s.RowCount - 1))
+            s.ActiveColumnIndex = Math.Max(0, Math.Min(c, s.ColumnCount - 1))
+            ShowCell(s.ActiveRowIndex, s.ActiveColumnIndex)
+            e.Handled = True
+        End Sub
+
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            MyBase.OnLostFocus(e)
+            Invalidate()
+        End Sub
+
+#End Region
+
+    End Class
+
+#End Region
+
+End Namespace

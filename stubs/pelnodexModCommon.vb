@@ -1,0 +1,164 @@
+' Stand-in for the maker's common library pelnodexModCommon (modCommon, csCombo): the program's
+' shared state (connection, settings records, user) and its database, encryption and plug-in helpers.
+Imports System.IO
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports MySql.Data.MySqlClient
+
+Namespace pelnodexModCommon
+
+  ''' <summary>Site-wide settings (SuClient.ini section WSREC).</summary>
+  Public Class WSRecord
+    Public DBDir, JinryoDir, MisDir As String
+    Public Setup99, Setup122, Setup189, Setup230, Setup234, Setup237 As String
+  End Class
+
+  ''' <summary>Settings of one business site (SuClient.ini sections WKSREC1, WKSREC2, ...).</summary>
+  Public Class WKSRecord
+    Public kSetup10, kSetup28 As String
+  End Class
+
+  Public Module modCommon
+    Public myCon As MySqlConnection
+    Public WSREC As New WSRecord
+    Public WKSREC() As WKSRecord
+    Public USERNAME As String = ""
+    Public COMNAME As String = ""
+    Public BasePath As String = ""
+    ''' <summary>Key of the encrypted columns (AES_ENCRYPT / AES_DECRYPT), from the settings.</summary>
+    Public EncKey As String = ""
+
+    Private Sub UseDatabase(con As MySqlConnection, db As String)
+      If con.State <> ConnectionState.Open Then con.Open()
+      If Trim(db) <> "" AndAlso con.Database <> db Then con.ChangeDatabase(db)
+    End Sub
+
+    Public Function My_SELECT(con As MySqlConnection, sql As String, db As String) As DataTable
+      UseDatabase(con, db)
+      Dim dt As New DataTable
+      Using da As New MySqlDataAdapter(sql, con)
+        da.Fill(dt)
+      End Using
+      Return dt
+    End Function
+
+    Public Function My_EXECUTE(con As MySqlConnection, sql As String, db As String) As Integer
+      UseDatabase(con, db)
+      Using cmd As New MySqlCommand(sql, con)
+        Return cmd.ExecuteNonQuery()
+      End Using
+    End Function
+
+    Public Function Encryptsql(value As String) As String
+      Return "HEX(AES_ENCRYPT('" & MySqlHelper.EscapeString(value & "") & "', '" & MySqlHelper.EscapeString(EncKey) & "'))"
+    End Function
+
+    Public Function Decryptsql(column As String, asName As String) As String
+      Dim s As String = "CAST(AES_DECRYPT(UNHEX(" & column & "), '" & MySqlHelper.EscapeString(EncKey) & "') AS CHAR)"
+      If Trim(asName) <> "" Then s &= " AS " & asName
+      Return s
+    End Function
+
+    ''' <summary>The column is decrypted by Decryptsql in the query; this hands the plain value on.</summary>
+    Public Function DecryptValue(value As String, encType As String) As String
+      Return value & ""
+    End Function
+
+    ''' <summary>
+    ''' Creates a table from schema.sql beside the program: by its own name, or for a yearly or
+    ''' monthly table (sn2026, jr202612) from the statement of its prefix. Db names the database.
+    ''' </summary>
+    Public Sub TableCreate(con As MySqlConnection, kind As String, db As String, name As String)
+      Dim prefix As String = Regex.Replace(name, "\d+$", "")
+      Dim schema As String = File.ReadAllText(Path.Combine(BasePath, "schema.sql"))
+      Dim m As Match = Regex.Match(schema, "CREATE TABLE IF NOT EXISTS (" & Regex.Escape(name) & "|" & Regex.Escape(prefix) & ")\s*\(([^;]*);", RegexOptions.IgnoreCase)
+      If Not m.Success Then Throw New ArgumentException("schema.sql has no table " & name)
+      If Trim(db) <> "" Then My_EXECUTE(con, "CREATE DATABASE IF NOT EXISTS `" & db & "`", "")
+      My_EXECUTE(con, "CREATE TABLE IF NOT EXISTS `" & name & "` (" & m.Groups(2).Value, db)
+    End Sub
+
+    ''' <summary>Loads a plug-in DLL from BasePath and creates its class.</summary>
+    Public Function DllReflection(dllName As String, className As String) As Object
+      Dim asm As Assembly = Assembly.LoadFrom(Path.Combine(BasePath, dllName))
+      Dim t As Type = asm.GetTypes().First(Function(x) x.Name = className)
+      Return Activator.CreateInstance(t)
+    End Function
+
+    ''' <summary>The text of a fixed-size buffer up to its first NUL, at most size characters.</summary>
+    Public Function GetStr(buffer As String, size As Integer) As String
+      Dim s As String = Strings.Left(buffer & "", size)
+      Dim i As Integer = s.IndexOf(Chr(0))
+      Return If(i >= 0, s.Substring(0, i), s)
+    End Function
+
+    ''' <summary>Left part of a text by print width (a Hangul or other wide character counts 2); Fill pads it to the width.</summary>
+    Public Function HLeft(text As String, width As Integer, fill As Boolean) As String
+      Dim sb As New System.Text.StringBuilder
+      Dim w As Integer = 0
+      For Each ch As Char In text & ""
+        Dim cw As Integer = If(AscW(ch) > 127, 2, 1)
+        If w + cw > width Then Exit For
+        sb.Append(ch) : w += cw
+      Next
+      If fill Then sb.Append(" "c, width - w)
+      Return sb.ToString()
+    End Function
+
+    Public Function Msg(text As String, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
+      Dim ic As MessageBoxIcon = If(icon = 2, MessageBoxIcon.Warning, If(icon = 3, MessageBoxIcon.Error, MessageBoxIcon.Information))
+      If buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel Then ic = MessageBoxIcon.Question
+      Return MessageBox.Show(text, caption, buttons, ic)
+    End Function
+  End Module
+
+  ''' <summary>One combo entry: the text shown and the values kept with it.</summary>
+  Public Class ComboItem
+    Public Text As String
+    Public Values As String()
+    Public Overrides Function ToString() As String
+      Return Text
+    End Function
+  End Class
+
+  Public Module csCombo
+    Public Sub ItemsAdd(cmb As Object, text As String, value As String, Optional value2 As String = "", Optional value3 As String = "", Optional value4 As String = "")
+      cmb.Items.Add(New ComboItem With {.Text = text, .Values = {value, value2, value3, value4}})
+    End Sub
+
+    ''' <summary>Value number index of the selected entry; setting it selects the entry holding that value.</summary>
+    Public Property SelectedValue(cmb As Object, index As Integer) As String
+      Get
+        Dim it As ComboItem = TryCast(cmb.SelectedItem, ComboItem)
+        Return If(it Is Nothing, "", it.Values(index))
+      End Get
+      Set(value As String)
+        For i As Integer = 0 To cmb.Items.Count - 1
+          Dim it As ComboItem = TryCast(cmb.Items(i), ComboItem)
+          If it IsNot Nothing AndAlso it.Values(index) = value Then cmb.SelectedIndex = i : Exit Property
+        Next
+      End Set
+    End Property
+  End Module
+
+End Namespace
+
+Namespace pelnodexModComSpread
+  Public Module modComSpread
+    ''' <summary>Gives every grid on the form the ordinary arrow cursor.</summary>
+    Public Sub SpreadSetCursor(frm As Control)
+      For Each c As Control In frm.Controls
+        If TypeOf c Is FarPoint.Win.Spread.FpSpread Then c.Cursor = Cursors.Default
+        SpreadSetCursor(c)
+      Next
+    End Sub
+  End Module
+End Namespace
+
+Namespace pelnodexVarSetup
+  Public Class clsVarSetup
+    Public Structure userRecord
+      Public ID As String
+      Public plogAuto As Double
+    End Structure
+  End Class
+End Namespace

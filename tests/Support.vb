@@ -1,0 +1,75 @@
+Imports System.Reflection
+Imports pelnodexModCommon.modCommon
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Starts the program's settings and database once, and answers the windows a call opens.</summary>
+Public Module Support
+  Private started As Boolean
+
+  Public ReadOnly Property Today As String
+    Get
+      Return Format(Now, "yyyyMMdd")
+    End Get
+  End Property
+
+  Public Sub Start()
+    If started Then Return
+    cybeLio.Program.Startup(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SuClient.ini"), Today)
+    started = True
+  End Sub
+
+  Public Sub Exec(ParamArray sqls As String())
+    Start()
+    For Each sql As String In sqls
+      My_EXECUTE(myCon, sql, WSREC.DBDir)
+    Next
+  End Sub
+
+  Public Function Rows(sql As String) As DataTable
+    Start()
+    Return My_SELECT(myCon, sql, WSREC.DBDir)
+  End Function
+
+  ''' <summary>
+  ''' Runs the call while answering each message box it shows with answer, and handing each other
+  ''' modal window to inspect before closing it. Returns the texts of the message boxes.
+  ''' </summary>
+  Public Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional inspect As Action(Of Form) = Nothing) As List(Of String)
+    Dim texts As New List(Of String)
+    Dim seen As New HashSet(Of Form)
+    Dim t As New Timer With {.Interval = 100}
+    AddHandler t.Tick, Sub()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                           If seen.Contains(f) OrElse Not f.Visible Then Continue For
+                           seen.Add(f)
+                           If f.GetType().Name = "MessageBoxForm" Then
+                             texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                             f.DialogResult = answer
+                           ElseIf f.Modal Then
+                             If inspect IsNot Nothing Then inspect(f)
+                             If f.Visible Then f.Close()
+                           End If
+                         Next
+                       End Sub
+    t.Start()
+    Try
+      action()
+    Finally
+      t.Stop()
+      t.Dispose()
+    End Try
+    Return texts
+  End Function
+End Module
+
+Public Module Mouse
+  ''' <summary>Presses the left button at pt on the control, twice for a double click, as WinForms delivers it.</summary>
+  Public Sub ClickAt(ctrl As Control, pt As Point, Optional twice As Boolean = False)
+    Dim e As New MouseEventArgs(MouseButtons.Left, If(twice, 2, 1), pt.X, pt.Y, 0)
+    Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+    GetType(Control).GetMethod("OnMouseDown", flags).Invoke(ctrl, {e})
+    GetType(Control).GetMethod("OnMouseUp", flags).Invoke(ctrl, {e})
+    If twice Then GetType(Control).GetMethod("OnMouseDoubleClick", flags).Invoke(ctrl, {e})
+  End Sub
+End Module

@@ -14,10 +14,17 @@ fi
 # The database and the user that src/SuClient.ini names.
 service mariadb start >/dev/null 2>&1 || (mysqld_safe >/dev/null 2>&1 &)
 for i in $(seq 1 30); do mysqladmin ping >/dev/null 2>&1 && break; sleep 1; done
-mysql -e "CREATE DATABASE IF NOT EXISTS cybelio CHARACTER SET utf8mb4;
+mysql -e "DROP DATABASE IF EXISTS cybelio; DROP DATABASE IF EXISTS jinryo1; DROP DATABASE IF EXISTS hanbang1;
+  CREATE DATABASE cybelio CHARACTER SET utf8mb4;
   CREATE USER IF NOT EXISTS 'cybelio'@'localhost' IDENTIFIED BY 'cybelio';
   CREATE USER IF NOT EXISTS 'cybelio'@'127.0.0.1' IDENTIFIED BY 'cybelio';
   GRANT ALL ON *.* TO 'cybelio'@'localhost'; GRANT ALL ON *.* TO 'cybelio'@'127.0.0.1'; FLUSH PRIVILEGES;"
+
+# The printer: cups with the PDF printer (cups-pdf writes to ~/PDF), made the default.
+service cups start >/dev/null 2>&1 || true
+for i in $(seq 1 15); do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null
+lpadmin -d PDF
 
 dotnet build cybeLio.sln -nologo -v q
 for d in src/bin/Debug tests/bin/Debug; do

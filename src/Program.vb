@@ -10,7 +10,7 @@ Imports pelnodexModCommon.modCommon
 ''' </summary>
 Module Program
 
-  Private ReadOnly Screens As String = "RcHistory [gubun code]"
+  Private ReadOnly Screens As String = "SeReceipt | RcHistory [gubun code]"
 
   Public Sub Main(args As String())
     Application.EnableVisualStyles()
@@ -20,6 +20,10 @@ Module Program
     End If
     Startup(Path.Combine(Application.StartupPath, "SuClient.ini"), Format(Now, "yyyyMMdd"))
     Select Case args(0)
+      Case "SeReceipt"
+        Dim frm As New frmSeReceipt
+        frm.mUsrR = usrR
+        frm.ShowDialog()
       Case "RcHistory"
         Dim frm As New frmRcHistory
         frm.DataQuery(Arg(args, 1), Arg(args, 2))

@@ -138,8 +138,8 @@ Partial Public Class frmSeReceipt
 
         ' The dates are cut from the displayed text by position, so the editors must show
         ' yyyy-MM-dd. Characters 1-4, 6-7 and 9-10 give yyyyMMdd.
-        sFrDate = Left(tdbdJo1.Text, 4) & Mid(tdbdJo1.Text, 6, 2) & Mid(tdbdJo1.Text, 9, 2)
-        sToDate = Left(tdbdJo2.Text, 4) & Mid(tdbdJo2.Text, 6, 2) & Mid(tdbdJo2.Text, 9, 2)
+        sFrDate = Strings.Left(tdbdJo1.Text, 4) & Mid(tdbdJo1.Text, 6, 2) & Mid(tdbdJo1.Text, 9, 2)
+        sToDate = Strings.Left(tdbdJo2.Text, 4) & Mid(tdbdJo2.Text, 6, 2) & Mid(tdbdJo2.Text, 9, 2)
 
         ' This reads tdbDate, so the serial number follows the issue date and not the search
         ' range.
@@ -168,7 +168,7 @@ Partial Public Class frmSeReceipt
         Dim dRTN As DataTable = Nothing
         Dim SSQL As String = ""
         Dim iNum As Integer = 0
-        Dim sFrDate As String = Left(tdbDate.Text, 4) & Mid(tdbDate.Text, 6, 2) & Mid(tdbDate.Text, 9, 2)
+        Dim sFrDate As String = Strings.Left(tdbDate.Text, 4) & Mid(tdbDate.Text, 6, 2) & Mid(tdbDate.Text, 9, 2)
 
         ' Serial numbers count per issue date across all receipt types, since gb_gubun is not
         ' filtered here. ifnull turns an empty day into 0, so the first receipt of a day gets
@@ -222,29 +222,29 @@ WHERE gb_ymd = '{0}' ", sFrDate)
 
         saveReceipt = True
 
-        sGubun = MySqlHelper.EscapeString(Left(CmbGubun.Text, 2))                     '영수증명
+        sGubun = MySqlHelper.EscapeString(Strings.Left(CmbGubun.Text, 2))                     '영수증명
         sNum = MySqlHelper.EscapeString(TxtNum.Text)                                  '일련번호
         ' In free-text fields a single quote becomes a backtick before escaping.
-        sChart = MySqlHelper.EscapeString(Replace(TxtChart.Text, "'", "`"))           '차트번호
-        sYuhyung = MySqlHelper.EscapeString(Left(txtYuhyung.Text, 2))                 '유형
-        sJongbl = MySqlHelper.EscapeString(Left(txtJongbl.Text, 1))                   '종별
-        sName = MySqlHelper.EscapeString(Replace(TxtName.Text, "'", "`"))             '성명
-        sBsCode = MySqlHelper.EscapeString(Left(txtBsCode.Text, 3))                   '지정내역
+        sChart = MySqlHelper.EscapeString(Strings.Replace(TxtChart.Text, "'", "`") & "")           '차트번호
+        sYuhyung = MySqlHelper.EscapeString(Strings.Left(txtYuhyung.Text, 2))                 '유형
+        sJongbl = MySqlHelper.EscapeString(Strings.Left(txtJongbl.Text, 1))                   '종별
+        sName = MySqlHelper.EscapeString(Strings.Replace(TxtName.Text, "'", "`") & "")             '성명
+        sBsCode = MySqlHelper.EscapeString(Strings.Left(txtBsCode.Text, 3))                   '지정내역
         ' A blank box is written back as "0" before the implicit conversion to Double, because ""
         ' cannot be converted.
         If Trim(TxtInKumak.Text) = "" Then TxtInKumak.Text = "0"
         dComjino = TxtInKumak.Text                          '입금금액
-        sComjiUser = MySqlHelper.EscapeString(Replace(TxtUser.Text, "'", "`"))        '입금자
-        sHbUser = MySqlHelper.EscapeString(Replace(TxtHbUser.Text, "'", "`"))         '환불자
+        sComjiUser = MySqlHelper.EscapeString(Strings.Replace(TxtUser.Text, "'", "`") & "")        '입금자
+        sHbUser = MySqlHelper.EscapeString(Strings.Replace(TxtHbUser.Text, "'", "`") & "")         '환불자
         If Trim(TxtHbKumak.Text) = "" Then TxtHbKumak.Text = "0"
         dHbKumak = TxtHbKumak.Text                          '환불금액
         sYmd = Format(tdbDate.Value, "yyyyMMdd")            '발행일자
         ' hh is the 12-hour clock, so 14:30 is stored as "0230" with no AM/PM.
         sTime = Format(Date.Now, "hh:mm")                   '발행시간
-        sTime = Replace(sTime, ":", "")                     '발행시간
+        sTime = Strings.Replace(sTime, ":", "")                     '발행시간
         If Trim(TxtInKumakCard.Text) = "" Then TxtInKumakCard.Text = "0"
         dKumakCard = TxtInKumakCard.Text                    '입금금액
-        sMemo = MySqlHelper.EscapeString(Replace(txtMemo.Text, "'", "`"))             '메모
+        sMemo = MySqlHelper.EscapeString(Strings.Replace(txtMemo.Text, "'", "`") & "")             '메모
         sSex = MySqlHelper.EscapeString(TxtSex.Text)                                  '성별
         ' Unlike the other amounts, a non-numeric value here falls back to 0 instead of being
         ' converted directly.

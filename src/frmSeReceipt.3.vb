@@ -3,10 +3,10 @@ Option Explicit On
 
 Imports FarPoint.Win.Spread
 Imports DevExpress.XtraEditors
-Imports cspCalculateStructure
-Imports cspVarSetup
-Imports cspModCommon
-Imports cspDrawPrint
+Imports pelnodexCalculateStructure
+Imports pelnodexVarSetup
+Imports pelnodexModCommon
+Imports pelnodexDrawPrint
 
 Partial Public Class frmSeReceipt
     Inherits DevComponents.DotNetBar.OfficeForm

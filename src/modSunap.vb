@@ -189,6 +189,23 @@ Module modSunap
   End Structure
 
   ''' <summary>
+  ''' One other-receipt row (gb), or the running totals of a day or a list when Count adds up.
+  ''' </summary>
+  Structure gbRecord
+    Dim Auto As Double
+    Dim Ymd, Num, Gubun, Time, Chart, Yuhyung, Jongbl, Suname, Sex, bsCode As String
+    Dim inKumak, inKumakCard, hbKumak, accKumak, totKumak As Double
+    Dim inUser, hbUser, Memo, Etc1, Etc2, Etc3 As String
+    Dim Count As Integer
+
+    Public Sub Initialize()
+      Auto = 0 : Ymd = "" : Num = "" : Gubun = "" : Time = "" : Chart = "" : Yuhyung = "" : Jongbl = ""
+      Suname = "" : Sex = "" : bsCode = "" : inKumak = 0 : inKumakCard = 0 : hbKumak = 0 : accKumak = 0
+      totKumak = 0 : inUser = "" : hbUser = "" : Memo = "" : Etc1 = "" : Etc2 = "" : Etc3 = "" : Count = 0
+    End Sub
+  End Structure
+
+  ''' <summary>
   ''' One unpaid-balance row, filled from the ms_ columns by misuReadFromRs.
   ''' </summary>
   Structure misuRecord

@@ -4,6 +4,7 @@
 
 Imports System.ComponentModel
 Imports System.Drawing
+Imports System.Drawing.Printing
 Imports System.Windows.Forms
 
 Namespace FarPoint.Win
@@ -13,6 +14,39 @@ Namespace FarPoint.Win
         [On]
         Off
     End Enum
+
+    Public Enum RenderStyle
+        Normal
+    End Enum
+
+    Public Enum HorizontalAlignment
+        Left
+        Center
+        Right
+    End Enum
+
+    Public Enum VerticalAlignment
+        Top
+        Center
+        Bottom
+    End Enum
+
+    ''' <summary>An image and how it is placed (a cell type's background).</summary>
+    Public Class Picture
+        Public Sub New(image As Image, style As RenderStyle, backColor As Color, transparency As Integer,
+                       alignHorz As HorizontalAlignment, alignVert As VerticalAlignment)
+            Me.Image = image
+            Me.Style = style
+            Me.BackColor = backColor
+            Me.AlignHorz = alignHorz
+            Me.AlignVert = alignVert
+        End Sub
+        Public ReadOnly Property Image As Image
+        Public ReadOnly Property Style As RenderStyle
+        Public ReadOnly Property BackColor As Color
+        Public ReadOnly Property AlignHorz As HorizontalAlignment
+        Public ReadOnly Property AlignVert As VerticalAlignment
+    End Class
 
 End Namespace
 
@@ -39,6 +73,17 @@ Namespace FarPoint.Win.Spread.CellType
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
             Return Convert.ToString(value)
         End Function
+
+        ''' <summary>Whether the grid wraps the cell's text onto more lines (painting, preferred row height).</summary>
+        Friend Overridable ReadOnly Property WrapText As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+    End Class
+
+    Public Class TextCellType
+        Inherits BaseCellType
     End Class
 
     Public Class GeneralCellType
@@ -102,6 +147,13 @@ Namespace FarPoint.Win.Spread
     Public Class DefaultScrollBarRenderer
     End Class
 
+    Public Class FlatScrollBarRenderer
+        Public Property ArrowColor As Color
+        Public Property BackColor As Color
+        Public Property BorderActiveColor As Color
+        Public Property TrackBarBackColor As Color
+    End Class
+
     Public Class DefaultSelectionRenderer
     End Class
 
@@ -132,6 +184,7 @@ Namespace FarPoint.Win.Spread
         Public Property ForeColor As Color
         Public Property HorizontalAlignment As CellHorizontalAlignment
         Public Property VerticalAlignment As CellVerticalAlignment
+        Public Property Locked As Boolean
         Public Property NoteIndicatorColor As Color
         Public Property Renderer As Object
         Public Property CellType As Global.FarPoint.Win.Spread.CellType.BaseCellType
@@ -289,6 +342,17 @@ Namespace FarPoint.Win.Spread
 
         Friend Sub Clear()
             _store.Clear()
+        End Sub
+
+        ''' <summary>Drops the data of rows first..first+count-1 and moves the rows below up by count.</summary>
+        Friend Sub RemoveRows(first As Integer, count As Integer)
+            Dim moved = _store.Where(Function(kv) kv.Key.Item1 >= first).ToList()
+            For Each kv In moved
+                _store.Remove(kv.Key)
+            Next
+            For Each kv In moved
+                If kv.Key.Item1 >= first + count Then _store((kv.Key.Item1 - count, kv.Key.Item2)) = kv.Value
+            Next
         End Sub
 
         Friend Function LastNonEmptyRow(rowLimit As Integer) As Integer
@@ -572,13 +636,20 @@ Namespace FarPoint.Win.Spread
         Friend SizeValue As Single = -1              ' -1: take the Default line's size
         Private _visible As Boolean = True
 
+        Friend IndexValue As Integer
+
         Friend Sub New(sheet As SheetView, index As Integer, defaultLine As SheetLine)
             Me.Sheet = sheet
-            Me.Index = index
+            IndexValue = index
             Me.DefaultLine = defaultLine
         End Sub
 
         Public ReadOnly Property Index As Integer
+            Get
+                Return IndexValue
+            End Get
+        End Property
+
         Public Property Resizable As Boolean = True
 
         Friend Property Size As Single
@@ -668,6 +739,8 @@ Namespace FarPoint.Win.Spread
         Friend Sub New(sheet As SheetView, index As Integer, defaultLine As SheetLine)
             MyBase.New(sheet, index, defaultLine)
         End Sub
+
+        Public Property Tag As Object
 
         Public Property Width As Single
             Get
@@ -775,6 +848,51 @@ Namespace FarPoint.Win.Spread
                 _items.Remove(i)
             Next
         End Sub
+
+        ''' <summary>Drops lines first..first+count-1 and renumbers the lines after them.</summary>
+        Friend Sub Remove(first As Integer, count As Integer)
+            Dim moved = _items.Where(Function(kv) kv.Key >= first).ToList()
+            For Each kv In moved
+                _items.Remove(kv.Key)
+            Next
+            For Each kv In moved
+                If kv.Key >= first + count Then
+                    kv.Value.IndexValue = kv.Key - count
+                    _items(kv.Key - count) = kv.Value
+                End If
+            Next
+        End Sub
+
+        ''' <summary>Total size of count lines from first (lines past Count not included).</summary>
+        Friend Function Span(first As Integer, count As Integer) As Integer
+            Dim total As Single = 0
+            For i = Math.Max(0, first) To Math.Min(first + count, Me.Count) - 1
+                total += SizeOf(i)
+            Next
+            Return CInt(total)
+        End Function
+    End Class
+
+    ''' <summary>The sheet's columns; also found by label.</summary>
+    Public Class ColumnCollection
+        Inherits SheetLineCollection(Of Column)
+        Private ReadOnly _sheet As SheetView
+
+        Friend Sub New(sheet As SheetView, count As Func(Of Integer), make As Func(Of Integer, Column), defaultSize As Single)
+            MyBase.New(count, make, defaultSize)
+            _sheet = sheet
+        End Sub
+
+        ''' <summary>The first column whose label (bottom column-header row) is label; Nothing when none.</summary>
+        Default Public Overloads ReadOnly Property Item(label As String) As Column
+            Get
+                Dim hr = _sheet.ColumnHeader.RowCount - 1
+                For i = 0 To Count - 1
+                    If _sheet.HeaderText(hr, i) = label Then Return Item(i)
+                Next
+                Return Nothing
+            End Get
+        End Property
     End Class
 
 #End Region
@@ -800,6 +918,17 @@ Namespace FarPoint.Win.Spread
 
         Public ReadOnly Property Cells As CellCollection
         Public ReadOnly Property Rows As SheetLineCollection(Of Row)
+
+        ''' <summary>The header cell whose row/column span covers the given one (itself when none does).</summary>
+        Friend Function Anchor(row As Integer, column As Integer) As (Row As Integer, Column As Integer)
+            For r = 0 To row
+                For c = 0 To column
+                    Dim d = Cells.Data(r, c, False)
+                    If d IsNot Nothing AndAlso r + d.RowSpan > row AndAlso c + d.ColumnSpan > column Then Return (r, c)
+                Next
+            Next
+            Return (row, column)
+        End Function
 
         ''' <summary>The header shares the sheet's columns (and so their widths).</summary>
         Public ReadOnly Property Columns As SheetLineCollection(Of Column)
@@ -880,7 +1009,7 @@ Namespace FarPoint.Win.Spread
         Friend Owner As FpSpread
         Private _rowCount, _columnCount, _activeRow, _activeColumn As Integer
         Private _cells As CellCollection
-        Private _columns As SheetLineCollection(Of Column)
+        Private _columns As ColumnCollection
         Private _rows As SheetLineCollection(Of Row)
         Private _columnHeader As ColumnHeaderArea
         Private _rowHeader As RowHeaderArea
@@ -894,7 +1023,7 @@ Namespace FarPoint.Win.Spread
         Public Sub Reset()
             _resetting = True
             _cells = New CellCollection(Me, True)
-            _columns = New SheetLineCollection(Of Column)(Function() _columnCount, Function(i) New Column(Me, i, If(i < 0, Nothing, _columns.Default)), 60)
+            _columns = New ColumnCollection(Me, Function() _columnCount, Function(i) New Column(Me, i, If(i < 0, Nothing, _columns.Default)), 60)
             _rows = New SheetLineCollection(Of Row)(Function() _rowCount, Function(i) New Row(Me, i, If(i < 0, Nothing, _rows.Default)), 20)
             _columnHeader = New ColumnHeaderArea(Me)
             _rowHeader = New RowHeaderArea(Me)
@@ -904,6 +1033,9 @@ Namespace FarPoint.Win.Spread
             FilterBarHeaderStyle = New NamedStyle()
             SheetCornerStyle = New NamedStyle()
             SheetName = "Sheet1"
+            PrintInfo = New PrintInfo()
+            DefaultStyle = New NamedStyle()
+            Protect = False
             ReferenceStyle = Model.ReferenceStyle.A1
             SelectionUnit = Model.SelectionUnit.Cell
             SelectionBackColor = Color.Empty
@@ -934,7 +1066,7 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public ReadOnly Property Columns As SheetLineCollection(Of Column)
+        Public ReadOnly Property Columns As ColumnCollection
             Get
                 Return _columns
             End Get
@@ -968,6 +1100,11 @@ Namespace FarPoint.Win.Spread
         Public Property SelectionUnit As Model.SelectionUnit
         Public Property SelectionBackColor As Color
         Public Property SelectionForeColor As Color
+        Public Property PrintInfo As PrintInfo
+        ''' <summary>Colours and alignment of data cells that set none themselves (nor their row or column).</summary>
+        Public Property DefaultStyle As NamedStyle
+        ''' <summary>Whether locked cells are protected from editing (the grid has no cell editor).</summary>
+        Public Property Protect As Boolean
 
         ''' <summary>Setting a smaller count drops the data of the rows beyond it.</summary>
         Public Property RowCount As Integer
@@ -1022,6 +1159,33 @@ Namespace FarPoint.Win.Spread
                 Changed(False)
             End Set
         End Property
+
+        ''' <summary>Removes count rows from row on; the rows below move up.</summary>
+        Public Sub RemoveRows(row As Integer, count As Integer)
+            count = Math.Min(count, _rowCount - row)
+            If row < 0 OrElse count <= 0 Then Return
+            _cells.RemoveRows(row, count)
+            _rows.Remove(row, count)
+            _rowCount -= count
+            If _activeRow >= row + count Then _activeRow -= count Else If _activeRow >= _rowCount Then _activeRow = _rowCount - 1
+            Changed(True)
+        End Sub
+
+        ''' <summary>Height that shows all text of the row at the column widths: wrapped in cells whose type wraps, else one line.</summary>
+        Public Function GetPreferredRowHeight(row As Integer) As Single
+            Dim dflt = If(Owner Is Nothing, Control.DefaultFont, Owner.Font)
+            Dim h As Single = 0
+            Using bmp As New Bitmap(1, 1), g = Graphics.FromImage(bmp)
+                For c = 0 To _columnCount - 1
+                    Dim w = _columns.SizeOf(c)
+                    If w <= 0 Then Continue For
+                    Dim cell = _cells(row, c)
+                    Dim ct = cell.CellType
+                    h = Math.Max(h, FpSpread.TextHeight(g, cell.Text, If(cell.Font, dflt), w, ct IsNot Nothing AndAlso ct.WrapText))
+                Next
+            End Using
+            Return h
+        End Function
 
         ''' <summary>Highest row index (below RowCount) holding a non-empty value; -1 when none.</summary>
         Public Function GetLastNonEmptyRow(flags As NonEmptyItemFlag) As Integer
@@ -1082,6 +1246,282 @@ Namespace FarPoint.Win.Spread
             Next
             MyBase.ClearItems()
             _spread.SheetChanged(Nothing, True)
+        End Sub
+    End Class
+
+#End Region
+
+#Region "Printing"
+
+    Public Enum PrintOrientation
+        Auto
+        Portrait
+        Landscape
+    End Enum
+
+    Public Enum Centering
+        None
+        Horizontal
+        Vertical
+        Both
+    End Enum
+
+    Public Enum ResetOption
+        All
+    End Enum
+
+    ''' <summary>Page margins in hundredths of an inch.</summary>
+    Public Class PrintMargin
+        Public Property Left As Integer
+        Public Property Right As Integer
+        Public Property Top As Integer
+        Public Property Bottom As Integer
+    End Class
+
+    Public MustInherit Class SmartPrintRule
+    End Class
+
+    ''' <summary>Smart print tries scale factors from StartFactor down to EndFactor, Interval apart, until the sheet fits.</summary>
+    Public Class ScaleRule
+        Inherits SmartPrintRule
+        Public Sub New(resetOption As ResetOption, startFactor As Single, endFactor As Single, interval As Single)
+            Me.ResetOption = resetOption
+            Me.StartFactor = startFactor
+            Me.EndFactor = endFactor
+            Me.Interval = interval
+        End Sub
+        Public ReadOnly Property ResetOption As ResetOption
+        Public ReadOnly Property StartFactor As Single
+        Public ReadOnly Property EndFactor As Single
+        Public ReadOnly Property Interval As Single
+    End Class
+
+    Public Class SmartPrintRulesCollection
+        Inherits System.Collections.ObjectModel.Collection(Of SmartPrintRule)
+    End Class
+
+    ''' <summary>How a sheet prints. Header takes codes: /l /c /r alignment, /n new line, /p page, /pc page count, // a slash,
+    ''' /fn"name" /fz"size" /fb /fi /fu (0 or 1) font; /fk and /fs are read and ignored.</summary>
+    Public Class PrintInfo
+        Public Property Header As String = ""
+        Public Property Margin As New PrintMargin
+        Public Property Orientation As PrintOrientation
+        Public Property Centering As Centering
+        Public Property Preview As Boolean
+        Public Property SmartPrintRules As New SmartPrintRulesCollection
+        Public Property SmartPrintPagesWide As Integer = 1
+        Public Property SmartPrintPagesTall As Integer = 1
+        Public Property UseSmartPrint As Boolean
+    End Class
+
+    ''' <summary>Lays out and draws one sheet on the pages of a PrintDocument: header lines, then column headers and rows.</summary>
+    Friend Class SheetPrintJob
+        Private Const Px As Single = 100.0F / 96.0F      ' grid pixels to hundredths of an inch
+
+        Private Class Line
+            Public Runs As New List(Of (Align As StringAlignment, Text As String, Font As Font))
+            Public Height As Single
+        End Class
+
+        Private ReadOnly _spread As FpSpread, _sheet As SheetView, _info As PrintInfo
+        Private ReadOnly _fonts As New Dictionary(Of String, Font)
+        Private _colPages, _rowPages As List(Of List(Of (Index As Integer, Size As Integer)))
+        Private _scale, _headerHeight As Single
+        Private _page As Integer
+
+        Friend Sub New(spread As FpSpread, sheet As SheetView, doc As PrintDocument)
+            _spread = spread
+            _sheet = sheet
+            _info = sheet.PrintInfo
+            AddHandler doc.BeginPrint, Sub() _colPages = Nothing
+            AddHandler doc.PrintPage, AddressOf PrintPage
+            AddHandler doc.EndPrint, Sub()
+                                         For Each f In _fonts.Values
+                                             f.Dispose()
+                                         Next
+                                         _fonts.Clear()
+                                     End Sub
+        End Sub
+
+        Private Function GetFont(name As String, size As Single, style As FontStyle) As Font
+            Dim key = name & "|" & size & "|" & CInt(style)
+            Dim f As Font = Nothing
+            If Not _fonts.TryGetValue(key, f) Then
+                f = New Font(name, size, style, GraphicsUnit.Point)
+                _fonts(key) = f
+            End If
+            Return f
+        End Function
+
+        ''' <summary>The header text split into lines of runs, page codes filled in.</summary>
+        Private Function HeaderLines(g As Graphics, page As Integer, pages As Integer) As List(Of Line)
+            Dim t = If(_info.Header, "")
+            Dim lines As New List(Of Line)
+            If t = "" Then Return lines
+            lines.Add(New Line)
+            Dim align = StringAlignment.Near
+            Dim name = _spread.Font.Name, size = _spread.Font.SizeInPoints, style = FontStyle.Regular
+            Dim buf As New System.Text.StringBuilder
+            Dim flush = Sub()
+                            If buf.Length = 0 Then Return
+                            Dim fnt = GetFont(name, size, style)
+                            Dim cur = lines(lines.Count - 1)
+                            cur.Height = Math.Max(cur.Height, fnt.GetHeight(g))
+                            cur.Runs.Add((align, buf.ToString(), fnt))
+                            buf.Clear()
+                        End Sub
+            Dim i = 0
+            Do While i < t.Length
+                Dim code = If(t(i) = "/"c AndAlso i + 1 < t.Length, Char.ToLowerInvariant(t(i + 1)), ChrW(0))
+                i += 2
+                Select Case code
+                    Case "l"c, "c"c, "r"c
+                        flush()
+                        align = If(code = "l"c, StringAlignment.Near, If(code = "c"c, StringAlignment.Center, StringAlignment.Far))
+                    Case "n"c
+                        flush()
+                        If lines(lines.Count - 1).Runs.Count = 0 Then lines(lines.Count - 1).Height = GetFont(name, size, style).GetHeight(g)
+                        lines.Add(New Line)
+                    Case "p"c
+                        If i < t.Length AndAlso Char.ToLowerInvariant(t(i)) = "c"c Then
+                            buf.Append(pages)
+                            i += 1
+                        Else
+                            buf.Append(page)
+                        End If
+                    Case "/"c
+                        buf.Append("/"c)
+                    Case "f"c
+                        Dim kind = If(i < t.Length, Char.ToLowerInvariant(t(i)), " "c)
+                        Dim v = ""
+                        i += 1
+                        If i < t.Length AndAlso t(i) = """"c Then
+                            Dim e = t.IndexOf(""""c, i + 1)
+                            If e < 0 Then e = t.Length
+                            v = t.Substring(i + 1, e - i - 1)
+                            i = e + 1
+                        Else
+                            Do While i < t.Length AndAlso Char.IsDigit(t(i))
+                                v &= t(i)
+                                i += 1
+                            Loop
+                        End If
+                        flush()
+                        Dim bit = Function(s As FontStyle) If(v = "1", style Or s, style And Not s)
+                        Select Case kind
+                            Case "n"c : If v <> "" Then name = v
+                            Case "z"c : If Val(v) > 0 Then size = CSng(Val(v))
+                            Case "b"c : style = bit(FontStyle.Bold)
+                            Case "i"c : style = bit(FontStyle.Italic)
+                            Case "u"c : style = bit(FontStyle.Underline)
+                        End Select
+                    Case Else                       ' plain text (a lone "/" included)
+                        buf.Append(t(i - 2))
+                        i -= 1
+                End Select
+            Loop
+            flush()
+            If lines.Count > 1 AndAlso lines(lines.Count - 1).Runs.Count = 0 Then lines.RemoveAt(lines.Count - 1)
+            Return lines
+        End Function
+
+        ''' <summary>(index, size in pixels) of the shown lines among the first count.</summary>
+        Private Shared Function Shown(sizeOf As Func(Of Integer, Single), count As Integer) As List(Of (Index As Integer, Size As Integer))
+            Return Enumerable.Range(0, count).Select(Function(i) (Index:=i, Size:=CInt(sizeOf(i)))).Where(Function(x) x.Size > 0).ToList()
+        End Function
+
+        ''' <summary>Splits lines into pages of at most avail (page units) each at the given scale; at least one line a page.</summary>
+        Private Shared Function Split(items As List(Of (Index As Integer, Size As Integer)), avail As Single, scale As Single) As List(Of List(Of (Index As Integer, Size As Integer)))
+            Dim pages As New List(Of List(Of (Index As Integer, Size As Integer))) From {New List(Of (Index As Integer, Size As Integer))}
+            Dim used As Single = 0
+            For Each it In items
+                Dim sz = it.Size * Px * scale
+                If pages(pages.Count - 1).Count > 0 AndAlso used + sz > avail Then
+                    pages.Add(New List(Of (Index As Integer, Size As Integer)))
+                    used = 0
+                End If
+                pages(pages.Count - 1).Add(it)
+                used += sz
+            Next
+            Return pages
+        End Function
+
+        ''' <summary>Picks the scale (smart print: the first factor of a scale rule at which the sheet fits the pages wide and tall) and splits columns and rows into pages.</summary>
+        Private Sub Layout(g As Graphics, area As Rectangle)
+            _headerHeight = HeaderLines(g, 1, 1).Sum(Function(l) l.Height)
+            Dim cols = Shown(AddressOf _sheet.Columns.SizeOf, _sheet.ColumnCount)
+            Dim rows = Shown(AddressOf _sheet.Rows.SizeOf, _sheet.RowCount)
+            Dim colHead = If(_sheet.ColumnHeader.Visible, _sheet.ColumnHeader.Rows.TotalSize(), 0)
+            Dim fit = Function(f As Single)
+                          _scale = f
+                          _colPages = Split(cols, area.Width, f)
+                          _rowPages = Split(rows, area.Height - _headerHeight - colHead * Px * f, f)
+                          Return _colPages.Count <= _info.SmartPrintPagesWide AndAlso _rowPages.Count <= _info.SmartPrintPagesTall
+                      End Function
+            Dim fits = fit(1)
+            If Not _info.UseSmartPrint Then Return
+            For Each rule In _info.SmartPrintRules.OfType(Of ScaleRule)()
+                Dim f = rule.StartFactor
+                Do
+                    fits = fit(f)
+                    If fits OrElse rule.Interval <= 0 OrElse f - rule.Interval < rule.EndFactor - 0.0001F Then Exit Do
+                    f -= rule.Interval
+                Loop
+                If fits Then Exit For
+            Next
+        End Sub
+
+        Private Sub PrintPage(sender As Object, e As PrintPageEventArgs)
+            Dim g = e.Graphics
+            Dim area As New Rectangle(0, 0, e.MarginBounds.Width, e.MarginBounds.Height)   ' the origin is at the margins
+            If _colPages Is Nothing Then Layout(g, area) : _page = 0
+            Dim pages = _colPages.Count * _rowPages.Count
+            ' Header lines: each alignment group of runs at the left, centre or right of its line.
+            Dim y As Single = 0
+            For Each ln In HeaderLines(g, _page + 1, pages)
+                For Each a In {StringAlignment.Near, StringAlignment.Center, StringAlignment.Far}
+                    Dim runs = ln.Runs.Where(Function(r) r.Align = a).ToList()
+                    Dim widths = runs.Select(Function(r) g.MeasureString(r.Text, r.Font, PointF.Empty, StringFormat.GenericTypographic).Width).ToList()
+                    Dim x = If(a = StringAlignment.Near, 0, If(a = StringAlignment.Center, (area.Width - widths.Sum()) / 2, area.Width - widths.Sum()))
+                    For k = 0 To runs.Count - 1
+                        g.DrawString(runs(k).Text, runs(k).Font, Brushes.Black, x, y + ln.Height - runs(k).Font.GetHeight(g), StringFormat.GenericTypographic)
+                        x += widths(k)
+                    Next
+                Next
+                y += ln.Height
+            Next
+            ' This page's part of the grid (pages run down, then across), drawn in grid pixels scaled onto the page.
+            Dim cols As New List(Of (Index As Integer, Pos As Integer, Size As Integer))
+            Dim gridW = 0
+            For Each c In _colPages(_page \ _rowPages.Count)
+                cols.Add((c.Index, gridW, c.Size))
+                gridW += c.Size
+            Next
+            Dim top = If(_sheet.ColumnHeader.Visible, CInt(_sheet.ColumnHeader.Rows.TotalSize()), 0)
+            Dim rows = _rowPages(_page Mod _rowPages.Count)
+            Dim gridH = top + rows.Sum(Function(r) r.Size)
+            Dim f = Px * _scale
+            Dim c0 = _info.Centering
+            Dim x0 = If(c0 = Centering.Horizontal OrElse c0 = Centering.Both, Math.Max(0, (area.Width - gridW * f) / 2), 0)
+            Dim y0 = If(c0 = Centering.Vertical OrElse c0 = Centering.Both, y + Math.Max(0, (area.Height - y - gridH * f) / 2), y)
+            Dim state = g.Save()
+            g.TranslateTransform(CSng(x0), CSng(y0))
+            g.ScaleTransform(f, f)
+            g.SetClip(New Rectangle(0, 0, gridW, gridH))
+            If top > 0 Then _spread.PaintColumnHeader(g, _sheet, cols)
+            Using grid As New Pen(Color.FromArgb(208, 215, 229))
+                Dim ry = top
+                For Each r In rows
+                    For Each c In cols
+                        _spread.DrawDataCell(g, _sheet, r.Index, c.Index, New Rectangle(c.Pos, ry, c.Size, r.Size), grid, False)
+                    Next
+                    ry += r.Size
+                Next
+            End Using
+            g.DrawRectangle(Pens.Gray, 0, 0, gridW - 1, gridH - 1)
+            g.Restore(state)
+            _page += 1
+            e.HasMorePages = _page < pages
         End Sub
     End Class
 
@@ -1189,6 +1629,55 @@ Namespace FarPoint.Win.Spread
             _initializing = False
             UpdateLayout()
         End Sub
+
+        ''' <summary>A document that prints sheet sheetIndex as its PrintInfo says (margins, orientation, centering, header, smart print).</summary>
+        Public Function CreatePrintDocument(sheetIndex As Integer) As PrintDocument
+            Dim s = Sheets(sheetIndex)
+            Dim doc As New PrintDocument With {.DocumentName = s.SheetName, .OriginAtMargins = True}
+            Dim m = s.PrintInfo.Margin
+            doc.DefaultPageSettings.Margins = New Margins(m.Left, m.Right, m.Top, m.Bottom)
+            If s.PrintInfo.Orientation <> PrintOrientation.Auto Then     ' Auto keeps the printer's own setting
+                doc.DefaultPageSettings.Landscape = s.PrintInfo.Orientation = PrintOrientation.Landscape
+            End If
+            Dim job As New SheetPrintJob(Me, s, doc)
+            Return doc
+        End Function
+
+        ''' <summary>Prints sheet sheetIndex on the default printer, or shows it in a preview window when its PrintInfo.Preview is set.</summary>
+        Public Sub PrintSheet(sheetIndex As Integer)
+            Using doc = CreatePrintDocument(sheetIndex)
+                If Sheets(sheetIndex).PrintInfo.Preview Then
+                    Using dlg As New PrintPreviewDialog With {.Document = doc}
+                        dlg.ShowDialog(FindForm())
+                    End Using
+                Else
+                    doc.Print()
+                End If
+            End Using
+        End Sub
+
+        ''' <summary>Writes the active sheet to an Excel (.xlsx) file: the column labels as the first row, then every cell's text.
+        ''' The flags are accepted and not used. False when the file could not be written.</summary>
+        Public Function SaveExcel(fileName As String, flags As Integer) As Boolean
+            Dim s = ActiveSheet
+            If s Is Nothing Then Return False
+            Try
+                Using wb As New ClosedXML.Excel.XLWorkbook()
+                    Dim ws = wb.Worksheets.Add(If(String.IsNullOrEmpty(s.SheetName), "Sheet1", s.SheetName))
+                    For c = 0 To s.ColumnCount - 1
+                        ws.Cell(1, c + 1).Value = s.Columns(c).Label
+                        For r = 0 To s.RowCount - 1
+                            Dim t = s.Cells(r, c).Text
+                            If t <> "" Then ws.Cell(r + 2, c + 1).Value = t
+                        Next
+                    Next
+                    wb.SaveAs(fileName)
+                End Using
+                Return True
+            Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                Return False
+            End Try
+        End Function
 
         Friend Sub SheetChanged(sheet As SheetView, layout As Boolean)
             If sheet IsNot Nothing AndAlso sheet IsNot ActiveSheet Then Return
@@ -1359,16 +1848,7 @@ Namespace FarPoint.Win.Spread
             ' Column header.
             If s.ColumnHeader.Visible Then
                 g.SetClip(New Rectangle(left, 0, Math.Max(0, right - left), top))
-                y = 0
-                For hr = 0 To s.ColumnHeader.RowCount - 1
-                    Dim rh = CInt(s.ColumnHeader.Rows.SizeOf(hr))
-                    For Each cc In cols
-                        Dim cell = s.ColumnHeader.Cells(hr, cc.Index)
-                        PaintHeaderCell(g, New Rectangle(cc.Pos, y, cc.Size, rh), s.HeaderText(hr, cc.Index),
-                                        cell.BackColor, cell.ForeColor, cell.HorizontalAlignment, cell.Font)
-                    Next
-                    y += rh
-                Next
+                PaintColumnHeader(g, s, cols)
             End If
 
             ' Row header (row numbers in its last column).
@@ -1393,13 +1873,39 @@ Namespace FarPoint.Win.Spread
             g.ResetClip()
         End Sub
 
+        ''' <summary>Paints the column-header rows over the given columns (at y = 0), a spanned cell once over all it covers.</summary>
+        Friend Sub PaintColumnHeader(g As Graphics, s As SheetView, cols As List(Of (Index As Integer, Pos As Integer, Size As Integer)))
+            Dim hdr = s.ColumnHeader
+            Dim done As New HashSet(Of (Integer, Integer))
+            For hr = 0 To hdr.RowCount - 1
+                For Each cc In cols
+                    Dim a = hdr.Anchor(hr, cc.Index)
+                    If Not done.Add(a) Then Continue For
+                    Dim cell = hdr.Cells(a.Row, a.Column)
+                    Dim rect As New Rectangle(cc.Pos - s.Columns.Span(a.Column, cc.Index - a.Column), hdr.Rows.Span(0, a.Row),
+                                              s.Columns.Span(a.Column, cell.ColumnSpan), hdr.Rows.Span(a.Row, cell.RowSpan))
+                    PaintHeaderCell(g, rect, s.HeaderText(a.Row, a.Column), cell.BackColor, cell.ForeColor, cell.HorizontalAlignment, cell.Font)
+                Next
+            Next
+        End Sub
+
         ''' <summary>Paints one data cell: back colour (selection for the active row), text, grid lines, focus.</summary>
         Protected Overridable Sub PaintDataCell(g As Graphics, s As SheetView, row As Integer, column As Integer, rect As Rectangle, grid As Pen)
+            DrawDataCell(g, s, row, column, rect, grid,
+                         row = s.ActiveRowIndex AndAlso (s.SelectionUnit = Model.SelectionUnit.Row OrElse column = s.ActiveColumnIndex))
+            If Focused AndAlso row = s.ActiveRowIndex AndAlso column = s.ActiveColumnIndex Then
+                ControlPaint.DrawFocusRectangle(g, Rectangle.Inflate(rect, -1, -1))
+            End If
+        End Sub
+
+        Friend Sub DrawDataCell(g As Graphics, s As SheetView, row As Integer, column As Integer, rect As Rectangle, grid As Pen, selected As Boolean)
             Dim cell = s.Cells(row, column)
             Dim back = cell.BackColor, fore = cell.ForeColor
+            If back.IsEmpty Then back = s.DefaultStyle.BackColor
+            If fore.IsEmpty Then fore = s.DefaultStyle.ForeColor
             If back.IsEmpty Then back = SystemColors.Window
             If fore.IsEmpty Then fore = SystemColors.WindowText
-            If row = s.ActiveRowIndex AndAlso (s.SelectionUnit = Model.SelectionUnit.Row OrElse column = s.ActiveColumnIndex) Then
+            If selected Then
                 back = If(s.SelectionBackColor.IsEmpty, SystemColors.Highlight, s.SelectionBackColor)
                 fore = If(s.SelectionForeColor.IsEmpty, SystemColors.HighlightText, s.SelectionForeColor)
             End If
@@ -1407,17 +1913,17 @@ Namespace FarPoint.Win.Spread
                 g.FillRectangle(b, rect)
             End Using
             Dim value = cell.Value
-            Dim align = cell.HorizontalAlignment
+            Dim align = cell.HorizontalAlignment, valign = cell.VerticalAlignment
+            If align = CellHorizontalAlignment.General Then align = s.DefaultStyle.HorizontalAlignment
+            If valign = CellVerticalAlignment.General Then valign = s.DefaultStyle.VerticalAlignment
             If align = CellHorizontalAlignment.General Then
                 Dim numeric = value IsNot Nothing AndAlso Not TypeOf value Is String AndAlso Not TypeOf value Is Boolean AndAlso IsNumeric(value)
                 align = If(numeric, CellHorizontalAlignment.Right, CellHorizontalAlignment.Left)
             End If
-            DrawText(g, rect, cell.Text, If(cell.Font, Font), fore, align, cell.VerticalAlignment)
+            Dim ct = cell.CellType
+            DrawText(g, rect, cell.Text, If(cell.Font, Font), fore, align, valign, ct IsNot Nothing AndAlso ct.WrapText)
             g.DrawLine(grid, rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
             g.DrawLine(grid, rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
-            If Focused AndAlso row = s.ActiveRowIndex AndAlso column = s.ActiveColumnIndex Then
-                ControlPaint.DrawFocusRectangle(g, Rectangle.Inflate(rect, -1, -1))
-            End If
         End Sub
 
         Private Sub PaintHeaderCell(g As Graphics, rect As Rectangle, text As String, back As Color, fore As Color,
@@ -1428,18 +1934,31 @@ Namespace FarPoint.Win.Spread
             Using b As New SolidBrush(back)
                 g.FillRectangle(b, rect)
             End Using
-            DrawText(g, rect, text, If(cellFont, Font), fore, align, CellVerticalAlignment.Center)
+            DrawText(g, rect, text, If(cellFont, Font), fore, align, CellVerticalAlignment.Center, False)
             Using p As New Pen(SystemColors.ControlDark)
                 g.DrawLine(p, rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
                 g.DrawLine(p, rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
             End Using
         End Sub
 
+        Private Shared Function CellFormat(wrap As Boolean) As StringFormat
+            Dim sf As New StringFormat(If(wrap, 0, StringFormatFlags.NoWrap))
+            sf.Trimming = StringTrimming.EllipsisCharacter
+            Return sf
+        End Function
+
+        ''' <summary>Height (with a little padding) of text in a cell of the given width, as DrawText lays it out.</summary>
+        Friend Shared Function TextHeight(g As Graphics, text As String, f As Font, width As Single, wrap As Boolean) As Single
+            Using sf = CellFormat(wrap)
+                Dim h = If(String.IsNullOrEmpty(text), f.GetHeight(g), g.MeasureString(text, f, New SizeF(Math.Max(1, width - 4), 100000), sf).Height)
+                Return CSng(Math.Ceiling(h)) + 2
+            End Using
+        End Function
+
         Private Shared Sub DrawText(g As Graphics, rect As Rectangle, text As String, f As Font, fore As Color,
-                                    align As CellHorizontalAlignment, valign As CellVerticalAlignment)
+                                    align As CellHorizontalAlignment, valign As CellVerticalAlignment, wrap As Boolean)
             If String.IsNullOrEmpty(text) Then Return
-            Using sf As New StringFormat(StringFormatFlags.NoWrap), b As New SolidBrush(fore)
-                sf.Trimming = StringTrimming.EllipsisCharacter
+            Using sf = CellFormat(wrap), b As New SolidBrush(fore)
                 sf.Alignment = If(align = CellHorizontalAlignment.Right, StringAlignment.Far,
                                If(align = CellHorizontalAlignment.Center, StringAlignment.Center, StringAlignment.Near))
                 sf.LineAlignment = If(valign = CellVerticalAlignment.Top, StringAlignment.Near,

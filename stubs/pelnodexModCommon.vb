@@ -10,12 +10,12 @@ Namespace pelnodexModCommon
   ''' <summary>Site-wide settings (SuClient.ini section WSREC).</summary>
   Public Class WSRecord
     Public DBDir, JinryoDir, MisDir As String
-    Public Setup99, Setup122, Setup189, Setup230, Setup234, Setup237 As String
+    Public Setup99, Setup118, Setup122, Setup189, Setup230, Setup234, Setup237 As String
   End Class
 
   ''' <summary>Settings of one business site (SuClient.ini sections WKSREC1, WKSREC2, ...).</summary>
   Public Class WKSRecord
-    Public kSetup10, kSetup28 As String
+    Public kSetup10, kSetup28, SangHo As String
   End Class
 
   Public Module modCommon
@@ -104,12 +104,103 @@ Namespace pelnodexModCommon
       Return sb.ToString()
     End Function
 
+    Public Function Clamp(value As Single, min As Single, max As Single) As Single
+      Return Math.Max(min, Math.Min(max, value))
+    End Function
+
+    Public Function userNameSeek(userId As String) As String
+      Dim dt As DataTable = clsBaseList.Query("SELECT user_name FROM member WHERE user_id = @s", userId)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+    End Function
+
+    ''' <summary>Records that the user opened a program; returns the log number for LoginLogInsert_Out.</summary>
+    Public Function LoginLogInsert(user As pelnodexVarSetup.clsVarSetup.userRecord, program As String) As Double
+      Return CDbl(clsBaseList.Query("INSERT INTO loginlog (ll_userid, ll_program, ll_comname, ll_in) VALUES (@s, @k, @v, DATE_FORMAT(NOW(), '%Y%m%d%H%i%s')); SELECT LAST_INSERT_ID()", user.ID, program, COMNAME).Rows(0)(0))
+    End Function
+
+    Public Sub LoginLogInsert_Out(logAuto As Integer)
+      clsBaseList.Query("UPDATE loginlog SET ll_out = DATE_FORMAT(NOW(), '%Y%m%d%H%i%s') WHERE ll_auto = @s", logAuto)
+    End Sub
+
     Public Function Msg(text As String, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
       Dim ic As MessageBoxIcon = If(icon = 2, MessageBoxIcon.Warning, If(icon = 3, MessageBoxIcon.Error, MessageBoxIcon.Information))
       If buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel Then ic = MessageBoxIcon.Question
       Return MessageBox.Show(text, caption, buttons, ic)
     End Function
   End Module
+
+  ''' <summary>Stored settings, one row per section and key (table bl).</summary>
+  Public Class clsBaseList
+    Public Shared Function Seeks(section As String, key As String, column As String) As String
+      Dim dt As DataTable = Query("SELECT `" & column.Replace("`", "") & "` FROM bl WHERE bl_section = @s AND bl_key = @k", section, key)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+    End Function
+
+    ''' <summary>Stores value under the section and key; column names the bl column, bl_etc1 when blank.</summary>
+    Public Shared Sub Replace(section As String, key As String, column As String, value As String)
+      If Trim(column) = "" Then column = "bl_etc1"
+      column = column.Replace("`", "")
+      Query("INSERT INTO bl (bl_section, bl_key, `" & column & "`) VALUES (@s, @k, @v) ON DUPLICATE KEY UPDATE `" & column & "` = @v", section, key, value)
+    End Sub
+
+    ''' <summary>Runs sql on myCon in the settings' database with the values as @s, @k, @v.</summary>
+    Friend Shared Function Query(sql As String, ParamArray values As Object()) As DataTable
+      If myCon.State <> ConnectionState.Open Then myCon.Open()
+      If WSREC.DBDir <> "" AndAlso myCon.Database <> WSREC.DBDir Then myCon.ChangeDatabase(WSREC.DBDir)
+      Using cmd As New MySqlCommand(sql, myCon)
+        Dim names As String() = {"@s", "@k", "@v"}
+        For i As Integer = 0 To values.Length - 1
+          cmd.Parameters.AddWithValue(names(i), values(i))
+        Next
+        Dim dt As New DataTable
+        Using da As New MySqlDataAdapter(cmd)
+          da.Fill(dt)
+        End Using
+        Return dt
+      End Using
+    End Function
+  End Class
+
+  ''' <summary>Yes/no options remembered between runs (kept in bl under section SettingsBool).</summary>
+  Public Class SettingsBool
+    Public Shared Property 기타수납_일계표시안함 As Boolean
+      Get
+        Return clsBaseList.Seeks("SettingsBool", "기타수납_일계표시안함", "bl_etc1") = "1"
+      End Get
+      Set(value As Boolean)
+        clsBaseList.Replace("SettingsBool", "기타수납_일계표시안함", "", If(value, "1", "0"))
+      End Set
+    End Property
+  End Class
+
+  ''' <summary>Names of the other codes (kt).</summary>
+  Public Class KtRepository
+    Public Shared Function GetKtMyung(code As String) As String
+      Dim dt As DataTable = clsBaseList.Query("SELECT kt_myung FROM kt WHERE kt_code = @s", code)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+    End Function
+  End Class
+
+  Public Class CsString
+    ''' <summary>Breaks text into the lines that fit width pixels in font, at a space where it can.</summary>
+    Public Shared Function SplitWidth(text As String, font As Font, width As Integer) As List(Of String)
+      Dim lines As New List(Of String)
+      For Each para As String In (text & "").Replace(vbCr, "").Split(CChar(vbLf))
+        Dim line As String = ""
+        For Each ch As Char In para
+          If line <> "" AndAlso TextRenderer.MeasureText(line & ch, font).Width > width Then
+            Dim cut As Integer = line.LastIndexOf(" "c)
+            If cut <= 0 Then cut = line.Length
+            lines.Add(line.Substring(0, cut))
+            line = line.Substring(cut).TrimStart()
+          End If
+          line &= ch
+        Next
+        lines.Add(line)
+      Next
+      Return lines
+    End Function
+  End Class
 
   ''' <summary>One combo entry: the text shown and the values kept with it.</summary>
   Public Class ComboItem

@@ -73,3 +73,41 @@ Public Module Mouse
     If twice Then GetType(Control).GetMethod("OnMouseDoubleClick", flags).Invoke(ctrl, {e})
   End Sub
 End Module
+
+Public Module Keyboard
+  ''' <summary>Delivers a key press to the control as WinForms does (its KeyDown handlers run).</summary>
+  Public Sub Press(ctrl As Control, key As Keys)
+    Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+    GetType(Control).GetMethod("OnKeyDown", flags).Invoke(ctrl, {New KeyEventArgs(key)})
+  End Sub
+
+  ''' <summary>Waits up to 30 s for a new PDF from the PDF printer (cups-pdf writes to ~/PDF).</summary>
+  Public Function NewPdfs(before As Integer, Optional count As Integer = 1) As Integer
+    Dim dir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    For i As Integer = 1 To 60
+      Dim n As Integer = If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0)
+      If n - before >= count Then Return n - before
+      Threading.Thread.Sleep(500)
+    Next
+    Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0) - before
+  End Function
+
+  Public Function PdfCount() As Integer
+    Dim dir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0)
+  End Function
+End Module
+
+Public Module FileDialogs
+  ''' <summary>Answers a save-file dialog window with the given path, as a user typing it and pressing Save.</summary>
+  Public Sub SaveAs(dialog As Form, file As String)
+    Dim all As New List(Of Control)
+    Dim walk As Action(Of Control) = Sub(c)
+                                       all.Add(c)
+                                       For Each k As Control In c.Controls : walk(k) : Next
+                                     End Sub
+    walk(dialog)
+    all.OfType(Of ComboBox).First(Function(c) c.GetType() = GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+    all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+  End Sub
+End Module

@@ -10,7 +10,7 @@ Imports pelnodexModCommon.modCommon
 ''' </summary>
 Module Program
 
-  Private ReadOnly Screens As String = "SeReceipt | RcHistory [gubun code]"
+  Private ReadOnly Screens As String = "SeReceipt | RcHistory [gubun code] | SuNap saup weibgu chart yuhyung jinchal ymd chong bon chung bigup [sunap]"
 
   Public Sub Main(args As String())
     Application.EnableVisualStyles()
@@ -18,8 +18,10 @@ Module Program
       MsgBox("cybeLio SCREEN ...: " & Screens, vbInformation)
       Exit Sub
     End If
-    Startup(Path.Combine(Application.StartupPath, "SuClient.ini"), Format(Now, "yyyyMMdd"))
+    Startup(Path.Combine(Application.StartupPath, "SuClient.ini"), Format(Now, "yyyyMMdd"), If(args(0) = "SuNap", Arg(args, 6), Format(Now, "yyyyMMdd")))
     Select Case args(0)
+      Case "SuNap"
+        SuNapScreen(args).ShowDialog()
       Case "SeReceipt"
         Dim frm As New frmSeReceipt
         frm.mUsrR = usrR
@@ -32,6 +34,25 @@ Module Program
         MsgBox("cybeLio SCREEN ...: " & Screens, vbInformation)
     End Select
   End Sub
+
+  ''' <summary>
+  ''' The outpatient payment screen for a visit: SuNap saup weibgu chart yuhyung jinchal ymd chong bon
+  ''' chung bigup [sunap]. The amount to collect defaults to the patient share.
+  ''' </summary>
+  Public Function SuNapScreen(args As String()) As frmSuNap
+    snRec.Saup = Arg(args, 1) : snRec.Weibgu = Arg(args, 2) : snRec.Chart = Arg(args, 3)
+    snRec.Yuhyung = Arg(args, 4) : snRec.Jinchal = Arg(args, 5) : snRec.Ymd = Arg(args, 6)
+    saR.Initialize()
+    saR.chongKumak = Val(Arg(args, 7)) : saR.bonKumak = Val(Arg(args, 8))
+    saR.chungKumak = Val(Arg(args, 9)) : saR.bigupKumak = Val(Arg(args, 10))
+    saR.sunapKumak = If(Arg(args, 11) = "", saR.bonKumak, Val(Arg(args, 11)))
+    saR.sunapGu = "1"
+    PatientRead(snRec.Chart)
+    Hanbang = UCase(WKSREC(CInt(snRec.Saup)).Hanbang) = "Y"
+    Dim frm As New frmSuNap
+    frm.firstSetting()
+    Return frm
+  End Function
 
   Private Function Arg(args As String(), i As Integer) As String
     Return If(args.Length > i, args(i), "")
@@ -67,17 +88,32 @@ Module Program
     For Each ymd As String In ymds
       TableCreate(myCon, "", WSREC.DBDir, "sn" & Strings.Left(ymd, 4))
       For i As Integer = 1 To saups
-        TableCreate(myCon, "", WSREC.JinryoDir & i, "jr" & Strings.Left(ymd, 6))
-        TableCreate(myCon, "", WSREC.MisDir & i, "jr" & Strings.Left(ymd, 6))
+        For Each monthly As String In {"jr", "kb"}
+          TableCreate(myCon, "", WSREC.JinryoDir & i, monthly & Strings.Left(ymd, 6))
+          TableCreate(myCon, "", WSREC.MisDir & i, monthly & Strings.Left(ymd, 6))
+        Next
       Next
     Next
     myCon.ChangeDatabase(WSREC.DBDir)
   End Sub
 
+  ''' <summary>The patient's name and resident number, and the open unpaid total, into saR.</summary>
+  Private Sub PatientRead(chart As String)
+    Using cmd As New MySqlCommand("SELECT wj_suname, " & Decryptsql("wj_jumin", "jumin") & ", (SELECT IFNULL(SUM(ms_restkumak), 0) FROM misu WHERE ms_chart = @c AND ms_end <> '1') AS misu FROM wj WHERE wj_chart = @c", myCon)
+      cmd.Parameters.AddWithValue("@c", chart)
+      Using r As MySqlDataReader = cmd.ExecuteReader()
+        If r.Read() Then
+          saR.Suname = r("wj_suname") & "" : saR.Jumin = r("jumin") & "" : saR.misuTotal = CDbl(r("misu"))
+        End If
+      End Using
+    End Using
+  End Sub
+
   ''' <summary>Fills each field of a settings record from the key of that name in the section.</summary>
   Private Sub ReadRecord(iniFile As String, section As String, rec As Object)
     For Each f As FieldInfo In rec.GetType().GetFields()
-      f.SetValue(rec, IniFileRead(iniFile, section, f.Name))
+      Dim v As String = IniFileRead(iniFile, section, f.Name)
+      f.SetValue(rec, If(f.FieldType Is GetType(Boolean), CObj(UCase(v) = "Y"), v))
     Next
   End Sub
 

@@ -13,6 +13,19 @@ Imports pelnodexVarSetup.modVarSetup
 Partial Public Class frmMiSuNap
     Inherits DevComponents.DotNetBar.OfficeForm
 
+    ''' <summary>
+    ''' The sprMisu columns stbLineSetting reads: the selection mark, the original payment's date
+    ''' (Snymd, whose year names the st table), the kind (msGu, "2" for a part settlement), and the
+    ''' two payment numbers it looks up as st_snauto (prevAuto, snAuto).
+    ''' </summary>
+    Private Enum Sp1
+        체크 = 0
+        수납일자 = 13
+        미수액 = 14
+        일수 = 15
+        수납금액 = 17
+    End Enum
+
     Private Structure snKumakRecord
         Public chongKumak As Double     '총금액
         Public chungKumak As Double     '충당금액

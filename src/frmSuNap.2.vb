@@ -1,7 +1,7 @@
 Imports DevComponents.DotNetBar
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon.modCommon
-Imports cspModCommon.ClosedXMLHelper
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon.ClosedXMLHelper
 Imports System.IO.Path
 
 Partial Public Class frmSuNap
@@ -62,7 +62,7 @@ Partial Public Class frmSuNap
 
         ' When Setup230 starts with "Y", txtCheckNO and the cash-receipt options are left as they
         ' are.
-        If Left(WSREC.Setup230, 1) <> "Y" Then
+        If Strings.Left(WSREC.Setup230, 1) <> "Y" Then
             Call WjEtc10Read(snRec.Chart, appNO, appYMD, sayu)
             ' With no stored approval number, the resident number is offered as the receipt number
             ' instead.
@@ -181,9 +181,9 @@ Partial Public Class frmSuNap
         weekday_1 = Weekday(CDate(Format(Val(snRec.Ymd), "0000-00-00")))
 
         ' PMagam holds two times, in characters 1–5 and 7–11.
-        Dim NTime As String = Left(WSREC.PMagam, 5)    '평일 오픈 시간
+        Dim NTime As String = Strings.Left(WSREC.PMagam, 5)    '평일 오픈 시간
         Dim ETime As String = Mid(WSREC.PMagam, 7, 5)  '토요일오프~~평일 마감
-        Dim STime As String = Left(WSREC.SMagam, 5)    '토요일 마감 시간
+        Dim STime As String = Strings.Left(WSREC.SMagam, 5)    '토요일 마감 시간
         Dim nowTime As String = Format(Date.Now, "HH:mm")
 
         ' "2" is kept whenever neither Local "M" nor Setup173 is set, so the clock is ignored

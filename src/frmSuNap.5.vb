@@ -2,13 +2,13 @@ Option Strict Off
 Option Explicit On
 
 Imports cybeLio.modSunap
-Imports cspModCommon.modCommon
-Imports cspModCommon.csCombo
-Imports cspCalculateStructure.modCalc
-Imports cspVarSetup.modVarSetup
-Imports cspModCommon.modWinAPI
-Imports cspVarSetup
-Imports cspModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon.csCombo
+Imports pelnodexCalculateStructure.modCalc
+Imports pelnodexVarSetup.modVarSetup
+Imports pelnodexModCommon.modWinAPI
+Imports pelnodexVarSetup
+Imports pelnodexModCommon
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmSuNap
@@ -127,7 +127,7 @@ Partial Public Class frmSuNap
 
                     If Trim(.SinbunNum) = "" Then
                         MsgBox("현금영수증인경우 신분확인번호를 입력하셔야합니다.!!", MsgBoxStyle.Information, "예 시 정 보 (주)")
-                        Return True
+                        Return False
                     End If
                 End If
                 ' These lines run after the prompt path above and replace its CashYongGubun and

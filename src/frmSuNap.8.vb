@@ -328,7 +328,7 @@ Partial Public Class frmSuNap
         Dim t As FarPoint.Win.Spread.SheetView
         t = sprSn.ActiveSheet
 
-        Select Case e.Column
+        Select Case e.Row
             Case 6, 7, 8, 10, 12
                 kumakCalculate(e.Row, e.Column)
 

@@ -1,5 +1,5 @@
-Imports cspDrawPrint.cPrinter
-Imports cspModCommon
+Imports pelnodexDrawPrint.cPrinter
+Imports pelnodexModCommon
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 

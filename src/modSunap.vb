@@ -1079,6 +1079,37 @@ L0:
     Return o.saveStart(myCon, WSREC, WKSREC, snbLine, stbLine, slbLine, snAuto, usrR, Hanbang, BasePath)
   End Function
 
+  ''' <summary>
+  ''' Saves one payment of the visit for the outpatient screen: snbR (already filled by the screen)
+  ''' takes the visit, these amounts and saR's totals; the line is MakeSnbLine's, with the discount
+  ''' reason, the unpaid amount and the unpaid reason in its open slots 30, 31 and 33, and
+  ''' clsBill saves it. SaveOnly comes from the plain save button, the one path that prints no
+  ''' receipt.
+  ''' </summary>
+  Public Function YongsuBillSaveStart(vRec As clsCalculateStructure.reSnRecord, btnGubun As Integer, Card As Double, Cash As Double, CashYongKumak As Double,
+                                      DcKum As Double, dcSayu As String, misuKumak As Double, misuSayu As String, Sunapgu As String, Magamgu As String,
+                                      SaveOnly As Boolean, Chamgo As String, CashYongGubun As String, sPinYn As String, SinbunNum As String,
+                                      TongYN As String, TongJangNum As String, TongInname As String, TongInymd As String, cardManual As String) As Boolean
+    With snbR
+      .btnGubun = btnGubun : .Saup = vRec.Saup : .Chart = vRec.Chart : .Yuhyung = vRec.Yuhyung : .Jinchal = vRec.Jinchal : .jYmd = vRec.Ymd
+      .Card = Card : .Cash = Cash : .CashYongKumak = CashYongKumak : .DcKum = DcKum : .dcSayu = dcSayu : .misuKumak = misuKumak : .misuSayu = misuSayu
+      .Sunapgu = Sunapgu : .Magamgu = Magamgu : .Chamgo = Chamgo : .CashYongGubun = CashYongGubun : .sPinYn = sPinYn : .SinbunNum = SinbunNum
+      .TongYN = TongYN : .TongJangNum = TongJangNum : .TongInname = TongInname : .TongInymd = TongInymd : .cardManual = cardManual
+      If .TongYN = "Y" Then
+        TongJangInfoSearch(.TongJangNum, .TongBank, .TongAccount, .TongAcctName)
+        .TongKumak = CStr(.Cash + .CashYongKumak)
+      End If
+      .chongKumak = saR.chongKumak : .chungKumak = saR.chungKumak : .boninKumak = saR.bonKumak : .bigupKumak = saR.bigupKumak
+      .wonSunapKumak = saR.sunapKumak : .User = USERNAME
+      If SaveOnly Then .AuthPrint = False
+    End With
+    Dim Line As String = ""
+    MakeSnbLine(Line)
+    Dim f() As String = Split(Line, vbTab)
+    f(30) = dcSayu : f(31) = CStr(misuKumak) : f(33) = misuSayu
+    Return YongsuSaveStart(Join(f, vbTab), "", "", 0)
+  End Function
+
   Public Sub TongJangInfoSearch(Num As String, ByRef Bank As String, ByRef Account As String, ByRef AcctName As String)
     Dim strSql As String
     Dim rs As DataTable

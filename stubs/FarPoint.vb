@@ -1,11 +1,22 @@
 ' Stand-in for FarPoint Spread for Windows Forms (FarPoint.Win / FarPoint.Win.Spread): a small working grid control
-' (sheets, sparse cells, columns/rows, headers, painting, scrolling, click events) plus the appearance-only types
-' that the Designer files set. Written from the callers only.
+' (sheets, sparse cells, columns/rows, headers, painting, scrolling, click events, an in-place cell editor) plus the
+' appearance-only types that the Designer files set. Written from the callers only.
+'
+' Keys and editing. A cell that CanChange (not Locked under Protect, OperationMode Normal/RowMode) opens a TextBox, or a
+' ComboBox for ComboBoxCellType, on a typed character (OnKeyPress), F2 (OnKeyDown), a double-click or EditMode = True;
+' EditingControl is that editor. Typing raises EditChange; a combo pick stores the item's value and raises ComboSelChange.
+' Enter/Tab/Escape/Alt+key in the editor are dialog keys: WinForms hands them to the editor's ProcessDialogKey, which
+' passes them up to FpSpread.ProcessDialogKey; that commits the editor (Escape cancels) and raises DialogKey. With no
+' editor open, Enter is an input key of the grid and reaches OnKeyDown -> KeyDown (Tab, Escape, Alt+key still go to
+' ProcessDialogKey). OnKeyDown commits an open editor before raising KeyDown for Enter and moving keys. Tests can call
+' the protected ProcessDialogKey(Keys.Enter) / OnKeyDown / OnKeyPress by reflection as a key press would.
+' Every move of the active cell (keys, mouse, SetActiveCell) commits the editor, then raises LeaveCell (Cancel keeps it).
 
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.Windows.Forms
+Imports Types = FarPoint.Win.Spread.CellType
 
 Namespace FarPoint.Win
 
@@ -23,6 +34,17 @@ Namespace FarPoint.Win
         Left
         Center
         Right
+    End Enum
+
+    Public Enum AutoSearch
+        None
+        SingleCharacter
+        MultipleCharacter
+    End Enum
+
+    Public Enum ButtonAlign
+        Right
+        Left
     End Enum
 
     Public Enum VerticalAlignment
@@ -67,11 +89,26 @@ End Namespace
 
 Namespace FarPoint.Win.Spread.CellType
 
-    ''' <summary>Base of all cell types; turns a cell value into the text shown.</summary>
+    Public Enum EditorValue
+        Index
+        [String]
+        ItemData
+    End Enum
+
+    ''' <summary>Base of all cell types: turns a cell value into the text shown (FormatValue), the text in the editor (EditText)
+    ''' and typed or assigned text back into a value (ParseText, used by Cell.Text and the in-place editor).</summary>
     Public Class BaseCellType
         Public Overridable Function FormatValue(value As Object) As String
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
             Return Convert.ToString(value)
+        End Function
+
+        Public Overridable Function EditText(value As Object) As String
+            Return FormatValue(value)
+        End Function
+
+        Public Overridable Function ParseText(text As String) As Object
+            Return text
         End Function
 
         ''' <summary>Whether the grid wraps the cell's text onto more lines (painting, preferred row height).</summary>
@@ -80,14 +117,146 @@ Namespace FarPoint.Win.Spread.CellType
                 Return False
             End Get
         End Property
+
+        ''' <summary>Whether the in-place text/combo editor may open on such a cell.</summary>
+        Friend Overridable ReadOnly Property CanEdit As Boolean
+            Get
+                Return True
+            End Get
+        End Property
     End Class
 
     Public Class TextCellType
         Inherits BaseCellType
+        Public Property [ReadOnly] As Boolean
+
+        Friend Overrides ReadOnly Property CanEdit As Boolean
+            Get
+                Return Not [ReadOnly]
+            End Get
+        End Property
     End Class
 
     Public Class GeneralCellType
         Inherits BaseCellType
+        Public Property Multiline As Boolean
+        Public Property WordWrap As Boolean
+
+        Friend Overrides ReadOnly Property WrapText As Boolean
+            Get
+                Return WordWrap
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A number shown with DecimalPlaces and, when ShowSeparator, Separator between thousands; text parses back to a
+    ''' Double (separators dropped, rounded, kept within MinimumValue..MaximumValue; blank gives Nothing).</summary>
+    Public Class NumberCellType
+        Inherits BaseCellType
+        Public Property DecimalPlaces As Integer = 2
+        Public Property DecimalSeparator As String = "."
+        Public Property Separator As String = ","
+        Public Property ShowSeparator As Boolean
+        Public Property MaximumValue As Double = 99999999999999.0
+        Public Property MinimumValue As Double = -99999999999999.0
+
+        Private Function Fmt(value As Object, sep As Boolean) As String
+            Dim d = ToNumber(value)
+            If Not d.HasValue Then Return MyBase.FormatValue(value)
+            Dim nf = CType(Globalization.CultureInfo.InvariantCulture.NumberFormat.Clone(), Globalization.NumberFormatInfo)
+            nf.NumberGroupSeparator = If(Separator, "")
+            nf.NumberDecimalSeparator = If(String.IsNullOrEmpty(DecimalSeparator), ".", DecimalSeparator)
+            Return d.Value.ToString(If(sep, "N", "F") & Math.Max(0, DecimalPlaces), nf)
+        End Function
+
+        Public Overrides Function FormatValue(value As Object) As String
+            Return Fmt(value, ShowSeparator)
+        End Function
+
+        Public Overrides Function EditText(value As Object) As String
+            Return Fmt(value, False)
+        End Function
+
+        Public Overrides Function ParseText(text As String) As Object
+            Dim d = ToNumber(text)
+            If d.HasValue Then Return Math.Max(MinimumValue, Math.Min(MaximumValue, Math.Round(d.Value, Math.Max(0, Math.Min(15, DecimalPlaces)))))
+            Return If(String.IsNullOrWhiteSpace(text), Nothing, text)
+        End Function
+
+        Private Function ToNumber(value As Object) As Double?
+            If value Is Nothing OrElse TypeOf value Is DBNull OrElse TypeOf value Is Boolean Then Return Nothing
+            If Not TypeOf value Is String Then Return If(IsNumeric(value), CDbl(value), CType(Nothing, Double?))
+            Dim t = CStr(value).Replace(" ", "")
+            If Not String.IsNullOrEmpty(Separator) Then t = t.Replace(Separator, "")
+            If Not String.IsNullOrEmpty(DecimalSeparator) Then t = t.Replace(DecimalSeparator, ".")
+            Dim d As Double
+            If Double.TryParse(t, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, d) Then Return d
+            Return Nothing
+        End Function
+    End Class
+
+    ''' <summary>A drop-down list. The cell's value is the picked item's text, index or ItemData entry as EditorValue says;
+    ''' the cell shows the item that matches the value.</summary>
+    Public Class ComboBoxCellType
+        Inherits BaseCellType
+        Public Property Items As String() = {}
+        Public Property ItemData As String()
+        Public Property EditorValue As EditorValue = EditorValue.String
+        Public Property Editable As Boolean
+        Public Property AutoSearch As Global.FarPoint.Win.AutoSearch = Global.FarPoint.Win.AutoSearch.SingleCharacter
+        Public Property MaxDrop As Integer = 8
+        Public Property ListWidth As Integer
+        Public Property AllowEditorVerticalAlign As Boolean
+        Public Property ButtonAlign As Global.FarPoint.Win.ButtonAlign
+
+        ''' <summary>The value that picking item i stores.</summary>
+        Public Function ValueAt(i As Integer) As Object
+            If EditorValue = EditorValue.Index Then Return i
+            If EditorValue = EditorValue.ItemData AndAlso ItemData IsNot Nothing AndAlso i < ItemData.Length Then Return ItemData(i)
+            Return Items(i)
+        End Function
+
+        ''' <summary>The item whose stored value is value; -1 when none.</summary>
+        Public Function IndexOf(value As Object) As Integer
+            If value Is Nothing OrElse TypeOf value Is DBNull OrElse Items Is Nothing Then Return -1
+            For i = 0 To Items.Length - 1
+                If Convert.ToString(ValueAt(i)) = Convert.ToString(value) Then Return i
+            Next
+            Return -1
+        End Function
+
+        Public Overrides Function FormatValue(value As Object) As String
+            Dim i = IndexOf(value)
+            Return If(i >= 0, Items(i), MyBase.FormatValue(value))
+        End Function
+
+        Public Overrides Function ParseText(text As String) As Object
+            Dim i = If(Items Is Nothing, -1, Array.IndexOf(Items, text))
+            Return If(i >= 0, ValueAt(i), text)
+        End Function
+    End Class
+
+    ''' <summary>A check box drawn from the cell's value (True/False); clicking it (or Space) toggles the value.</summary>
+    Public Class CheckBoxCellType
+        Inherits BaseCellType
+
+        Public Shared Function IsChecked(value As Object) As Boolean
+            If value Is Nothing OrElse TypeOf value Is DBNull Then Return False
+            If TypeOf value Is Boolean Then Return CBool(value)
+            Dim b As Boolean
+            If Boolean.TryParse(CStr(value), b) Then Return b
+            Return Val(value) <> 0
+        End Function
+
+        Public Overrides Function ParseText(text As String) As Object
+            Return IsChecked(text)
+        End Function
+
+        Friend Overrides ReadOnly Property CanEdit As Boolean
+            Get
+                Return False
+            End Get
+        End Property
     End Class
 
     Public Class FilterBarCellType
@@ -139,12 +308,39 @@ Namespace FarPoint.Win.Spread
         Data = 1
     End Enum
 
+    Public Enum OperationMode
+        Normal
+        [ReadOnly]
+        RowMode
+        SingleSelect
+        MultiSelect
+        ExtendedSelect
+    End Enum
+
 #Region "Appearance-only types (set by Designer files)"
 
     Public Class DefaultFocusIndicatorRenderer
     End Class
 
     Public Class DefaultScrollBarRenderer
+    End Class
+
+    Public Class EnhancedScrollBarRenderer
+    End Class
+
+    Public Class EnhancedFocusIndicatorRenderer
+    End Class
+
+    Public Class SheetSkin
+        Public Property Name As String
+    End Class
+
+    Public NotInheritable Class DefaultSkins
+        Public Shared ReadOnly Property [Default] As New SheetSkin With {.Name = "Default"}
+    End Class
+
+    Public NotInheritable Class DefaultSpreadSkins
+        Public Shared ReadOnly Property Office2007 As New SpreadSkin With {.Name = "Office2007"}
     End Class
 
     Public Class FlatScrollBarRenderer
@@ -237,6 +433,47 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property RowHeader As Boolean
     End Class
 
+    ''' <summary>A cell editor event: the spread (View), the editor control (Nothing for a check box) and the cell.</summary>
+    Public Class EditorNotifyEventArgs
+        Inherits EventArgs
+        Public Sub New(view As Object, editingControl As Control, row As Integer, column As Integer)
+            Me.View = view
+            Me.EditingControl = editingControl
+            Me.Row = row
+            Me.Column = column
+        End Sub
+        Public ReadOnly Property View As Object
+        Public ReadOnly Property EditingControl As Control
+        Public ReadOnly Property Row As Integer
+        Public ReadOnly Property Column As Integer
+    End Class
+
+    ''' <summary>The active cell is about to move from (Row, Column) to (NewRow, NewColumn); Cancel keeps it.</summary>
+    Public Class LeaveCellEventArgs
+        Inherits EventArgs
+        Public Sub New(view As Object, row As Integer, column As Integer, newRow As Integer, newColumn As Integer)
+            Me.View = view
+            Me.Row = row
+            Me.Column = column
+            Me.NewRow = newRow
+            Me.NewColumn = newColumn
+        End Sub
+        Public ReadOnly Property View As Object
+        Public ReadOnly Property Row As Integer
+        Public ReadOnly Property Column As Integer
+        Public ReadOnly Property NewRow As Integer
+        Public ReadOnly Property NewColumn As Integer
+        Public Property Cancel As Boolean
+    End Class
+
+    ''' <summary>Enter, Tab, Escape or an Alt combination pressed on the grid or its editor (KeyData, KeyCode, Alt, Handled...).</summary>
+    Public Class DialogKeyEventArgs
+        Inherits KeyEventArgs
+        Public Sub New(keyData As Keys)
+            MyBase.New(keyData)
+        End Sub
+    End Class
+
 #End Region
 
 #Region "Cells"
@@ -245,6 +482,7 @@ Namespace FarPoint.Win.Spread
     Friend Class CellStyle
         Public BackColor As Color?
         Public ForeColor As Color?
+        Public LockBackColor As Color?
         Public Locked As Boolean?
         Public HorizontalAlignment As CellHorizontalAlignment?
         Public VerticalAlignment As CellVerticalAlignment?
@@ -329,6 +567,23 @@ Namespace FarPoint.Win.Spread
             _sheet.Changed(False)
         End Sub
 
+        Friend ReadOnly Property DefaultLocked As Boolean
+            Get
+                Return _isData AndAlso _sheet.DefaultStyle IsNot Nothing AndAlso _sheet.DefaultStyle.Locked
+            End Get
+        End Property
+
+        ''' <summary>Clears the values (dataOnly) or everything of the cells in the block.</summary>
+        Friend Sub ClearRange(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, dataOnly As Boolean)
+            For r = row To row + rowCount - 1
+                For c = column To column + columnCount - 1
+                    Dim d = Data(r, c, False)
+                    If d IsNot Nothing AndAlso dataOnly Then d.Value = Nothing Else _store.Remove((r, c))
+                Next
+            Next
+            Changed()
+        End Sub
+
         ''' <summary>Drops the data of every cell at or beyond the given row (or column when byColumn).</summary>
         Friend Sub DropFrom(index As Integer, byColumn As Boolean)
             Dim gone As New List(Of (Integer, Integer))
@@ -409,7 +664,8 @@ Namespace FarPoint.Win.Spread
                 Return ct.FormatValue(Value)
             End Get
             Set(v As String)
-                Value = v
+                Dim ct = CellType
+                Value = If(ct Is Nothing, v, ct.ParseText(v))
             End Set
         End Property
 
@@ -462,12 +718,23 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
+        ''' <summary>Locked setting of the cell, else its row, column, then the sheet's DefaultStyle (editing is barred when the sheet is Protect-ed).</summary>
         Public Property Locked As Boolean
             Get
-                Return _cells.Pick(Row, Column, Function(s) s.Locked, False)
+                Return _cells.Pick(Row, Column, Function(s) s.Locked, _cells.DefaultLocked)
             End Get
             Set(v As Boolean)
                 Edit(Sub(d) d.Locked = v)
+            End Set
+        End Property
+
+        ''' <summary>Back colour painted while the cell is locked (and its sheet protected).</summary>
+        Public Property LockBackColor As Color
+            Get
+                Return _cells.Pick(Row, Column, Function(s) s.LockBackColor, Color.Empty)
+            End Get
+            Set(v As Color)
+                Edit(Sub(d) d.LockBackColor = v)
             End Set
         End Property
 
@@ -587,6 +854,15 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
+        Public Property LockBackColor As Color
+            Get
+                Return First.LockBackColor
+            End Get
+            Set(v As Color)
+                Apply(Sub(x) x.LockBackColor = v)
+            End Set
+        End Property
+
         Public Property HorizontalAlignment As CellHorizontalAlignment
             Get
                 Return First.HorizontalAlignment
@@ -651,6 +927,7 @@ Namespace FarPoint.Win.Spread
         End Property
 
         Public Property Resizable As Boolean = True
+        Public Property VisualStyles As Global.FarPoint.Win.VisualStyles
 
         Friend Property Size As Single
             Get
@@ -741,6 +1018,8 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Public Property Tag As Object
+        ''' <summary>Whether Tab stops on this column's cells (Tab moves through every cell here).</summary>
+        Public Property TabStop As Boolean = True
 
         Public Property Width As Single
             Get
@@ -1027,7 +1306,7 @@ Namespace FarPoint.Win.Spread
             _rows = New SheetLineCollection(Of Row)(Function() _rowCount, Function(i) New Row(Me, i, If(i < 0, Nothing, _rows.Default)), 20)
             _columnHeader = New ColumnHeaderArea(Me)
             _rowHeader = New RowHeaderArea(Me)
-            ColumnFooter = New SheetArea()
+            ColumnFooter = New ColumnHeaderArea(Me) With {.Visible = False}
             FilterBar = New SheetArea()
             ColumnFooterSheetCornerStyle = New NamedStyle()
             FilterBarHeaderStyle = New NamedStyle()
@@ -1035,7 +1314,8 @@ Namespace FarPoint.Win.Spread
             SheetName = "Sheet1"
             PrintInfo = New PrintInfo()
             DefaultStyle = New NamedStyle()
-            Protect = False
+            Protect = True
+            OperationMode = OperationMode.Normal
             ReferenceStyle = Model.ReferenceStyle.A1
             SelectionUnit = Model.SelectionUnit.Cell
             SelectionBackColor = Color.Empty
@@ -1090,7 +1370,11 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public Property ColumnFooter As SheetArea
+        ''' <summary>The footer has the same parts as the header; the grid does not show it.</summary>
+        Public Property ColumnFooter As ColumnHeaderArea
+        Public Property ActiveSkin As SheetSkin
+        ''' <summary>Colour of the area past the last row and column (when opaque; else the control's BackColor).</summary>
+        Public Property GrayAreaBackColor As Color
         Public Property FilterBar As SheetArea
         Public Property ColumnFooterSheetCornerStyle As NamedStyle
         Public Property FilterBarHeaderStyle As NamedStyle
@@ -1103,8 +1387,39 @@ Namespace FarPoint.Win.Spread
         Public Property PrintInfo As PrintInfo
         ''' <summary>Colours and alignment of data cells that set none themselves (nor their row or column).</summary>
         Public Property DefaultStyle As NamedStyle
-        ''' <summary>Whether locked cells are protected from editing (the grid has no cell editor).</summary>
+        ''' <summary>Whether locked cells are protected from editing.</summary>
         Public Property Protect As Boolean
+        ''' <summary>Normal and RowMode let cells be edited; the select modes and ReadOnly only select (the active row is highlighted).</summary>
+        Public Property OperationMode As OperationMode
+
+        ''' <summary>Whether the user may change the cell (in range, not locked under Protect, an editing mode).</summary>
+        Friend Function CanChange(row As Integer, column As Integer) As Boolean
+            Return row >= 0 AndAlso row < _rowCount AndAlso column >= 0 AndAlso column < _columnCount AndAlso
+                (OperationMode = OperationMode.Normal OrElse OperationMode = OperationMode.RowMode) AndAlso
+                Not (Protect AndAlso _cells(row, column).Locked)
+        End Function
+
+        ''' <summary>Moves the active cell; on a grid the move first commits an open editor and raises LeaveCell (which may cancel it).</summary>
+        Public Sub SetActiveCell(row As Integer, column As Integer)
+            If Owner IsNot Nothing Then
+                Owner.MoveActive(Me, row, column)
+            Else
+                _activeRow = row
+                _activeColumn = column
+            End If
+        End Sub
+
+        Friend Sub SetActive(row As Integer, column As Integer)
+            _activeRow = row
+            _activeColumn = column
+            Changed(False)
+        End Sub
+
+        ''' <summary>Clears rowCount x columnCount cells from (row, column): only their values when dataOnly, else their styles too.</summary>
+        Public Sub ClearRange(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, dataOnly As Boolean)
+            If Owner IsNot Nothing Then Owner.EndEditOf(Me, True)
+            _cells.ClearRange(row, column, rowCount, columnCount, dataOnly)
+        End Sub
 
         ''' <summary>Setting a smaller count drops the data of the rows beyond it.</summary>
         Public Property RowCount As Integer
@@ -1145,8 +1460,8 @@ Namespace FarPoint.Win.Spread
                 Return _activeRow
             End Get
             Set(v As Integer)
-                _activeRow = v
-                Changed(False)
+                If Owner IsNot Nothing Then Owner.EndEditOf(Me, True)
+                SetActive(v, _activeColumn)
             End Set
         End Property
 
@@ -1155,8 +1470,8 @@ Namespace FarPoint.Win.Spread
                 Return _activeColumn
             End Get
             Set(v As Integer)
-                _activeColumn = v
-                Changed(False)
+                If Owner IsNot Nothing Then Owner.EndEditOf(Me, True)
+                SetActive(_activeRow, v)
             End Set
         End Property
 
@@ -1536,6 +1851,11 @@ Namespace FarPoint.Win.Spread
 
         Public Event CellClick(sender As Object, e As CellClickEventArgs)
         Public Event CellDoubleClick(sender As Object, e As CellClickEventArgs)
+        Public Event LeaveCell(sender As Object, e As LeaveCellEventArgs)
+        Public Event DialogKey(sender As Object, e As DialogKeyEventArgs)
+        Public Event EditChange(sender As Object, e As EditorNotifyEventArgs)
+        Public Event ComboSelChange(sender As Object, e As EditorNotifyEventArgs)
+        Public Event ButtonClicked(sender As Object, e As EditorNotifyEventArgs)
 
         Private Enum Area
             None
@@ -1561,11 +1881,13 @@ Namespace FarPoint.Win.Spread
             AddHandler _vbar.ValueChanged, Sub()
                                                If _settingBars Then Return
                                                _topRow = _vbar.Value
+                                               PlaceEditor()
                                                Invalidate()
                                            End Sub
             AddHandler _hbar.ValueChanged, Sub()
                                                If _settingBars Then Return
                                                _leftColumn = _hbar.Value
+                                               PlaceEditor()
                                                Invalidate()
                                            End Sub
             Controls.Add(_vbar)
@@ -1578,6 +1900,28 @@ Namespace FarPoint.Win.Spread
         Public Property Skin As SpreadSkin
         Public Property FocusRenderer As Object
         Public Property VisualStyles As Global.FarPoint.Win.VisualStyles
+        Public Property PaintSelectionBorder As Boolean = True
+        Public Property PaintSelectionHeader As Boolean = True
+        Private _border As BorderStyle
+
+        Public Property BorderStyle As BorderStyle
+            Get
+                Return _border
+            End Get
+            Set(v As BorderStyle)
+                _border = v
+                UpdateStyles()
+            End Set
+        End Property
+
+        Protected Overrides ReadOnly Property CreateParams As CreateParams
+            Get
+                Dim cp = MyBase.CreateParams
+                If _border = BorderStyle.FixedSingle Then cp.Style = cp.Style Or &H800000         ' WS_BORDER
+                If _border = BorderStyle.Fixed3D Then cp.ExStyle = cp.ExStyle Or &H200            ' WS_EX_CLIENTEDGE
+                Return cp
+            End Get
+        End Property
 
         Public Property HorizontalScrollBarPolicy As ScrollBarPolicy
             Get
@@ -1773,6 +2117,7 @@ Namespace FarPoint.Win.Spread
                 _topRow = SetBar(_vbar, s.RowCount, rowsFit, _topRow)
                 _leftColumn = SetBar(_hbar, s.ColumnCount, colsFit, _leftColumn)
             End If
+            PlaceEditor()
             Invalidate()
         End Sub
 
@@ -1811,8 +2156,8 @@ Namespace FarPoint.Win.Spread
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Dim g = e.Graphics
-            g.Clear(BackColor)
             Dim s = ActiveSheet
+            g.Clear(If(s IsNot Nothing AndAlso s.GrayAreaBackColor.A = 255, s.GrayAreaBackColor, BackColor))
             If s Is Nothing Then Return
             Dim top = HeaderHeight(s), left = HeaderWidth(s)
             Dim right = DataRight, bottom = DataBottom
@@ -1892,7 +2237,8 @@ Namespace FarPoint.Win.Spread
         ''' <summary>Paints one data cell: back colour (selection for the active row), text, grid lines, focus.</summary>
         Protected Overridable Sub PaintDataCell(g As Graphics, s As SheetView, row As Integer, column As Integer, rect As Rectangle, grid As Pen)
             DrawDataCell(g, s, row, column, rect, grid,
-                         row = s.ActiveRowIndex AndAlso (s.SelectionUnit = Model.SelectionUnit.Row OrElse column = s.ActiveColumnIndex))
+                         row = s.ActiveRowIndex AndAlso (s.SelectionUnit = Model.SelectionUnit.Row OrElse column = s.ActiveColumnIndex OrElse
+                                                         s.OperationMode > OperationMode.ReadOnly))
             If Focused AndAlso row = s.ActiveRowIndex AndAlso column = s.ActiveColumnIndex Then
                 ControlPaint.DrawFocusRectangle(g, Rectangle.Inflate(rect, -1, -1))
             End If
@@ -1905,6 +2251,7 @@ Namespace FarPoint.Win.Spread
             If fore.IsEmpty Then fore = s.DefaultStyle.ForeColor
             If back.IsEmpty Then back = SystemColors.Window
             If fore.IsEmpty Then fore = SystemColors.WindowText
+            If s.Protect AndAlso cell.Locked AndAlso Not cell.LockBackColor.IsEmpty Then back = cell.LockBackColor
             If selected Then
                 back = If(s.SelectionBackColor.IsEmpty, SystemColors.Highlight, s.SelectionBackColor)
                 fore = If(s.SelectionForeColor.IsEmpty, SystemColors.HighlightText, s.SelectionForeColor)
@@ -1917,11 +2264,18 @@ Namespace FarPoint.Win.Spread
             If align = CellHorizontalAlignment.General Then align = s.DefaultStyle.HorizontalAlignment
             If valign = CellVerticalAlignment.General Then valign = s.DefaultStyle.VerticalAlignment
             If align = CellHorizontalAlignment.General Then
-                Dim numeric = value IsNot Nothing AndAlso Not TypeOf value Is String AndAlso Not TypeOf value Is Boolean AndAlso IsNumeric(value)
+                Dim numeric = TypeOf cell.CellType Is Types.NumberCellType OrElse
+                              (value IsNot Nothing AndAlso Not TypeOf value Is String AndAlso Not TypeOf value Is Boolean AndAlso IsNumeric(value))
                 align = If(numeric, CellHorizontalAlignment.Right, CellHorizontalAlignment.Left)
             End If
             Dim ct = cell.CellType
-            DrawText(g, rect, cell.Text, If(cell.Font, Font), fore, align, valign, ct IsNot Nothing AndAlso ct.WrapText)
+            If TypeOf ct Is Types.CheckBoxCellType Then
+                Dim x = If(align = CellHorizontalAlignment.Right, rect.Right - 16, If(align = CellHorizontalAlignment.Center, rect.X + (rect.Width - 13) \ 2, rect.X + 3))
+                ControlPaint.DrawCheckBox(g, x, rect.Y + (rect.Height - 13) \ 2, 13, 13,
+                                          If(Types.CheckBoxCellType.IsChecked(value), ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
+            Else
+                DrawText(g, rect, cell.Text, If(cell.Font, Font), fore, align, valign, ct IsNot Nothing AndAlso ct.WrapText)
+            End If
             g.DrawLine(grid, rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
             g.DrawLine(grid, rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
         End Sub
@@ -2004,34 +2358,70 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            EndEdit(True)
             If CanFocus Then Focus()
             MyBase.OnMouseDown(e)
             Dim args = ClickArgs(e)
             If args Is Nothing Then Return
-            If Not args.ColumnHeader AndAlso Not args.RowHeader Then
-                ActiveSheet.ActiveRowIndex = args.Row
-                ActiveSheet.ActiveColumnIndex = args.Column
-                ShowCell(args.Row, args.Column)
-            End If
+            Dim s = ActiveSheet
+            Dim data = Not args.ColumnHeader AndAlso Not args.RowHeader
+            If data AndAlso Not MoveActive(s, args.Row, args.Column) Then Return
             RaiseEvent CellClick(Me, args)
+            If data AndAlso e.Button = MouseButtons.Left AndAlso TypeOf s.Cells(args.Row, args.Column).CellType Is Types.CheckBoxCellType Then
+                ToggleCheck(s, args.Row, args.Column)
+            End If
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
             MyBase.OnMouseDoubleClick(e)
             Dim args = ClickArgs(e)
-            If args IsNot Nothing Then RaiseEvent CellDoubleClick(Me, args)
+            If args Is Nothing Then Return
+            RaiseEvent CellDoubleClick(Me, args)
+            If Not args.ColumnHeader AndAlso Not args.RowHeader Then StartEdit(Nothing)
         End Sub
 
         Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
             Select Case keyData And Keys.KeyCode
                 Case Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.PageUp, Keys.PageDown
                     Return True
+                Case Keys.Enter
+                    Return _editSheet Is Nothing AndAlso (keyData And Keys.Alt) = 0
             End Select
             Return MyBase.IsInputKey(keyData)
         End Function
 
-        ''' <summary>Raises KeyDown; unless a handler handled it, arrow/page keys move the active cell.</summary>
+        ''' <summary>Enter, Tab, Escape and Alt+key (from the editor, or from the grid itself for Tab/Escape/Alt) raise DialogKey after
+        ''' the editor is committed (cancelled for Escape); an unhandled Tab / Shift+Tab moves to the next / previous cell.</summary>
+        Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+            Dim code = keyData And Keys.KeyCode
+            Dim alt = (keyData And Keys.Alt) <> 0 AndAlso code <> Keys.Menu
+            If Not (alt OrElse code = Keys.Enter OrElse code = Keys.Tab OrElse code = Keys.Escape) Then Return MyBase.ProcessDialogKey(keyData)
+            Dim wasEditing = _editSheet IsNot Nothing
+            EndEdit(code <> Keys.Escape)
+            Dim e As New DialogKeyEventArgs(keyData)
+            RaiseEvent DialogKey(Me, e)
+            If e.Handled Then Return True
+            Dim s = ActiveSheet
+            If code = Keys.Tab AndAlso s IsNot Nothing AndAlso s.ColumnCount > 0 Then
+                Dim n = s.RowCount * s.ColumnCount, i = s.ActiveRowIndex * s.ColumnCount + s.ActiveColumnIndex
+                Do
+                    i += If(e.Shift, -1, 1)
+                Loop While i >= 0 AndAlso i < n AndAlso Not s.Columns(i Mod s.ColumnCount).TabStop
+                If i >= 0 AndAlso i < n Then
+                    MoveActive(s, i \ s.ColumnCount, i Mod s.ColumnCount)
+                    Return True
+                End If
+            End If
+            If code = Keys.Enter OrElse (code = Keys.Escape AndAlso wasEditing) Then Return True
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
+
+        ''' <summary>Raises KeyDown (an open editor is committed first for Enter and moving keys); unless a handler handled it,
+        ''' arrow/page keys move the active cell and F2 opens the editor.</summary>
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            Select Case e.KeyCode
+                Case Keys.Enter, Keys.Up, Keys.Down, Keys.PageUp, Keys.PageDown, Keys.Left, Keys.Right : EndEdit(True)
+            End Select
             MyBase.OnKeyDown(e)
             Dim s = ActiveSheet
             If e.Handled OrElse s Is Nothing OrElse s.RowCount = 0 OrElse s.ColumnCount = 0 Then Return
@@ -2044,12 +2434,26 @@ Namespace FarPoint.Win.Spread
                 Case Keys.Right : c += 1
                 Case Keys.PageUp : r -= page
                 Case Keys.PageDown : r += page
+                Case Keys.F2 : e.Handled = StartEdit(Nothing) : Return
                 Case Else : Return
             End Select
-            s.ActiveRowIndex = Math.Max(0, Math.Min(r, s.RowCount - 1))
-            s.ActiveColumnIndex = Math.Max(0, Math.Min(c, s.ColumnCount - 1))
-            ShowCell(s.ActiveRowIndex, s.ActiveColumnIndex)
+            MoveActive(s, r, c)
             e.Handled = True
+        End Sub
+
+        ''' <summary>A typed character goes to the open editor, or opens one on the active cell (Space toggles a check box).</summary>
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            Dim s = ActiveSheet
+            If e.Handled OrElse s Is Nothing OrElse Char.IsControl(e.KeyChar) Then Return
+            e.Handled = True
+            If _editSheet IsNot Nothing Then
+                Feed(e.KeyChar)
+            ElseIf TypeOf s.Cells(s.ActiveRowIndex, s.ActiveColumnIndex).CellType Is Types.CheckBoxCellType Then
+                If e.KeyChar = " "c Then ToggleCheck(s, s.ActiveRowIndex, s.ActiveColumnIndex)
+            Else
+                StartEdit(e.KeyChar)
+            End If
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -2060,6 +2464,209 @@ Namespace FarPoint.Win.Spread
         Protected Overrides Sub OnLostFocus(e As EventArgs)
             MyBase.OnLostFocus(e)
             Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            EndEdit(True)
+            MyBase.OnLeave(e)
+        End Sub
+
+        ''' <summary>Moves the active cell of s (clamped to the sheet): commits an open editor, raises LeaveCell unless the cell stays,
+        ''' and scrolls it into view. False when a LeaveCell handler cancelled the move.</summary>
+        Friend Function MoveActive(s As SheetView, row As Integer, column As Integer) As Boolean
+            EndEditOf(s, True)
+            If s.RowCount = 0 OrElse s.ColumnCount = 0 Then Return False
+            row = Math.Max(0, Math.Min(row, s.RowCount - 1))
+            column = Math.Max(0, Math.Min(column, s.ColumnCount - 1))
+            If row <> s.ActiveRowIndex OrElse column <> s.ActiveColumnIndex Then
+                Dim e As New LeaveCellEventArgs(Me, s.ActiveRowIndex, s.ActiveColumnIndex, row, column)
+                RaiseEvent LeaveCell(Me, e)
+                If e.Cancel Then Return False
+                s.SetActive(row, column)
+            End If
+            If s Is ActiveSheet Then ShowCell(row, column)
+            Return True
+        End Function
+
+        Private Sub ToggleCheck(s As SheetView, row As Integer, column As Integer)
+            If Not s.CanChange(row, column) Then Return
+            s.Cells(row, column).Value = Not Types.CheckBoxCellType.IsChecked(s.Cells(row, column).Value)
+            RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(Me, Nothing, row, column))
+        End Sub
+
+#End Region
+
+#Region "In-place editor"
+
+        Private _textEditor As TextBox
+        Private _comboEditor As ComboBox
+        Private _editor As Control
+        Private _editSheet As SheetView
+        Private _editRow, _editColumn As Integer
+        Private _filling As Boolean
+        Private _before As Object               ' the edited cell's value when the editor opened (Escape puts it back)
+
+        ''' <summary>True: F2 / double-click select the whole text and a typed character replaces it; False: they keep it and append.</summary>
+        Public Property EditModeReplace As Boolean
+
+        ''' <summary>The workbook (the spread itself) that editor events name as their view.</summary>
+        Public Function GetRootWorkbook() As Object
+            Return Me
+        End Function
+
+        ''' <summary>The grid has a single viewport, which is always the active one.</summary>
+        Public Sub SetActiveViewport(sheetIndex As Integer, rowViewportIndex As Integer, columnViewportIndex As Integer)
+        End Sub
+
+        ''' <summary>The open editor (a TextBox, or a ComboBox on a combo cell); Nothing when no cell is being edited.</summary>
+        Public ReadOnly Property EditingControl As Control
+            Get
+                Return If(_editSheet Is Nothing, Nothing, _editor)
+            End Get
+        End Property
+
+        ''' <summary>Whether a cell is being edited; True opens the editor on the active cell (when it may be changed), False commits it.</summary>
+        Public Property EditMode As Boolean
+            Get
+                Return _editSheet IsNot Nothing
+            End Get
+            Set(v As Boolean)
+                If v Then StartEdit(Nothing) Else EndEdit(True)
+            End Set
+        End Property
+
+        Private Function EditArgs() As EditorNotifyEventArgs
+            Return New EditorNotifyEventArgs(Me, _editor, _editRow, _editColumn)
+        End Function
+
+        Private Function EditType() As Types.BaseCellType
+            Return If(_editSheet.Cells(_editRow, _editColumn).CellType, New Types.BaseCellType())
+        End Function
+
+        Private Function MakeEditor(Of T As Control)(ctl As T) As T
+            ctl.Visible = False
+            AddHandler ctl.TextChanged, Sub()
+                                            If _filling OrElse _editSheet Is Nothing Then Return
+                                            If _editor Is _comboEditor AndAlso _comboEditor.SelectedIndex >= 0 AndAlso _comboEditor.Text = CStr(_comboEditor.SelectedItem) Then Return
+                                            RaiseEvent EditChange(Me, EditArgs())
+                                        End Sub
+            AddHandler ctl.KeyPress, AddressOf EditorKeyPress
+            AddHandler ctl.Leave, Sub() EndEdit(True, False)
+            Controls.Add(ctl)
+            Return ctl
+        End Function
+
+        ''' <summary>Opens the editor on the active cell, with typed as the first key typed (Nothing for F2 / double-click / EditMode).</summary>
+        Private Function StartEdit(typed As Char?) As Boolean
+            Dim s = ActiveSheet
+            If _editSheet IsNot Nothing OrElse s Is Nothing OrElse Not Enabled Then Return _editSheet IsNot Nothing
+            Dim r = s.ActiveRowIndex, c = s.ActiveColumnIndex
+            If Not s.CanChange(r, c) Then Return False
+            Dim cell = s.Cells(r, c)
+            Dim ct = If(cell.CellType, New Types.BaseCellType())
+            If Not ct.CanEdit Then Return False
+            ShowCell(r, c)
+            _filling = True
+            Dim combo = TryCast(ct, Types.ComboBoxCellType)
+            If combo IsNot Nothing Then
+                If _comboEditor Is Nothing Then
+                    _comboEditor = MakeEditor(New ComboBox())
+                    AddHandler _comboEditor.SelectedIndexChanged, AddressOf ComboPicked
+                End If
+                _comboEditor.DropDownStyle = If(combo.Editable, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)
+                _comboEditor.Items.Clear()
+                _comboEditor.Items.AddRange(If(combo.Items, {}))
+                _comboEditor.MaxDropDownItems = Math.Max(1, Math.Min(100, combo.MaxDrop))
+                _comboEditor.DropDownWidth = Math.Max(1, If(combo.ListWidth > 0, combo.ListWidth, CInt(s.Columns.SizeOf(c))))
+                _comboEditor.SelectedIndex = combo.IndexOf(cell.Value)
+                If _comboEditor.SelectedIndex < 0 AndAlso combo.Editable Then _comboEditor.Text = cell.Text
+                _editor = _comboEditor
+            Else
+                If _textEditor Is Nothing Then
+                    _textEditor = MakeEditor(New TextBox With {.BorderStyle = BorderStyle.None, .AutoSize = False})
+                    AddHandler _textEditor.KeyDown, Sub(o, k) If k.KeyCode = Keys.Up OrElse k.KeyCode = Keys.Down Then OnKeyDown(k)
+                End If
+                _textEditor.Text = If(typed.HasValue AndAlso EditModeReplace, "", ct.EditText(cell.Value))
+                If EditModeReplace AndAlso Not typed.HasValue Then _textEditor.SelectAll() Else _textEditor.Select(_textEditor.TextLength, 0)
+                _editor = _textEditor
+            End If
+            _editSheet = s : _editRow = r : _editColumn = c : _before = cell.Value
+            _editor.Font = If(cell.Font, Font)
+            PlaceEditor()
+            _editor.Visible = True
+            _editor.BringToFront()
+            If Focused OrElse ContainsFocus Then _editor.Focus()
+            _filling = False
+            If typed.HasValue Then Feed(typed.Value)
+            Return True
+        End Function
+
+        Private Sub PlaceEditor()
+            Dim s = _editSheet
+            If s Is Nothing OrElse s IsNot ActiveSheet Then Return
+            Dim x = HeaderWidth(s) + If(_editColumn >= _leftColumn, s.Columns.Span(_leftColumn, _editColumn - _leftColumn), -s.Columns.Span(_editColumn, _leftColumn - _editColumn))
+            Dim y = HeaderHeight(s) + If(_editRow >= _topRow, s.Rows.Span(_topRow, _editRow - _topRow), -s.Rows.Span(_editRow, _topRow - _editRow))
+            _editor.SetBounds(x + 1, y + 1, Math.Max(1, CInt(s.Columns.SizeOf(_editColumn)) - 2), Math.Max(1, CInt(s.Rows.SizeOf(_editRow)) - 2))
+        End Sub
+
+        ''' <summary>Types one character into the open editor as the keyboard would.</summary>
+        Private Sub Feed(ch As Char)
+            Dim k As New KeyPressEventArgs(ch)
+            EditorKeyPress(_editor, k)
+            If k.Handled Then Return
+            If _editor Is _textEditor Then
+                _textEditor.SelectedText = ch
+            ElseIf _comboEditor.DropDownStyle = ComboBoxStyle.DropDown Then
+                _comboEditor.SelectedText = ch
+            End If
+        End Sub
+
+        ''' <summary>Number cells take digits, sign and separators only; combo cells with AutoSearch (or not Editable) pick the next
+        ''' item starting with the typed character.</summary>
+        Private Sub EditorKeyPress(sender As Object, e As KeyPressEventArgs)
+            If _editSheet Is Nothing OrElse Char.IsControl(e.KeyChar) Then Return
+            Dim ct = EditType()
+            Dim combo = TryCast(ct, Types.ComboBoxCellType)
+            Dim num = TryCast(ct, Types.NumberCellType)
+            If combo IsNot Nothing AndAlso (combo.AutoSearch <> Global.FarPoint.Win.AutoSearch.None OrElse Not combo.Editable) Then
+                Dim n = _comboEditor.Items.Count
+                For k = 1 To n
+                    Dim i = (Math.Max(-1, _comboEditor.SelectedIndex) + k) Mod n
+                    If CStr(_comboEditor.Items(i)).StartsWith(e.KeyChar, StringComparison.OrdinalIgnoreCase) Then
+                        _comboEditor.SelectedIndex = i
+                        Exit For
+                    End If
+                Next
+                e.Handled = True
+            ElseIf num IsNot Nothing Then
+                e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse e.KeyChar = "-"c OrElse e.KeyChar = "."c OrElse
+                                 (num.Separator & num.DecimalSeparator).Contains(e.KeyChar))
+            End If
+        End Sub
+
+        ''' <summary>A pick in the combo editor stores the item's value in the cell at once, then raises ComboSelChange.</summary>
+        Private Sub ComboPicked(sender As Object, e As EventArgs)
+            If _filling OrElse _editSheet Is Nothing OrElse _comboEditor.SelectedIndex < 0 Then Return
+            _editSheet.Cells(_editRow, _editColumn).Value = DirectCast(EditType(), Types.ComboBoxCellType).ValueAt(_comboEditor.SelectedIndex)
+            RaiseEvent ComboSelChange(Me, EditArgs())
+        End Sub
+
+        ''' <summary>Closes the editor; commit stores its text in the cell through the cell type (ParseText), else the value from before.</summary>
+        Private Sub EndEdit(commit As Boolean, Optional refocus As Boolean = True)
+            Dim s = _editSheet
+            If s Is Nothing Then Return
+            Dim cell = s.Cells(_editRow, _editColumn)
+            Dim v = If(commit, EditType().ParseText(_editor.Text), _before)
+            If Not Equals(v, cell.Value) Then cell.Value = v
+            _editSheet = Nothing
+            Dim hadFocus = _editor.ContainsFocus
+            _editor.Visible = False
+            If refocus AndAlso hadFocus AndAlso CanFocus Then Focus()
+            Invalidate()
+        End Sub
+
+        Friend Sub EndEditOf(s As SheetView, commit As Boolean)
+            If s Is _editSheet Then EndEdit(commit)
         End Sub
 
 #End Region

@@ -1,5 +1,5 @@
 ' Stand-in for GrapeCity InputMan cell types for Spread (GrapeCity.Win.Spread.InputMan.CellType): the text-box cell type that
-' frmSeReceipt's Designer sets on a grid column. The grid has no cell editor, so the shortcut keys are kept but do nothing.
+' frmSeReceipt's Designer sets on a grid column. The grid edits it as a plain text cell; the shortcut keys are kept but not used.
 
 Namespace GrapeCity.Win.Spread.InputMan.CellType
 

@@ -9,13 +9,15 @@ Namespace pelnodexModCommon
 
   ''' <summary>Site-wide settings (SuClient.ini section WSREC).</summary>
   Public Class WSRecord
-    Public DBDir, JinryoDir, MisDir As String
-    Public Setup99, Setup118, Setup122, Setup189, Setup230, Setup234, Setup237 As String
+    Public DBDir, JinryoDir, MisDir, Local, PMagam, SMagam, Gigan, KumakRound, ChurbangPrtProg As String
+    Public Setup1, Setup3, Setup18, Setup61, Setup62, Setup63, Setup99, Setup100, Setup118, Setup122, Setup158, Setup159, Setup160 As String
+    Public Setup173, Setup189, Setup230, Setup234, Setup237 As String
+    Public CityYn, HanbangYn, HanLocalYn As Boolean
   End Class
 
   ''' <summary>Settings of one business site (SuClient.ini sections WKSREC1, WKSREC2, ...).</summary>
   Public Class WKSRecord
-    Public kSetup10, kSetup28, SangHo As String
+    Public kSetup10, kSetup11, kSetup28, SangHo, Yoyangno, Hanbang As String
   End Class
 
   Public Module modCommon
@@ -122,6 +124,83 @@ Namespace pelnodexModCommon
       clsBaseList.Query("UPDATE loginlog SET ll_out = DATE_FORMAT(NOW(), '%Y%m%d%H%i%s') WHERE ll_auto = @s", logAuto)
     End Sub
 
+    ''' <summary>The number in a text, commas and other non-numeric characters aside ("1,500" gives 1500).</summary>
+    Public Function myVal(text As String) As Double
+      Return Val(System.Text.RegularExpressions.Regex.Replace(text & "", "[^0-9.\-]", ""))
+    End Function
+
+    ''' <summary>Rounds at a digit: with byPlace digits counts whole places (1 = tens, 2 = hundreds),
+    ''' else decimal places; way "-" cuts down, "+" rounds up, anything else rounds half up.</summary>
+    Public Function RoundD(value As Double, digits As Short, byPlace As Boolean, way As String) As Double
+      Dim unit As Double = If(byPlace, 10 ^ digits, 10 ^ -digits)
+      Dim q As Double = Math.Round(Math.Abs(value) / unit, 9)
+      q = If(way = "-", Math.Floor(q), If(way = "+", Math.Ceiling(q), Math.Floor(q + 0.5)))
+      Return Math.Sign(value) * Math.Round(q * unit, 9)
+    End Function
+
+    Public Function Round(value As Double, Optional digits As Integer = 0, Optional byPlace As Boolean = False, Optional way As String = "") As Double
+      Return RoundD(value, CShort(digits), byPlace, way)
+    End Function
+
+    ''' <summary>Appends a time-stamped line to ErrLog.txt beside the program.</summary>
+    Public Sub ErrLog2(text As String, flag As Boolean)
+      File.AppendAllText(Path.Combine(BasePath, "ErrLog.txt"), Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & text & vbNewLine)
+    End Sub
+
+    ''' <summary>The doctor's name valid on ymd ("" when none is).</summary>
+    Public Function jinchalMyungSeek(jinchal As String, ymd As String, Optional kind As String = "") As String
+      Dim dt As DataTable = Doctors(ymd, "doctor_code = @v", jinchal)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)("doctor_myung") & "")
+    End Function
+
+    ''' <summary>The business site of the doctor on ymd for the department ("" when none).</summary>
+    Public Function DoctorSaupSeek3(jinchal As String, ymd As String, kwamok As String) As String
+      Dim dt As DataTable = Doctors(ymd, "doctor_code = @v AND (doctor_kwamok = '' OR doctor_kwamok = @w)", jinchal, kwamok)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)("doctor_saup") & "")
+    End Function
+
+    ''' <summary>Fills the combo with "code name" of the doctors valid on ymd, of Korean medicine when hanbang.</summary>
+    Public Sub jinchalComboSet(ymd As String, cmb As Object, withBlank As Boolean, hanbang As Boolean)
+      cmb.Items.Clear()
+      If withBlank Then cmb.Items.Add("")
+      For Each r As DataRow In Doctors(ymd, "doctor_hanbang = @v", If(hanbang, "Y", "N")).Rows
+        cmb.Items.Add(r("doctor_code") & " " & r("doctor_myung"))
+      Next
+    End Sub
+
+    Private Function Doctors(ymd As String, where As String, v As String, Optional w As String = "") As DataTable
+      Return clsBaseList.Query("SELECT * FROM doctor WHERE " & where & " AND doctor_ymd <= @s AND (doctor_jungji = '' OR doctor_jungji >= @s) ORDER BY doctor_code, doctor_ymd DESC", ymd, "", v, w)
+    End Function
+
+    ''' <summary>The patient's resident number, decrypted.</summary>
+    Public Function wjJuminSeek(chart As String, format As String) As String
+      Dim dt As DataTable = clsBaseList.Query("SELECT " & Decryptsql("wj_jumin", "jumin") & " FROM wj WHERE wj_chart = @s", chart)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+    End Function
+
+    Public Function ktMyungSeek(code As String) As String
+      Return KtRepository.GetKtMyung(code)
+    End Function
+
+    ''' <summary>Settings kept in the base list, by group.</summary>
+    Public ReadOnly Property BaseListR As New BaseListRecord
+
+    ''' <summary>Keeps the form's size and place under key (table bl, section Layout).</summary>
+    Public Sub SaveLayout(frm As Form, key As String)
+      clsBaseList.Replace("Layout", key, "", String.Join(",", frm.Left, frm.Top, frm.Width, frm.Height))
+    End Sub
+
+    Public Sub LoadLayout(frm As Form, key As String)
+      Dim v() As String = clsBaseList.Seeks("Layout", key, "bl_etc1").Split(","c)
+      If v.Length <> 4 Then Return
+      frm.StartPosition = FormStartPosition.Manual
+      frm.Bounds = New Rectangle(CInt(v(0)), CInt(v(1)), CInt(v(2)), CInt(v(3)))
+    End Sub
+
+    Public Sub ClearLayout(frm As Form, key As String)
+      clsBaseList.Query("DELETE FROM bl WHERE bl_section = 'Layout' AND bl_key = @s", key)
+    End Sub
+
     Public Function Msg(text As String, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
       Dim ic As MessageBoxIcon = If(icon = 2, MessageBoxIcon.Warning, If(icon = 3, MessageBoxIcon.Error, MessageBoxIcon.Information))
       If buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel Then ic = MessageBoxIcon.Question
@@ -148,7 +227,7 @@ Namespace pelnodexModCommon
       If myCon.State <> ConnectionState.Open Then myCon.Open()
       If WSREC.DBDir <> "" AndAlso myCon.Database <> WSREC.DBDir Then myCon.ChangeDatabase(WSREC.DBDir)
       Using cmd As New MySqlCommand(sql, myCon)
-        Dim names As String() = {"@s", "@k", "@v"}
+        Dim names As String() = {"@s", "@k", "@v", "@w"}
         For i As Integer = 0 To values.Length - 1
           cmd.Parameters.AddWithValue(names(i), values(i))
         Next
@@ -202,6 +281,19 @@ Namespace pelnodexModCommon
     End Function
   End Class
 
+  Public Class BaseListRecord
+    Public ReadOnly Property CardBase As New CardBaseRecord
+  End Class
+
+  ''' <summary>Whether the amount to collect goes to the card row first (bl CardBase / 사용 = "Y").</summary>
+  Public Class CardBaseRecord
+    Public ReadOnly Property 사용 As Boolean
+      Get
+        Return clsBaseList.Seeks("CardBase", "사용", "bl_etc1") = "Y"
+      End Get
+    End Property
+  End Class
+
   ''' <summary>One combo entry: the text shown and the values kept with it.</summary>
   Public Class ComboItem
     Public Text As String
@@ -235,6 +327,11 @@ End Namespace
 
 Namespace pelnodexModComSpread
   Public Module modComSpread
+    ''' <summary>The cell of the row in the column with that label.</summary>
+    Public Function CellX(sheet As FarPoint.Win.Spread.SheetView, row As Integer, label As String) As FarPoint.Win.Spread.Cell
+      Return sheet.Cells(row, sheet.Columns(label).Index)
+    End Function
+
     ''' <summary>Gives every grid on the form the ordinary arrow cursor.</summary>
     Public Sub SpreadSetCursor(frm As Control)
       For Each c As Control In frm.Controls

@@ -96,7 +96,7 @@ Public Class ModSunapTests
   Public Sub DatabaseLookups_FindTheRowsTheirRulesSelect()
     Exec("DELETE FROM br", "DELETE FROM doctor", "DELETE FROM wj", "DELETE FROM piinformation",
          "INSERT INTO br (br_code, br_myung, br_username, br_toyak) VALUES ('0801', '차상위', '', ''), ('5001', '국민은행', '병원', '111-22'), ('5002', '신한은행', '의원', '333-44')",
-         "INSERT INTO doctor VALUES ('D01', '김의사', '20200101', '20251231'), ('D01', '이의사', '20260101', '')",
+         "INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji) VALUES ('D01', '김의사', '20200101', '20251231'), ('D01', '이의사', '20260101', '')",
          "INSERT INTO wj (wj_chart, wj_suname) VALUES ('00000001', '홍길동')",
          "INSERT INTO piinformation VALUES ('12345678', 'T', " & Encryptsql("8001011234567") & "), ('12345678', 'F', " & Encryptsql("9001011234567") & ")")
     Assert.Equal("차상위", bonGubunMyungSeek("01"))
@@ -173,5 +173,27 @@ Public Class ModSunapTests
     Assert.False(ok)
     Assert.Empty(check("Y", "NNYN12345678", 0, 700))
     Assert.True(ok And card And Not cash)
+  End Sub
+
+  <Fact>
+  Public Sub YongsuSaveStart_HandsTheLineToTheAccountingPlugIn_WhichSavesThePayment()
+    Dim sn As String = "sn" & Left(Today, 4)
+    Exec("DELETE FROM " & sn, "DELETE FROM misu")
+    snbR.Initialize()
+    With snbR
+      .Jobgubun = 2 : .Saup = "1" : .Weibgu = "2" : .Chart = "00000003" : .Suname = "김입원" : .Yuhyung = "04" : .Jinchal = "D01"
+      .snYmd = Today : .Symd = "20261201" : .Eymd = Today : .Sunapgu = "3" : .Magamgu = "2" : .jYmd = Today
+      .chongKumak = 90000 : .boninKumak = 30000 : .Cash = 20000 : .Card = 10000 : .User = "admin"
+    End With
+    Dim line As String = ""
+    MakeSnbLine(line)
+    Assert.Equal(80, Split(line, vbTab).Length)
+    Dim snAuto As Double
+    Assert.True(YongsuSaveStart(line, "", "", snAuto))
+    Dim r As DataRow = Rows("SELECT * FROM " & sn).Rows(0)
+    Assert.Equal(snAuto, CDbl(r("sn_auto")))
+    Assert.Equal({"3", "20261201", "00000003"}, {r("sn_sunapgu"), r("sn_fymd"), r("sn_chart")})
+    Assert.Equal({20000.0, 10000.0, 90000.0}, {CDbl(r("sn_cash")), CDbl(r("sn_card")), CDbl(r("sn_chongkumak"))})
+    Assert.Contains("금액", Answering(Sub() Assert.False(YongsuSaveStart(line.Replace(vbTab & "20000" & vbTab, vbTab & "x" & vbTab), "", "", snAuto))).Single())
   End Sub
 End Class

@@ -111,3 +111,21 @@ Public Module FileDialogs
     all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
   End Sub
 End Module
+
+Public Module Grid
+  ''' <summary>Types text into the cell and presses Enter, as a user editing the grid does.</summary>
+  Public Sub TypeInto(spread As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer, text As String)
+    Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+    spread.ActiveSheet.SetActiveCell(row, col)
+    spread.EditMode = True
+    spread.EditingControl.Text = text
+    GetType(Control).GetMethod("ProcessDialogKey", flags).Invoke(spread, {Keys.Enter})
+  End Sub
+
+  ''' <summary>Picks item index of the combo cell, as a user choosing from its drop-down does.</summary>
+  Public Sub Pick(spread As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer, index As Integer)
+    spread.ActiveSheet.SetActiveCell(row, col)
+    spread.EditMode = True
+    CType(spread.EditingControl, ComboBox).SelectedIndex = index
+  End Sub
+End Module

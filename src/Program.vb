@@ -10,7 +10,8 @@ Imports pelnodexModCommon.modCommon
 ''' </summary>
 Module Program
 
-  Private ReadOnly Screens As String = "SeReceipt | RcHistory [gubun code] | SuNap saup weibgu chart yuhyung jinchal ymd chong bon chung bigup [sunap]"
+  Private ReadOnly Screens As String = "SeReceipt | RcHistory [gubun code] | SuNap saup weibgu chart yuhyung jinchal ymd chong bon chung bigup [sunap] | " &
+                                             "IbSuNap chart yuhyung suname ibymd bscode saup jinchal jongbl drg kwamok jumin [duty] | MiSuNap chart saup ymd"
 
   Public Sub Main(args As String())
     Application.EnableVisualStyles()
@@ -18,10 +19,15 @@ Module Program
       MsgBox("cybeLio SCREEN ...: " & Screens, vbInformation)
       Exit Sub
     End If
-    Startup(Path.Combine(Application.StartupPath, "SuClient.ini"), Format(Now, "yyyyMMdd"), If(args(0) = "SuNap", Arg(args, 6), Format(Now, "yyyyMMdd")))
+    Startup(Path.Combine(Application.StartupPath, "SuClient.ini"), Format(Now, "yyyyMMdd"), If(args(0) = "SuNap", Arg(args, 6), If(args(0) = "MiSuNap", Arg(args, 3), Format(Now, "yyyyMMdd"))))
     Select Case args(0)
       Case "SuNap"
         SuNapScreen(args).ShowDialog()
+      Case "IbSuNap"
+        IbSuNapScreen(args).ShowDialog()
+      Case "MiSuNap"
+        Dim frm As frmMiSuNap = MiSuNapScreen(args)
+        If frm IsNot Nothing Then frm.ShowDialog()
       Case "SeReceipt"
         Dim frm As New frmSeReceipt
         frm.mUsrR = usrR
@@ -52,6 +58,23 @@ Module Program
     Dim frm As New frmSuNap
     frm.firstSetting()
     Return frm
+  End Function
+
+  ''' <summary>The inpatient interim payment screen: IbSuNap chart yuhyung suname ibymd bscode saup jinchal jongbl drg kwamok jumin [duty].</summary>
+  Public Function IbSuNapScreen(args As String()) As frmIbSuNap
+    nDuty = Arg(args, 12)
+    Dim frm As New frmIbSuNap
+    frm.firstSetting(Arg(args, 1), Arg(args, 2), Arg(args, 3), Arg(args, 4), Arg(args, 5), Arg(args, 6), Arg(args, 7), Arg(args, 8), Arg(args, 9), Arg(args, 10), Arg(args, 11))
+    Return frm
+  End Function
+
+  ''' <summary>The unpaid-balance settlement screen for a patient: MiSuNap chart saup ymd.</summary>
+  Public Function MiSuNapScreen(args As String()) As frmMiSuNap
+    snRec.Chart = Arg(args, 1) : snRec.Saup = Arg(args, 2) : snRec.Ymd = Arg(args, 3)
+    saR.Initialize()
+    PatientRead(snRec.Chart)
+    Dim frm As New frmMiSuNap
+    Return If(frm.firstSetting(saR.misuTotal), frm, Nothing)
   End Function
 
   Private Function Arg(args As String(), i As Integer) As String
@@ -95,6 +118,8 @@ Module Program
       Next
     Next
     myCon.ChangeDatabase(WSREC.DBDir)
+    ' The medical-aid approval service, a plug-in like the program's others.
+    clsCareObject = DllReflection("pelnodexCare.dll", "clsCare")
   End Sub
 
   ''' <summary>The patient's name and resident number, and the open unpaid total, into saR.</summary>

@@ -214,12 +214,7 @@ Partial Public Class frmSuNap
             End If
         End With
 
-        With Me.sprCare.ActiveSheet
-            .Cells(1, 0).Value = careR.bonKumak
-            .Cells(1, 1).Value = careR.pregKumak
-            .Cells(1, 2).Value = careR.pregRest
-            .Cells(1, 3).Value = careR.m2pregRest
-        End With
+        Call careDisplay(careR)
 
     End Sub
 

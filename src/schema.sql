@@ -117,7 +117,8 @@ CREATE TABLE IF NOT EXISTS nmessage4 (
   msg4_pregrest DOUBLE NOT NULL DEFAULT 0,
   msg4_admpregkumak DOUBLE NOT NULL DEFAULT 0,
   msg4_admpregbigup DOUBLE NOT NULL DEFAULT 0,
-  msg4_admpregrest DOUBLE NOT NULL DEFAULT 0
+  msg4_admpregrest DOUBLE NOT NULL DEFAULT 0,
+  msg4_canpregrest DOUBLE NOT NULL DEFAULT 0
 ) DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS br (
@@ -776,4 +777,30 @@ CREATE TABLE IF NOT EXISTS cashlog (
   ca_sysdate VARCHAR(100) NOT NULL DEFAULT '',
   ca_comname VARCHAR(100) NOT NULL DEFAULT '',
   PRIMARY KEY (ca_ymd, ca_number, ca_gubun, ca_cancel, ca_sysdate)
+) DEFAULT CHARSET=utf8mb4;
+
+-- nmessage2: the eligibility messages by visit; gaesanReset updates their balances.
+CREATE TABLE IF NOT EXISTS nmessage2 (
+  msg2_saup VARCHAR(100) NOT NULL DEFAULT '',
+  msg2_jinchal VARCHAR(100) NOT NULL DEFAULT '',
+  msg2_ymd VARCHAR(100) NOT NULL DEFAULT '',
+  msg2_jumin VARCHAR(255) NOT NULL DEFAULT '',
+  msg2_dmdrest DOUBLE NOT NULL DEFAULT 0,
+  msg2_pregrest DOUBLE NOT NULL DEFAULT 0
+) DEFAULT CHARSET=utf8mb4;
+
+-- jk holds the price of a code from a date on; pregLimitSeek reads the prenatal limit from it.
+CREATE TABLE IF NOT EXISTS jk (
+  jk_code VARCHAR(100) NOT NULL DEFAULT '',
+  jk_ymd VARCHAR(100) NOT NULL DEFAULT '',
+  jk_bodanga DOUBLE NOT NULL DEFAULT 0,
+  PRIMARY KEY (jk_code, jk_ymd)
+) DEFAULT CHARSET=utf8mb4;
+
+-- carebalance is the medical-aid approval stand-in's (stubs/pelnodexCare): each patient's
+-- living-cost and prenatal balances, by the SHA-256 of the resident number.
+CREATE TABLE IF NOT EXISTS carebalance (
+  cb_jumin VARCHAR(64) NOT NULL PRIMARY KEY,
+  cb_dmdrest DOUBLE NOT NULL DEFAULT 0,
+  cb_pregrest DOUBLE NOT NULL DEFAULT 0
 ) DEFAULT CHARSET=utf8mb4;

@@ -378,7 +378,7 @@ Public Class frmIbSuNap
                     .SinbunNum = Trim(txtCheckNO.Text)
                     If Trim(.SinbunNum) = "" Then
                         MsgBox("현금영수증인경우 신분확인번호를 입력하셔야합니다.!!", vbInformation, "예 시 회 사 (주)")
-                        snbRecodeSetting = True
+                        snbRecodeSetting = False
                         Exit Function
                     End If
                 End If

@@ -489,7 +489,7 @@ Partial Public Class frmMiSuNap
                 tChongKumak += cashKumak + cashYongKumak
 
                 If Trim(Trim(.Cells(nRow, .Columns("Duty").Index).Value)) = "1" Then
-                    cashYongKumak1 += cashKumak + cashYongKumak + CardKumak
+                    cashYongKumak1 += Val(.Cells(nRow, .Columns("현금수납").Index).Value) + Val(.Cells(nRow, .Columns("현금영수증").Index).Value) + Val(.Cells(nRow, .Columns("카드수납").Index).Value)
                 End If
             Next
 

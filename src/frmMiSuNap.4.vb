@@ -132,7 +132,7 @@ Partial Public Class frmMiSuNap
                 ' snbLine keeps whatever the caller passed in.
                 If Trim(.SinbunNum) = "" Then
                     MsgBox("현금영수증인경우 신분확인번호를 입력하셔야합니다.!!", MsgBoxStyle.Information, "샘 플 시 스 템 (주)")
-                    Return True
+                    Return False
                 End If
 
                 ' This runs for every CashAuth above zero, so the checkboxes set CashYongGubun and

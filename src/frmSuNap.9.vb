@@ -45,6 +45,7 @@ Partial Public Class frmSuNap
 
         Dim checkno As String = Replace(txtCheckNO.Text, "-", "")
         Dim MiSuRec As Double
+        MiSuRec = Val(Replace(txtMisuTotal.Text, ",", ""))
 
         Dim frm = New frmMiSuNap
         If frm.firstSetting(MiSuRec) Then

@@ -131,4 +131,17 @@ Public Class MiSuNapTests
     pay.Close()
     Assert.Equal("5,000", shown)
   End Sub
+
+  <Fact>
+  Public Sub CashOnAVisitOver100000_AsksForTheCashReceipt()
+    Unpaid(40000)
+    Open()
+    Check(0)
+    Assert.Contains("현금영수증 발행 의무화", Answering(Sub() frm.cmdSave.PerformClick(), DialogResult.Cancel).Single())
+    Assert.Equal(0, Rows("SELECT * FROM " & sn & " WHERE sn_sunapgu = '6'").Rows.Count)
+    Answering(Sub() frm.cmdSave.PerformClick(), DialogResult.Yes)
+    Dim settle As DataRow = Rows("SELECT * FROM " & sn & " WHERE sn_sunapgu = '6'").Rows.Cast(Of DataRow).Single()
+    Assert.Equal({0.0, 40000.0}, {CDbl(settle("sn_cash")), CDbl(settle("sn_cashyongkumak"))})
+    Assert.Equal(1, Rows("SELECT * FROM cash").Rows.Count)
+  End Sub
 End Class

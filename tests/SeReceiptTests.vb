@@ -131,6 +131,9 @@ Public Class SeReceiptTests
     Answering(Sub() frm.btnM_youngsuPrev.PerformClick(), inspect:=Sub(f) preview = f)
     Assert.IsType(Of PrintPreviewDialog)(preview)
     Assert.Equal(5, Rows("SELECT * FROM gb").Rows.Count)
+    before = PdfCount()
+    Answering(Sub() frm.cmdPrinter.PerformClick(), inspect:=Sub(f) f.DialogResult = DialogResult.OK)
+    Assert.Equal(1, NewPdfs(before))
   End Sub
 
   <Fact>

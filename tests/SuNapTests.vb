@@ -201,4 +201,16 @@ Public Class SuNapTests
     GetType(frmSuNap).GetMethod("DisCount", flags).Invoke(frm, args)
     Assert.Equal({15000.0, 7.0}, {CDbl(args(1)), CDbl(args(2))})
   End Sub
+
+  <Fact>
+  Public Sub ClosingKind_FollowsTheClockOnlyWhenTheSiteSaysSo()
+    Open()
+    Dim seek = Function(local As String, pMagam As String) As String
+                 WSREC.Local = local : WSREC.Setup173 = "" : WSREC.PMagam = pMagam
+                 Return CStr(GetType(frmSuNap).GetMethod("magamGubunSeek", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing))
+               End Function
+    snRec.Ymd = "20261214"                                   ' a Monday
+    Assert.Equal({"2", "2", "3", "1"}, {seek("", "23:59 23:59"), seek("M", "00:00 23:59"), seek("M", "00:00 00:00"), seek("M", "23:59 23:59")})
+    WSREC.Local = ""
+  End Sub
 End Class

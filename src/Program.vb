@@ -108,7 +108,7 @@ Module Program
     For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(File.ReadAllText(Path.Combine(BasePath, "schema.sql")), "CREATE TABLE IF NOT EXISTS (\w+)")
       If Array.IndexOf(periodic, m.Groups(1).Value) < 0 Then TableCreate(myCon, "", WSREC.DBDir, m.Groups(1).Value)
     Next
-    For Each ymd As String In ymds
+    For Each ymd As String In ymds.Distinct()
       TableCreate(myCon, "", WSREC.DBDir, "sn" & Strings.Left(ymd, 4))
       For i As Integer = 1 To saups
         For Each monthly As String In {"jr", "kb"}

@@ -30,7 +30,7 @@ Namespace pelnodexModCommon
     ''' <summary>Key of the encrypted columns (AES_ENCRYPT / AES_DECRYPT), from the settings.</summary>
     Public EncKey As String = ""
 
-    Private Sub UseDatabase(con As MySqlConnection, db As String)
+    Friend Sub UseDatabase(con As MySqlConnection, db As String)
       If con.State <> ConnectionState.Open Then con.Open()
       If Trim(db) <> "" AndAlso con.Database <> db Then con.ChangeDatabase(db)
     End Sub
@@ -111,8 +111,7 @@ Namespace pelnodexModCommon
     End Function
 
     Public Function userNameSeek(userId As String) As String
-      Dim dt As DataTable = clsBaseList.Query("SELECT user_name FROM member WHERE user_id = @s", userId)
-      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+      Return clsBaseList.First("SELECT user_name FROM member WHERE user_id = @s", userId)
     End Function
 
     ''' <summary>Records that the user opened a program; returns the log number for LoginLogInsert_Out.</summary>
@@ -174,8 +173,7 @@ Namespace pelnodexModCommon
 
     ''' <summary>The patient's resident number, decrypted.</summary>
     Public Function wjJuminSeek(chart As String, format As String) As String
-      Dim dt As DataTable = clsBaseList.Query("SELECT " & Decryptsql("wj_jumin", "jumin") & " FROM wj WHERE wj_chart = @s", chart)
-      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+      Return clsBaseList.First("SELECT " & Decryptsql("wj_jumin", "jumin") & " FROM wj WHERE wj_chart = @s", chart)
     End Function
 
     Public Function ktMyungSeek(code As String) As String
@@ -211,8 +209,7 @@ Namespace pelnodexModCommon
   ''' <summary>Stored settings, one row per section and key (table bl).</summary>
   Public Class clsBaseList
     Public Shared Function Seeks(section As String, key As String, column As String) As String
-      Dim dt As DataTable = Query("SELECT `" & column.Replace("`", "") & "` FROM bl WHERE bl_section = @s AND bl_key = @k", section, key)
-      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+      Return First("SELECT `" & column.Replace("`", "") & "` FROM bl WHERE bl_section = @s AND bl_key = @k", section, key)
     End Function
 
     ''' <summary>Stores value under the section and key; column names the bl column, bl_etc1 when blank.</summary>
@@ -222,10 +219,15 @@ Namespace pelnodexModCommon
       Query("INSERT INTO bl (bl_section, bl_key, `" & column & "`) VALUES (@s, @k, @v) ON DUPLICATE KEY UPDATE `" & column & "` = @v", section, key, value)
     End Sub
 
+    ''' <summary>The first value the query gives, "" when it gives no row.</summary>
+    Friend Shared Function First(sql As String, ParamArray values As Object()) As String
+      Dim dt As DataTable = Query(sql, values)
+      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+    End Function
+
     ''' <summary>Runs sql on myCon in the settings' database with the values as @s, @k, @v.</summary>
     Friend Shared Function Query(sql As String, ParamArray values As Object()) As DataTable
-      If myCon.State <> ConnectionState.Open Then myCon.Open()
-      If WSREC.DBDir <> "" AndAlso myCon.Database <> WSREC.DBDir Then myCon.ChangeDatabase(WSREC.DBDir)
+      UseDatabase(myCon, WSREC.DBDir)
       Using cmd As New MySqlCommand(sql, myCon)
         Dim names As String() = {"@s", "@k", "@v", "@w"}
         For i As Integer = 0 To values.Length - 1
@@ -255,8 +257,7 @@ Namespace pelnodexModCommon
   ''' <summary>Names of the other codes (kt).</summary>
   Public Class KtRepository
     Public Shared Function GetKtMyung(code As String) As String
-      Dim dt As DataTable = clsBaseList.Query("SELECT kt_myung FROM kt WHERE kt_code = @s", code)
-      Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+      Return clsBaseList.First("SELECT kt_myung FROM kt WHERE kt_code = @s", code)
     End Function
   End Class
 

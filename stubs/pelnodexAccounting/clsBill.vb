@@ -55,15 +55,12 @@ Public Class clsBill
       Dim db As String = Fld(WSREC, "DBDir")
       If db <> "" AndAlso con.Database <> db Then con.ChangeDatabase(db)
       ' CREATE TABLE ends a transaction, so every table is made before it starts.
-      Dim schema As String = File.ReadAllText(Path.Combine(BasePath & "", "schema.sql"))
       For Each t As String In {snTable, stTable, "misu", "tongjang", "cash", "cashlog", "card", "cardlog"}
-        Dim m As Match = Regex.Match(schema, "CREATE TABLE IF NOT EXISTS " & Regex.Replace(t, "\d+$", "") & "\s*\(([^;]*);")
-        If Not m.Success Then Throw New ApplicationException("schema.sql has no table " & t)
-        Exec("CREATE TABLE IF NOT EXISTS `" & t & "` (" & m.Groups(1).Value)
+        pelnodexModCommon.modCommon.TableCreate(con, "", db, t)
       Next
       If suname = "" Then suname = Scalar("SELECT wj_suname FROM wj WHERE wj_chart = @p0", chart) & ""
       Dim jAuto As Double = JrAuto(WSREC, WKSREC, Hanbang, saup, weibgu, chart, yuhyung, jinchal, jymd)
-      Dim key As String = EncKey(BasePath)
+      Dim key As String = pelnodexModCommon.modCommon.EncKey
 
       tx = con.BeginTransaction()
       ' The receipt number: the month's highest + 1, the first of a month yyyyMM00001.
@@ -192,30 +189,6 @@ Public Class clsBill
       For i As Integer = 0 To ps.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, ps(i)) : Next
       Return cmd.ExecuteScalar()
     End Using
-  End Function
-
-  Private Sub Exec(sql As String)
-    Using cmd As New MySqlCommand(sql, con, tx)
-      cmd.ExecuteNonQuery()
-    End Using
-  End Sub
-
-  ''' <summary>The key of the encrypted columns: the program's modCommon.EncKey, else SuClient.ini [DB] Key.</summary>
-  Private Shared Function EncKey(basePath As String) As String
-    For Each a As Assembly In AppDomain.CurrentDomain.GetAssemblies()
-      Dim t As Type = Nothing
-      Try : t = a.GetType("pelnodexModCommon.modCommon") : Catch : End Try
-      Dim fi As FieldInfo = If(t Is Nothing, Nothing, t.GetField("EncKey", BindingFlags.Public Or BindingFlags.Static))
-      If fi IsNot Nothing Then Return fi.GetValue(Nothing) & ""
-    Next
-    Dim ini As String = Path.Combine(basePath & "", "SuClient.ini"), section As String = ""
-    If Not File.Exists(ini) Then Return ""
-    For Each l As String In File.ReadAllLines(ini)
-      l = Trim(l)
-      If l.StartsWith("[") Then section = l
-      If section = "[DB]" AndAlso l.StartsWith("Key=") Then Return l.Substring(4).Trim()
-    Next
-    Return ""
   End Function
 
   ''' <summary>A settings field read late-bound; "" when the record has no such field.</summary>

@@ -32,7 +32,7 @@ Public Class clsChPrint
       Dim db As String = Fld(WSREC, "DBDir")
       If db <> "" AndAlso myCon.Database <> db Then myCon.ChangeDatabase(db)
       Using cmd As New MySqlCommand("SELECT wj_suname, CAST(AES_DECRYPT(UNHEX(wj_jumin), @k) AS CHAR) AS jumin FROM wj WHERE wj_chart = @c", myCon)
-        cmd.Parameters.AddWithValue("@k", EncKey())
+        cmd.Parameters.AddWithValue("@k", pelnodexModCommon.modCommon.EncKey)
         cmd.Parameters.AddWithValue("@c", chart)
         Using r = cmd.ExecuteReader()
           If r.Read() Then name = r(0) & "" : jumin = r(1) & ""
@@ -141,31 +141,6 @@ Public Class clsChPrint
   Private Shared Function YmdText(ymd As String) As String
     If Not ymd Like "########" Then Return ymd
     Return ymd.Substring(0, 4) & "년 " & ymd.Substring(4, 2) & "월 " & ymd.Substring(6, 2) & "일"
-  End Function
-
-  ''' <summary>The key of the encrypted columns: the program's modCommon.EncKey when loaded, else SuClient.ini [DB] Key.</summary>
-  Private Shared Function EncKey() As String
-    For Each asm In AppDomain.CurrentDomain.GetAssemblies()
-      Dim t As Type = Nothing
-      Try
-        t = asm.GetType("pelnodexModCommon.modCommon")
-      Catch
-      End Try
-      Dim f = t?.GetField("EncKey")
-      If f IsNot Nothing AndAlso f.GetValue(Nothing) & "" <> "" Then Return f.GetValue(Nothing) & ""
-    Next
-    Dim ini As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SuClient.ini")
-    If Not File.Exists(ini) Then Return ""
-    Dim section As String = ""
-    For Each line As String In File.ReadAllLines(ini)
-      line = Trim(line)
-      If line.StartsWith("[") Then
-        section = line.Trim("["c, "]"c)
-      ElseIf section.Equals("DB", StringComparison.OrdinalIgnoreCase) AndAlso line.StartsWith("Key=", StringComparison.OrdinalIgnoreCase) Then
-        Return Trim(line.Substring(4))
-      End If
-    Next
-    Return ""
   End Function
 
   Private Shared Function Fld(o As Object, name As String) As String

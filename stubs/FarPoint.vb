@@ -1629,6 +1629,16 @@ Namespace FarPoint.Win.Spread
         Public Property UseSmartPrint As Boolean
     End Class
 
+    ''' <summary>Mono's printer page (the one Graphics that reports no visible bounds, kept from page to page) places text in
+    ''' points but lines in hundredths of an inch: drawn in points scaled to hundredths, both land where they are meant to.</summary>
+    Friend Module PrinterPage
+        Friend Sub UseHundredths(g As Graphics)
+            If Not g.VisibleClipBounds.IsEmpty OrElse g.PageUnit = GraphicsUnit.Point Then Return
+            g.PageUnit = GraphicsUnit.Point
+            g.ScaleTransform(0.72F, 0.72F, Drawing2D.MatrixOrder.Append)
+        End Sub
+    End Module
+
     ''' <summary>Lays out and draws one sheet on the pages of a PrintDocument: header lines, then column headers and rows.</summary>
     Friend Class SheetPrintJob
         Private Const Px As Single = 100.0F / 96.0F      ' grid pixels to hundredths of an inch
@@ -1788,6 +1798,7 @@ Namespace FarPoint.Win.Spread
 
         Private Sub PrintPage(sender As Object, e As PrintPageEventArgs)
             Dim g = e.Graphics
+            UseHundredths(g)
             Dim area As New Rectangle(0, 0, e.MarginBounds.Width, e.MarginBounds.Height)   ' the origin is at the margins
             If _colPages Is Nothing Then Layout(g, area) : _page = 0
             Dim pages = _colPages.Count * _rowPages.Count
@@ -1991,6 +2002,9 @@ Namespace FarPoint.Win.Spread
         Public Sub PrintSheet(sheetIndex As Integer)
             Using doc = CreatePrintDocument(sheetIndex)
                 If Sheets(sheetIndex).PrintInfo.Preview Then
+                    ' Mono's preview draws every page on an image of the upright paper: a landscape sheet turns the paper instead.
+                    Dim ps = doc.DefaultPageSettings
+                    If ps.Landscape Then ps.PaperSize = New PaperSize(ps.PaperSize.PaperName, ps.PaperSize.Height, ps.PaperSize.Width) : ps.Landscape = False
                     Using dlg As New PrintPreviewDialog With {.Document = doc}
                         dlg.ShowDialog(FindForm())
                     End Using
@@ -2309,17 +2323,39 @@ Namespace FarPoint.Win.Spread
             End Using
         End Function
 
+        ''' <summary>Draws the text in the cell, aligned to the point that the alignment gives and clipped to the cell (Mono's
+        ''' printing drops a string drawn into a layout rectangle); wrapped text is first broken into the lines that fit.</summary>
         Private Shared Sub DrawText(g As Graphics, rect As Rectangle, text As String, f As Font, fore As Color,
                                     align As CellHorizontalAlignment, valign As CellVerticalAlignment, wrap As Boolean)
             If String.IsNullOrEmpty(text) Then Return
-            Using sf = CellFormat(wrap), b As New SolidBrush(fore)
+            Using sf = CellFormat(False), b As New SolidBrush(fore)
                 sf.Alignment = If(align = CellHorizontalAlignment.Right, StringAlignment.Far,
                                If(align = CellHorizontalAlignment.Center, StringAlignment.Center, StringAlignment.Near))
                 sf.LineAlignment = If(valign = CellVerticalAlignment.Top, StringAlignment.Near,
                                    If(valign = CellVerticalAlignment.Bottom, StringAlignment.Far, StringAlignment.Center))
-                g.DrawString(text, f, b, New RectangleF(rect.X + 2, rect.Y, rect.Width - 4, rect.Height), sf)
+                If wrap Then text = Wrapped(g, text, f, rect.Width - 4)
+                Dim x = If(sf.Alignment = StringAlignment.Far, rect.Right - 2, If(sf.Alignment = StringAlignment.Center, rect.X + rect.Width / 2, rect.X + 2))
+                Dim y = If(sf.LineAlignment = StringAlignment.Far, rect.Bottom, If(sf.LineAlignment = StringAlignment.Center, rect.Y + rect.Height / 2, rect.Y))
+                Dim state = g.Save()
+                g.SetClip(rect, Drawing2D.CombineMode.Intersect)
+                g.DrawString(text, f, b, New PointF(x, y), sf)
+                g.Restore(state)
             End Using
         End Sub
+
+        ''' <summary>The text with a line break wherever the next character would pass width.</summary>
+        Private Shared Function Wrapped(g As Graphics, text As String, f As Font, width As Single) As String
+            Dim lines As New List(Of String)
+            For Each para In text.Replace(vbCr, "").Split(CChar(vbLf))
+                Dim line = ""
+                For Each ch In para
+                    If line <> "" AndAlso g.MeasureString(line & ch, f).Width > width Then lines.Add(line) : line = ""
+                    line &= ch
+                Next
+                lines.Add(line)
+            Next
+            Return String.Join(vbLf, lines)
+        End Function
 
 #End Region
 

@@ -8,11 +8,15 @@ Namespace pelnodexDrawPrint
     Private _x0, _y0, _cw, _rh As Double
     Private _font As New System.Drawing.Font("돋움", 10)
 
-    ''' <summary>Lays a grid of cols units across and rows units down over the whole page
-    ''' (PageBounds), shifted by offX/offY hundredths of an inch.</summary>
+    ''' <summary>Lays a grid of cols units across and rows units down over the whole page, shifted by offX/offY
+    ''' hundredths of an inch: the preview's page image, or the paper as it prints (Mono reports a landscape
+    ''' page's PageBounds upright).</summary>
     Public Sub Set_Position(e As PrintPageEventArgs, cols As Integer, rows As Integer, offX As Integer, offY As Integer)
       _g = e.Graphics
-      Dim r As Rectangle = e.PageBounds
+      Dim r As RectangleF = _g.VisibleClipBounds
+      Dim paper As PaperSize = e.PageSettings.PaperSize
+      If r.IsEmpty Then r = If(e.PageSettings.Landscape, New RectangleF(0, 0, paper.Height, paper.Width), New RectangleF(0, 0, paper.Width, paper.Height))
+      FarPoint.Win.Spread.PrinterPage.UseHundredths(_g)
       _x0 = r.Left + offX
       _y0 = r.Top + offY
       _cw = r.Width / Math.Max(cols, 1)
@@ -31,10 +35,12 @@ Namespace pelnodexDrawPrint
                             CSng((col2 - col1) * _cw), CSng((row2 - row1) * _rh))
     End Function
 
-    ''' <summary>Draws text on one line in the cell rows row1-row2, columns col1-col2, aligned
-    ''' "L", "C" or "R" and vertically centred. The other parameters are not used.</summary>
+    ''' <summary>Draws text on one line in the cell rows row1-row2, columns col1-col2, aligned "L", "C" or "R"
+    ''' and vertically centred, at the point the alignment gives (Mono's printing drops a string drawn into a
+    ''' rectangle). The other parameters are not used.</summary>
     Public Sub myCelText_ForVB(text As String, row1 As Double, row2 As Double, col1 As Double, col2 As Double, align As String,
                                p7 As Integer, p8 As Integer, p9 As Object, p10 As Integer, p11 As Boolean, p12 As Single)
+      Dim r As RectangleF = Cell(row1, row2, col1, col2)
       Using sf As New StringFormat(StringFormatFlags.NoWrap)
         Select Case UCase(Trim(align & ""))
           Case "C" : sf.Alignment = StringAlignment.Center
@@ -42,7 +48,8 @@ Namespace pelnodexDrawPrint
           Case Else : sf.Alignment = StringAlignment.Near
         End Select
         sf.LineAlignment = StringAlignment.Center
-        _g.DrawString(text & "", _font, Brushes.Black, Cell(row1, row2, col1, col2), sf)
+        Dim x As Single = If(sf.Alignment = StringAlignment.Center, r.X + r.Width / 2, If(sf.Alignment = StringAlignment.Far, r.Right, r.X))
+        _g.DrawString(text & "", _font, Brushes.Black, New PointF(x, r.Y + r.Height / 2), sf)
       End Using
     End Sub
 

@@ -125,6 +125,12 @@ Public Class SeReceiptTests
     Dim before As Integer = PdfCount()
     Assert.Empty(Answering(Sub() frm.cmdShow.PerformClick()))
     Assert.Equal(1, NewPdfs(before))
+    Dim words As String = NewestPdfWords()
+    Assert.Contains("<page width=""841", words)
+    For Each word In {"간식비", "00003", "00000001", "4,000", "관리자", Left(Today, 4) & "년", "가나다의원"}
+      Assert.Equal(2, Split(words, ">" & word & "<").Length - 1)
+    Next
+    Assert.Equal({1, 1}, {Split(words, ">환자보관용<").Length - 1, Split(words, ">병원보관용<").Length - 1})
     Assert.Equal(4, Rows("SELECT * FROM gb").Rows.Count)
     frm.CmbGubun.SelectedIndex = 0 : frm.TxtChart.Text = "00000001" : frm.TxtInKumak.Text = "5000"
     Dim preview As Form = Nothing
@@ -187,9 +193,18 @@ Public Class SeReceiptTests
     Dim before As Integer = PdfCount()
     Answering(Sub() frm.cmdList.PerformClick())
     Assert.Equal(1, NewPdfs(before))
-    Dim preview As Form = Nothing
-    Answering(Sub() frm.btnM_ListPrev.PerformClick(), inspect:=Sub(f) preview = f)
-    Assert.IsType(Of PrintPreviewDialog)(preview)
+    Dim words As String = NewestPdfWords()
+    For Each word In {"출력일자", Format(Now, "yyyy-MM-dd"), "홍길동", "김철수", "00000002", "15,000", "3,000", "20,000"}
+      Assert.Contains(">" & word & "<", words)
+    Next
+    Dim page As Image = Nothing
+    Answering(Sub() frm.btnM_ListPrev.PerformClick(), inspect:=Sub(f)
+                                                                   Dim shown As New Printing.PreviewPrintController()
+                                                                   CType(f, PrintPreviewDialog).Document.PrintController = shown
+                                                                   CType(f, PrintPreviewDialog).Document.Print()
+                                                                   page = shown.GetPreviewPageInfo()(0).Image
+                                                                 End Sub)
+    Assert.True(page.Width > page.Height)
     Dim file As String = Path.Combine(Path.GetTempPath(), "기타수납.xlsx")
     If IO.File.Exists(file) Then IO.File.Delete(file)
     Dim texts = Answering(Sub() frm.cmdListExcel.PerformClick(), inspect:=Sub(f) SaveAs(f, file))

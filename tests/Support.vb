@@ -92,6 +92,21 @@ Public Module Keyboard
     Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0) - before
   End Function
 
+  ''' <summary>The words of the newest PDF with the page size (pdftotext -bbox), once it can be read.</summary>
+  Public Function NewestPdfWords() As String
+    Dim dir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    Dim newest As String = New DirectoryInfo(dir).GetFiles("*.pdf").OrderBy(Function(f) f.LastWriteTimeUtc).Last().FullName
+    For i As Integer = 1 To 20
+      Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-bbox """ & newest & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        If p.ExitCode = 0 AndAlso text.Contains("<word") Then Return text
+      End Using
+      Threading.Thread.Sleep(500)
+    Next
+    Return ""
+  End Function
+
   Public Function PdfCount() As Integer
     Dim dir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
     Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Length, 0)

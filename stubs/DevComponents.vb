@@ -388,6 +388,18 @@ Namespace DevComponents.DotNetBar.Controls
     Inherits ComboBox
     Public Property Style As eDotNetBarStyle
 
+    ''' <summary>With a data source, the ListControl's value; without one, the first value of the selected entry
+    ''' that csCombo.ItemsAdd put in.</summary>
+    Public Shadows Property SelectedValue As Object
+      Get
+        Dim entry As pelnodexModCommon.ComboItem = TryCast(SelectedItem, pelnodexModCommon.ComboItem)
+        Return If(DataSource Is Nothing AndAlso entry IsNot Nothing, entry.Values(0), MyBase.SelectedValue)
+      End Get
+      Set(value As Object)
+        MyBase.SelectedValue = value
+      End Set
+    End Property
+
     Protected Overrides Sub OnDrawItem(e As DrawItemEventArgs)
       e.DrawBackground()
       If e.Index >= 0 Then TextRenderer.DrawText(e.Graphics, GetItemText(Items(e.Index)), Font, e.Bounds, e.ForeColor,

@@ -656,7 +656,8 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>The value as shown (via the cell type); setting it stores the string as the value.</summary>
+        ''' <summary>The value as shown (via the cell type); setting it stores the string as the value, and an empty
+        ''' string leaves the cell empty (Nothing).</summary>
         Public Property Text As String
             Get
                 Dim ct = CellType
@@ -665,7 +666,7 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As String)
                 Dim ct = CellType
-                Value = If(ct Is Nothing, v, ct.ParseText(v))
+                Value = If(v = "", Nothing, If(ct Is Nothing, v, ct.ParseText(v)))
             End Set
         End Property
 
@@ -1881,6 +1882,7 @@ Namespace FarPoint.Win.Spread
         Private _activeSheetIndex As Integer
         Private _initializing, _settingBars As Boolean
         Private _topRow, _leftColumn As Integer
+        Private _shortcut As Boolean                     ' the last key went down with Alt or Ctrl
         Private _hPolicy, _vPolicy As ScrollBarPolicy
 
         Public Sub New()
@@ -2455,6 +2457,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>Raises KeyDown (an open editor is committed first for Enter and moving keys); unless a handler handled it,
         ''' arrow/page keys move the active cell and F2 opens the editor.</summary>
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            _shortcut = e.Alt OrElse e.Control
             Select Case e.KeyCode
                 Case Keys.Enter, Keys.Up, Keys.Down, Keys.PageUp, Keys.PageDown, Keys.Left, Keys.Right : EndEdit(True)
             End Select
@@ -2477,11 +2480,12 @@ Namespace FarPoint.Win.Spread
             e.Handled = True
         End Sub
 
-        ''' <summary>A typed character goes to the open editor, or opens one on the active cell (Space toggles a check box).</summary>
+        ''' <summary>A typed character goes to the open editor, or opens one on the active cell (Space toggles a check box);
+        ''' the character of a key pressed with Alt or Ctrl (a shortcut) does neither.</summary>
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             Dim s = ActiveSheet
-            If e.Handled OrElse s Is Nothing OrElse Char.IsControl(e.KeyChar) Then Return
+            If e.Handled OrElse s Is Nothing OrElse Char.IsControl(e.KeyChar) OrElse _shortcut Then Return
             e.Handled = True
             If _editSheet IsNot Nothing Then
                 Feed(e.KeyChar)

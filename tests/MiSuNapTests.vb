@@ -80,6 +80,20 @@ Public Class MiSuNapTests
   End Sub
 
   <Fact>
+  Public Sub AltShortcut_LeavesNoDigitInTheCell()
+    Unpaid(7000)
+    Open()
+    Check(0)
+    frm.sprMisu.Sheets(0).SetActiveCell(0, 4)
+    Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+    GetType(Control).GetMethod("ProcessDialogKey", flags).Invoke(frm.sprMisu, {Keys.Alt Or Keys.D1})   ' Alt+1 as WinForms delivers it
+    Press(frm.sprMisu, Keys.Alt Or Keys.D1)
+    GetType(Control).GetMethod("OnKeyPress", flags).Invoke(frm.sprMisu, {New KeyPressEventArgs("1"c)})
+    GetType(Control).GetMethod("ProcessDialogKey", flags).Invoke(frm.sprMisu, {Keys.Enter})
+    Assert.Equal({"7,000", ""}, {Cell(0, "현금수납"), Cell(0, "미납금액")})
+  End Sub
+
+  <Fact>
   Public Sub HeaderClick_SelectsEveryRow_AndTotalsVat()
     Unpaid(11000, "D01", "1") : Unpaid(22000, "D01", "1")
     Open()

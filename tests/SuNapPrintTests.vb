@@ -7,10 +7,11 @@ Imports pelnodexModCommon.modCommon
 Public Class SuNapPrintTests
   Implements IDisposable
   Private frm As frmSuNap
-  Private ReadOnly kb As String = WSREC.JinryoDir & "1.kb" & Left(Today, 6)
+  Private ReadOnly kb As String
 
   Public Sub New()
     Start()
+    kb = WSREC.JinryoDir & "1.kb" & Left(Today, 6)       ' the settings are read by Start
     WSREC.Setup99 = "NNNN" : WSREC.Setup230 = "N" : WSREC.Setup61 = "N"
     Exec("DELETE FROM wj", "DELETE FROM doctor", "DELETE FROM kt", "DELETE FROM bl", "DELETE FROM sn" & Left(Today, 4), "DELETE FROM " & kb,
          "INSERT INTO wj (wj_chart, wj_suname, wj_jumin) VALUES ('00000001', '홍길동', " & Encryptsql("8001011234567") & ")",
@@ -47,6 +48,19 @@ Public Class SuNapPrintTests
     Answering(Sub() frm.cmdCherPrint.PerformClick(), DialogResult.No)
     Assert.Equal(1, NewPdfs(before))
     Assert.Equal(1, Rows("SELECT * FROM sn" & Left(Today, 4)).Rows.Count)
+  End Sub
+
+  <Fact>
+  Public Sub PrintKind_GivesEachSheetItsCopyLabel()
+    Open()
+    For Each kind In {({"3", "[환자보관용]", "[약국보관용]"}), ({"1", "[약국보관용]"})}
+      csCombo.SelectedValue(frm.cmbBoType, 0) = kind(0)
+      Dim before As Integer = PdfCount()
+      Answering(Sub() frm.btnOnlyChPrint.PerformClick(), DialogResult.No)
+      Assert.Equal(1, NewPdfs(before))
+      Dim pages As String() = Split(NewestPdfWords(), "<page ").Skip(1).ToArray()
+      Assert.Equal(kind.Skip(1), pages.Select(Function(p) kind.Skip(1).Single(Function(l) p.Contains(">" & l & "<"))))
+    Next
   End Sub
 
   <Fact>

@@ -156,6 +156,15 @@ Public Class SuNapTests
   End Sub
 
   <Fact>
+  Public Sub CardOnAFirstPayment_WithoutATerminal_IsSaved()
+    NoPrescription()
+    Open()
+    TypeInto(frm.sprSn, 6, 1, "10000")                    ' nothing paid before: the earlier-payments row is empty
+    Assert.Empty(Answering(Sub() frm.cmdSave.PerformClick()))
+    Assert.Equal({5000.0, 10000.0}, {CDbl(Paid()("sn_cash")), CDbl(Paid()("sn_card"))})
+  End Sub
+
+  <Fact>
   Public Sub EachCheck_RefusesItsCase_AndSavesNothing()
     NoPrescription()
     WSREC.Setup99 = "NNYN12345678"

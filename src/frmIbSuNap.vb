@@ -308,6 +308,7 @@ Public Class frmIbSuNap
             .Magamgu = Strings.Left(cmbMagamgu.Text, 1)
             .jYmd = Replace(txtIbymd.Text, "-", "")
             .Reprint = 0
+            .CashAuth = 0
 
             .Cash = 0
             If IsNumeric(txtCashKumak.Text) Then .Cash = CDbl(txtCashKumak.Text)
@@ -337,7 +338,7 @@ Public Class frmIbSuNap
 
             ' This prompt and the stored-ID lookup in firstSetting are both skipped when Setup230
             ' starts with "Y".
-            If (.Cash > 0 Or .CashYongKumak > 0) And UCase(WSREC.Setup230) <> "Y" Then
+            If (.Cash > 0 Or .CashYongKumak > 0) And UCase(Strings.Left(WSREC.Setup230, 1)) <> "Y" Then
                 If .Cash > 0 Then
                     Dim retVal As Integer
                     retVal = MsgBox("2014년 7월 1일 부터 진료총액 10만원이상 금액은 현금영수증 발행 의무화 대상입니다." & vbNewLine & _
@@ -446,7 +447,7 @@ Public Class frmIbSuNap
 
     Private Sub txtCashKumak_Leave(sender As Object, e As EventArgs) Handles txtCashKumak.Leave, txtCashYongKumak.Leave, txtCardKumak.Leave
         If IsNumeric(sender.text) Then
-            sender.text = Format(CDbl(sender.text), "0,000")
+            sender.text = Format(CDbl(sender.text), "#,##0")
         End If
     End Sub
     Private Sub optYang_CheckedChanged(sender As Object, e As EventArgs) Handles optYang.CheckedChanged

@@ -43,14 +43,14 @@ Partial Public Class frmMiSuNap
                 With sprC
 
                     ' snRec.Saup, Jinchal and Yuhyung were cleared above, so the first checked row
-                    ' whose value isn't "99" sets each one. Every later checked row must match it.
+                    ' whose value isn't "99" sets each one. Every later checked row that isn't "99" must match it.
                     For nRow As Integer = 0 To .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
                         If .Cells(nRow, 0).Value = True Then
                             k_Count = k_Count + 1
                             '단일 사업자, 단일 진료실, 단일 유형만 처리한다
                             If snRec.Saup = "" And .Cells(nRow, .Columns("사업").Index).Value <> "99" Then
                                 snRec.Saup = .Cells(nRow, .Columns("사업").Index).Value
-                            ElseIf .Cells(nRow, .Columns("사업").Index).Value <> snRec.Saup Then
+                            ElseIf .Cells(nRow, .Columns("사업").Index).Value <> "99" And .Cells(nRow, .Columns("사업").Index).Value <> snRec.Saup Then
                                 ' The row that breaks the rule is unchecked, and Exit Sub skips
                                 ' the total recalculation.
                                 Msg("사업자가 다른 미수금은 한꺼번에 처리할수 없습니다")
@@ -59,14 +59,14 @@ Partial Public Class frmMiSuNap
                             End If
                             If snRec.Jinchal = "" And .Cells(nRow, .Columns("진찰").Index).Value <> "99" Then
                                 snRec.Jinchal = .Cells(nRow, .Columns("진찰").Index).Value
-                            ElseIf .Cells(nRow, .Columns("진찰").Index).Value <> snRec.Jinchal Then
+                            ElseIf .Cells(nRow, .Columns("진찰").Index).Value <> "99" And .Cells(nRow, .Columns("진찰").Index).Value <> snRec.Jinchal Then
                                 Msg("진료실이 다른 미수금은 한꺼번에 처리할수 없습니다")
                                 .Cells(nRow, .Columns("선택").Index).Value = False
                                 Exit Sub
                             End If
                             If snRec.Yuhyung = "" And .Cells(nRow, .Columns("유형").Index).Value <> "99" Then
                                 snRec.Yuhyung = .Cells(nRow, .Columns("유형").Index).Value
-                            ElseIf .Cells(nRow, .Columns("유형").Index).Value <> snRec.Yuhyung Then
+                            ElseIf .Cells(nRow, .Columns("유형").Index).Value <> "99" And .Cells(nRow, .Columns("유형").Index).Value <> snRec.Yuhyung Then
                                 Msg("유형이 다른 미수금은 한꺼번에 처리할수 없습니다")
                                 .Cells(nRow, .Columns("선택").Index).Value = False
                                 Exit Sub
@@ -101,7 +101,7 @@ Partial Public Class frmMiSuNap
                         If k_Count > 0 Then
                             If Not CheckDuty() Then
                                 Msg("비과세 미수건과 과세 미수건은 한꺼번에 수납할수 없습니다." & ControlChars.CrLf & "과세여부가 동일한 미수건만 선택하여 주세요!")
-                                .Cells(nRow, .Columns("선택").Index).Value = False
+                                .Cells(e.Row, .Columns("선택").Index).Value = False
                             End If
                         End If
                     Next
@@ -185,8 +185,8 @@ Partial Public Class frmMiSuNap
                         sprC.SetActiveCell(Row, Col + 1)
                     Case 7
                         rowKumakCalculate(Row, Col)
-                        ' Wraps back to row 0 once Row + 1 reaches the last row index.
-                        If sprC.RowCount - 1 <= Row + 1 Then
+                        ' Wraps back to row 0 after the last row.
+                        If sprC.RowCount - 1 < Row + 1 Then
                             sprC.SetActiveCell(0, 4)
                         Else
                             sprC.SetActiveCell(Row + 1, 4)
@@ -293,7 +293,7 @@ Partial Public Class frmMiSuNap
                         sprC.SetActiveCell(Row, Col + 1)
                     Case 7
                         rowKumakCalculate(Row, Col)
-                        If sprC.RowCount - 1 <= Row + 1 Then
+                        If sprC.RowCount - 1 < Row + 1 Then
                             sprC.SetActiveCell(0, 4)
                         Else
                             sprC.SetActiveCell(Row + 1, 4)

@@ -128,8 +128,8 @@ Partial Public Class frmMiSuNap
 
             If .CashAuth > 0 Then
                 .SinbunNum = Trim(txtCheckNO.Text)
-                ' When the identity number is empty this returns True before MakeSnbLine runs, so
-                ' snbLine keeps whatever the caller passed in.
+                ' When the identity number is empty this returns False before MakeSnbLine runs, so
+                ' the settlement stops.
                 If Trim(.SinbunNum) = "" Then
                     MsgBox("현금영수증인경우 신분확인번호를 입력하셔야합니다.!!", MsgBoxStyle.Information, "샘 플 시 스 템 (주)")
                     Return False
@@ -199,7 +199,7 @@ Partial Public Class frmMiSuNap
 
     End Function
     ''' <summary>
-    ''' Returns True when the stored totals of the checked rows with a positive snAuto exceed the
+    ''' Returns True when the stored totals of the checked rows with a positive snAuto reach the
     ''' mandatory cash-receipt limit.
     ''' </summary>
     Private Function CashYong30Check() As Boolean
@@ -244,9 +244,9 @@ Partial Public Class frmMiSuNap
             If MyList.Rows.Count > 0 Then
 
                 ' Both dates are 8-digit yyyyMMdd strings, so text comparison follows date order.
-                ' From 20140701 the limit is 100000, before it 300000, and only a sum above the
-                ' limit counts; e.g. 100000 on 20140701 returns False.
-                If CDbl(MyList.Rows(0).Item("chongkumak")) > IIf(snYmd >= "20140701", 100000, 300000) Then
+                ' From 20140701 the limit is 100000, before it 300000, and a sum from the limit up
+                ' counts; e.g. 100000 on 20140701 returns True.
+                If CDbl(MyList.Rows(0).Item("chongkumak")) >= IIf(snYmd >= "20140701", 100000, 300000) Then
                     CashYong30Check = True
                     ' The first year table over the limit ends the search with True; otherwise the
                     ' result comes from the last table checked.

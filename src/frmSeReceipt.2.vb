@@ -230,24 +230,21 @@ WHERE gb_ymd = '{0}' ", sFrDate)
         sJongbl = MySqlHelper.EscapeString(Strings.Left(txtJongbl.Text, 1))                   '종별
         sName = MySqlHelper.EscapeString(Strings.Replace(TxtName.Text, "'", "`") & "")             '성명
         sBsCode = MySqlHelper.EscapeString(Strings.Left(txtBsCode.Text, 3))                   '지정내역
-        ' A blank box is written back as "0" before the implicit conversion to Double, because ""
-        ' cannot be converted.
+        ' A blank box is written back as "0". Like txtAccKumak below, a non-numeric value counts as 0.
         If Trim(TxtInKumak.Text) = "" Then TxtInKumak.Text = "0"
-        dComjino = TxtInKumak.Text                          '입금금액
+        dComjino = If(IsNumeric(TxtInKumak.Text), CDbl(TxtInKumak.Text), 0)                          '입금금액
         sComjiUser = MySqlHelper.EscapeString(Strings.Replace(TxtUser.Text, "'", "`") & "")        '입금자
         sHbUser = MySqlHelper.EscapeString(Strings.Replace(TxtHbUser.Text, "'", "`") & "")         '환불자
         If Trim(TxtHbKumak.Text) = "" Then TxtHbKumak.Text = "0"
-        dHbKumak = TxtHbKumak.Text                          '환불금액
+        dHbKumak = If(IsNumeric(TxtHbKumak.Text), CDbl(TxtHbKumak.Text), 0)                          '환불금액
         sYmd = Format(tdbDate.Value, "yyyyMMdd")            '발행일자
-        ' hh is the 12-hour clock, so 14:30 is stored as "0230" with no AM/PM.
-        sTime = Format(Date.Now, "hh:mm")                   '발행시간
+        ' HH is the 24-hour clock, so 14:30 is stored as "1430".
+        sTime = Format(Date.Now, "HH:mm")                   '발행시간
         sTime = Strings.Replace(sTime, ":", "")                     '발행시간
         If Trim(TxtInKumakCard.Text) = "" Then TxtInKumakCard.Text = "0"
-        dKumakCard = TxtInKumakCard.Text                    '입금금액
+        dKumakCard = If(IsNumeric(TxtInKumakCard.Text), CDbl(TxtInKumakCard.Text), 0)                    '입금금액
         sMemo = MySqlHelper.EscapeString(Strings.Replace(txtMemo.Text, "'", "`") & "")             '메모
         sSex = MySqlHelper.EscapeString(TxtSex.Text)                                  '성별
-        ' Unlike the other amounts, a non-numeric value here falls back to 0 instead of being
-        ' converted directly.
         dAccKumak = If(IsNumeric(txtAccKumak.Text), CDbl(txtAccKumak.Text), 0)  '비급여 금액
 
 

@@ -372,6 +372,7 @@ Partial Public Class frmSeReceipt
 
         Ymd = frm.sYmd
         Num = frm.sNum
+        frm.Dispose()
 
         ' A receipt is loaded only when the dialog returns both a date and a number.
         If Ymd <> "" And Num <> "" Then

@@ -32,9 +32,11 @@ Partial Public Class frmSeReceipt
             objPreView.ClientSize = New Size(1000, 1500)
             objPreView.Document = objPrt
             objPreView.ShowDialog()
+            objPreView.Dispose()
         Else
             objPrt.Print()
         End If
+        objPrt.Dispose()
     End Sub
 
     Private Sub YPrint(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)

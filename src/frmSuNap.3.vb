@@ -266,9 +266,10 @@ Partial Public Class frmSuNap
                         sunapKumak = -SnRound(-sunapKumak)
                     End If
                 End If
-                ' From here on this branch uses the stored saR.sunapKumak, which overwrites the
-                ' value computed above.
-                sunapKumak = .sunapKumak
+                ' A positive stored amount replaces the computed one.
+                If .sunapKumak > 0 Then
+                    sunapKumak = .sunapKumak
+                End If
                 .dcKumak = bonKumak - sunapKumak
             End If
             If Trim(.Duty) = "1" Then

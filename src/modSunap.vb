@@ -37,7 +37,7 @@ Module modSunap
                                              ByVal lpKeyName As String, _
                                              ByVal lpDefault As String, _
                                              ByVal lpReturnedString As String, _
-                                             ByVal nSize As Long, _
+                                             ByVal nSize As Integer, _
                                              ByVal lpFileName As String) As Long
 
 
@@ -1289,7 +1289,7 @@ L0:
         .Marry = Trim(rx(0)("wj_etc2") & "")
         .motherJumin = Trim(rx(0)("wj_etc3") & "")
         .Etc4 = Trim(rx(0)("wj_etc4") & "")
-        .hpTel = Trim(rx(0)("wj_etc5") & "")
+        .Etc5 = Trim(rx(0)("wj_etc5") & "")
         .motherName = Trim(rx(0)("wj_etc6") & "")
         .Pregnant = Trim(rx(0)("wj_etc7") & "")
         .Etc8 = Trim(rx(0)("wj_etc8") & "")
@@ -1345,7 +1345,7 @@ L0:
       strSql = strSql & vbLf & " NULL, DATE_FORMAT(now(),'%Y%m%d%H%i%s'), " & .Auto & ", 1, '" & SqlStr(.Chart) & "', '" & SqlStr(.Suname) & "', " & Encryptsql(.Jumin) & ", '" & SqlStr(.Tel) & "', '" & SqlStr(.Post) & "', '" & SqlStr(.Bunji) & "', '" & SqlStr(.Gongje) & "', '" & SqlStr(.Fymd) & "', "
       strSql = strSql & vbLf & " '" & SqlStr(.Lymd) & "', '" & SqlStr(.Chamgo) & "', '" & SqlStr(.Kwamok) & "', '" & SqlStr(.Jinchal) & "', '" & SqlStr(.Xray) & "', '" & SqlStr(.ibDC) & "', '" & SqlStr(.weDC) & "', '" & SqlStr(.Mansung) & "', '" & USERNAME & "', "
       strSql = strSql & vbLf & " '" & SqlStr(.hpTel) & "', '" & SqlStr(.Email) & "', '" & SqlStr(.Hanbang) & "', '" & SqlStr(.bigupChk) & "', '" & SqlStr(.Marry) & "', '" & SqlStr(.motherJumin) & "', '" & SqlStr(.Um) & "', '" & SqlStr(.Black) & "', '" & SqlStr(.Memo) & "', "
-      strSql = strSql & vbLf & " '" & SqlStr(.Wekuk) & "', '" & SqlStr(.birthDay) & "', '" & SqlStr(.Etc4) & "', '" & SqlStr(.hpTel) & "', '" & SqlStr(.motherName) & "', '" & SqlStr(.Pregnant) & "', '" & SqlStr(.Etc8) & "',  "
+      strSql = strSql & vbLf & " '" & SqlStr(.Wekuk) & "', '" & SqlStr(.birthDay) & "', '" & SqlStr(.Etc4) & "', '" & SqlStr(.Etc5) & "', '" & SqlStr(.motherName) & "', '" & SqlStr(.Pregnant) & "', '" & SqlStr(.Etc8) & "',  "
       ' The log stores the address as Juso and Bunji joined by a space, in one field.
       strSql = strSql & vbLf & " '" & SqlStr(.Juso & " " & .Bunji) & "', " & .ptSeq & ", '" & COMNAME & "', '1', '" & SqlStr(etc10) & "', '" & WSREC.Setup237 & "' ) "
       My_EXECUTE(myCon, strSql, WSREC.DBDir)

@@ -27,7 +27,7 @@ Namespace pelnodexCalculateStructure
     ''' <summary>Patient master row (wj).</summary>
     Public Structure wjRecord
       Public Auto, bigupChk, birthDay, Black, Bunji, Chamgo, Chart, Email As String
-      Public Etc10, Etc11, Etc12, Etc13, Etc14, Etc15, Etc4, Etc8 As String
+      Public Etc10, Etc11, Etc12, Etc13, Etc14, Etc15, Etc4, Etc5, Etc8 As String
       Public Etc9, Fymd, Gongje, Hanbang, hpTel, ibDC, Jinchal, Jumin As String
       Public Juso, Kwamok, Lymd, Mansung, Marry, Memo, motherJumin, motherName As String
       Public Post, Pregnant, Suname, Tel, Um, weDC, Wekuk, Xray As String

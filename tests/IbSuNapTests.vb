@@ -11,6 +11,7 @@ Public Class IbSuNapTests
   Public Sub New()
     Start()
     WSREC.Setup99 = "NNNN" : WSREC.Setup230 = "N"
+    snbR.Initialize()                                        ' as in a new run of the program
     Exec("DELETE FROM wj", "DELETE FROM doctor", "DELETE FROM br", "DELETE FROM " & sn, "DELETE FROM tongjang", "DELETE FROM cash",
          "INSERT INTO doctor (doctor_code, doctor_myung, doctor_saup, doctor_hanbang, doctor_ymd) VALUES ('01', '김의사', '1', 'N', '20200101'), ('02', '박한의', '1', 'Y', '20200101')",
          "INSERT INTO br (br_code, br_myung, br_username, br_toyak) VALUES ('5001', '국민은행', '병원', '111-22')")
@@ -57,9 +58,13 @@ Public Class IbSuNapTests
   End Sub
 
   <Fact>
-  Public Sub Save_StoresTheInterimPayment_AndRefusesZeroOrAnUnknownDoctor()
+  Public Sub Save_StoresTheInterimPayment_AndRefusesZeroAnUnknownDoctorOrACashReceiptWithoutId()
     Open()
     Assert.Contains("수납할 금액을 입력하세요", Answering(Sub() frm.cmdSave.PerformClick()).Single())
+    frm.txtCashYongKumak.Text = "50000" : frm.txtCheckNO.Text = ""
+    Assert.Contains("신분확인번호를 입력하셔야합니다", Answering(Sub() frm.cmdSave.PerformClick()).Last())
+    Assert.False(frm.IsDisposed)
+    frm.txtCashYongKumak.Text = ""
     frm.txtCardKumak.Text = "50000"
     frm.cmbJinchal.Text = "99 없음"
     Answering(Sub() frm.cmdSave.PerformClick())

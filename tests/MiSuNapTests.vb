@@ -76,7 +76,16 @@ Public Class MiSuNapTests
     Assert.Contains("진료실이 다른", Answering(Sub() Check(1)).Single())
     Assert.False(CBool(frm.sprMisu.Sheets(0).Cells(1, 0).Value))
     Assert.Contains("과세 미수건은 한꺼번에", Answering(Sub() Check(2)).Single())
-    Assert.False(CBool(frm.sprMisu.Sheets(0).Cells(0, 0).Value) And CBool(frm.sprMisu.Sheets(0).Cells(2, 0).Value))
+    Assert.Equal({True, False}, {CBool(frm.sprMisu.Sheets(0).Cells(0, 0).Value), CBool(frm.sprMisu.Sheets(0).Cells(2, 0).Value)})
+  End Sub
+
+  <Fact>
+  Public Sub Selection_TakesACode99RowWithTheOthers()
+    Unpaid(5000) : Unpaid(3000, "99")
+    Open()
+    Check(0)
+    Assert.Empty(Answering(Sub() Check(1)))
+    Assert.Equal("8,000", frm.txtSunapKumak.Text)
   End Sub
 
   <Fact>
@@ -153,6 +162,10 @@ Public Class MiSuNapTests
     Check(0)
     Assert.Contains("현금영수증 발행 의무화", Answering(Sub() frm.cmdSave.PerformClick(), DialogResult.Cancel).Single())
     Assert.Equal(0, Rows("SELECT * FROM " & sn & " WHERE sn_sunapgu = '6'").Rows.Count)
+    frm.txtCheckNO.Text = ""
+    Assert.Contains("신분확인번호를 입력하셔야합니다", Answering(Sub() frm.cmdSave.PerformClick(), DialogResult.Yes).Last())
+    Assert.Equal(0, Rows("SELECT * FROM " & sn & " WHERE sn_sunapgu = '6'").Rows.Count)
+    frm.txtCheckNO.Text = "8001011234567"
     Answering(Sub() frm.cmdSave.PerformClick(), DialogResult.Yes)
     Dim settle As DataRow = Rows("SELECT * FROM " & sn & " WHERE sn_sunapgu = '6'").Rows.Cast(Of DataRow).Single()
     Assert.Equal({0.0, 40000.0}, {CDbl(settle("sn_cash")), CDbl(settle("sn_cashyongkumak"))})

@@ -116,6 +116,20 @@ Public Class SeReceiptTests
     frm.CmbGubun.SelectedIndex = -1 : frm.TxtChart.Text = "00000009"
     Assert.Contains("영수증구분을 확인하세요.", Answering(Sub() frm.cmdSave.PerformClick()).Single())
     Assert.Equal(4, Rows("SELECT * FROM gb").Rows.Count)
+
+    frm.CmbGubun.SelectedIndex = 1 : frm.TxtNum.Text = "00004" : frm.TxtInKumak.Text = "5000" : frm.TxtHbKumak.Text = "-"
+    Dim shift As Integer = (15 - Date.UtcNow.Hour + 36) Mod 24 - 12  ' a clock that reads 15:00 or so
+    Environment.SetEnvironmentVariable("TZ", "Etc/GMT" & If(shift > 0, "-", "+") & Math.Abs(shift))
+    TimeZoneInfo.ClearCachedData()
+    Try
+      Assert.Empty(Answering(Sub() frm.cmdSave.PerformClick()))
+    Finally
+      Environment.SetEnvironmentVariable("TZ", Nothing)
+      TimeZoneInfo.ClearCachedData()
+    End Try
+    Dim afternoon As DataRow = Rows("SELECT * FROM gb WHERE gb_num = '00004'").Rows(0)
+    Assert.InRange(CInt(Left(afternoon("gb_time"), 2)), 13, 23)
+    Assert.Equal(0.0, CDbl(afternoon("gb_hbkumak")))
   End Sub
 
   <Fact>

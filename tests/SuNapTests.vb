@@ -50,6 +50,9 @@ Public Class SuNapTests
     Assert.Equal({"01 직원할인", "02 기타할인"}, CType(frm.sprSn.Sheets(0).Cells(11, 1).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).Items)
     Assert.Equal(1, frm.cmbBank.Items.Count)
     Assert.StartsWith("2", Cell(14))
+    frm.Close()
+    Open("0")                                                ' no stored amount: the share is computed
+    Assert.Equal({"15,000", "15,000"}, {frm.sprSn.Sheets(0).Cells(4, 2).Text, Cell(8)})
   End Sub
 
   <Fact>

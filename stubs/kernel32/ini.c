@@ -68,7 +68,7 @@ static int value_of(const char *line, const char *key, char *val, size_t n) {
 }
 
 long GetPrivateProfileStringA(const char *app, const char *key, const char *def,
-                              char *ret, long size, const char *file) {
+                              char *ret, int size, const char *file) {
     char path[4096], line[4096], sec[1024], val[4096];
     int in = 0, found = 0;
     FILE *f;

@@ -2,7 +2,7 @@ Imports cybeLio
 Imports cybeLio.modSunap
 Imports pelnodexModCommon.modCommon
 
-''' <summary>Medical-aid approval on the outpatient screen (O4, O5).</summary>
+''' <summary>Medical-aid approval on the outpatient screen.</summary>
 Public Class CareTests
   Implements IDisposable
   Private frm As frmSuNap

@@ -2,7 +2,7 @@ Imports cybeLio
 Imports cybeLio.modSunap
 Imports pelnodexModCommon.modCommon
 
-''' <summary>The inpatient interim payment screen, frmIbSuNap (I1-I4).</summary>
+''' <summary>The inpatient interim payment screen, frmIbSuNap.</summary>
 Public Class IbSuNapTests
   Implements IDisposable
   Private frm As frmIbSuNap

@@ -2,7 +2,7 @@ Imports cybeLio
 Imports cybeLio.modSunap
 Imports pelnodexModCommon.modCommon
 
-''' <summary>The unpaid-balance settlement screen, frmMiSuNap (U1-U4), and its opening from the outpatient screen (O8).</summary>
+''' <summary>The unpaid-balance settlement screen, frmMiSuNap, and its opening from the outpatient screen.</summary>
 Public Class MiSuNapTests
   Implements IDisposable
   Private frm As frmMiSuNap

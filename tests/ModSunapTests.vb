@@ -1,7 +1,7 @@
 Imports cybeLio.modSunap
 Imports pelnodexModCommon.modCommon
 
-''' <summary>The shared module's public calls (M1-M7) against the database.</summary>
+''' <summary>The shared module's public calls against the database.</summary>
 Public Class ModSunapTests
   Public Sub New()
     Start()

@@ -1,6 +1,6 @@
 Imports cybeLio
 
-''' <summary>The receipt history screen (H1) and the start that opens it (S1).</summary>
+''' <summary>The receipt history screen and the start that opens it.</summary>
 Public Class RcHistoryTests
   Public Sub New()
     Exec("DELETE FROM gb",

@@ -2,7 +2,7 @@ Imports cybeLio
 Imports cybeLio.modSunap
 Imports pelnodexModCommon
 
-''' <summary>The other-receipts screen, frmSeReceipt (E1-E10), opened as the start opens it.</summary>
+''' <summary>The other-receipts screen, frmSeReceipt, opened as the start opens it.</summary>
 Public Class SeReceiptTests
   Implements IDisposable
   Private frm As frmSeReceipt

@@ -3,7 +3,7 @@ Imports cybeLio.modSunap
 Imports pelnodexModCommon
 Imports pelnodexModCommon.modCommon
 
-''' <summary>Outpatient screen: prescription print and preview (O6), reason codes (O7), screen layout (O9).</summary>
+''' <summary>Outpatient screen: prescription print and preview, reason codes, screen layout.</summary>
 Public Class SuNapPrintTests
   Implements IDisposable
   Private frm As frmSuNap

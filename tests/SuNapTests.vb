@@ -2,7 +2,7 @@ Imports cybeLio
 Imports cybeLio.modSunap
 Imports pelnodexModCommon
 
-''' <summary>The outpatient payment screen, frmSuNap (O1-O3, O10) and the accounting behind it (M8).</summary>
+''' <summary>The outpatient payment screen, frmSuNap, and the accounting behind it.</summary>
 Public Class SuNapTests
   Implements IDisposable
   Private frm As frmSuNap

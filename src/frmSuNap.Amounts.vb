@@ -217,7 +217,7 @@ Partial Public Class frmSuNap
     ''' <param name="sender"></param> 
     ''' <param name="e"></param> 
     ''' <remarks></remarks> 
-    Private Sub cmcExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
+    Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
         Me.Close()
     End Sub
 
@@ -376,19 +376,19 @@ Partial Public Class frmSuNap
     ''' <remarks></remarks> 
     Private Sub kumakCalculate(ByVal Row As Integer, ByVal Col As Integer)
         Dim ActualSunap As Double = 0       '실제수령금액
-        Dim bonSunapKumak As Double = 0    '보증금 수납액
-        Dim gaBulKumak As Double = 0       '가불금 수령액
+        Dim cashYongKumak As Double = 0    '현금영수증
+        Dim cashKumak As Double = 0       '현금수납
         Dim hwanBul As Double = 0             '환불금액
-        Dim gaBulMiSoo As Double = 0
+        Dim misuKumak As Double = 0
         Dim bonKumak As Double = 0         '환자부담금'
 
-        Dim O2 As Double = 0 'cardMoney
-        Dim w4 As Double = 0
-        Dim w5 As Double = 0
-        Dim xAdd1 As Double = 0
-        Dim xAdd2 As Double = 0
-        Dim xAdd3 As Double = 0
-        Dim Q6 As Double = 0
+        Dim sunapKumak As Double = 0
+        Dim cardKumak As Double = 0
+        Dim dcKumak As Double = 0
+        Dim vatKumak As Double = 0
+        Dim prevMisuKumak As Double = 0
+        Dim prevDcKumak As Double = 0
+        Dim amountKumak As Double = 0
         Dim t As FarPoint.Win.Spread.SheetView
         t = sprSn.ActiveSheet
 
@@ -399,88 +399,89 @@ Partial Public Class frmSuNap
         If IsNumeric(t.Cells(19, 1).Value) Then     '실수령액
             ActualSunap = CDbl(t.Cells(19, 1).Value)
         End If
-        If IsNumeric(t.Cells(20, 1).Value) Then     '카드액
-            xAdd3 = CDbl(t.Cells(20, 1).Value)
+        If IsNumeric(t.Cells(20, 1).Value) Then     '기납할인금액
+            prevDcKumak = CDbl(t.Cells(20, 1).Value)
         End If
-        If IsNumeric(t.Cells(21, 1).Value) Then     '현금 영수증액
-            xAdd2 = CDbl(t.Cells(21, 1).Value)
-        End If
-
-        If IsNumeric(t.Cells(6, 1).Value) Then      '보증금수납액
-            w4 = CDbl(t.Cells(6, 1).Value)
+        If IsNumeric(t.Cells(21, 1).Value) Then     '기납미수금액
+            prevMisuKumak = CDbl(t.Cells(21, 1).Value)
         End If
 
-        If IsNumeric(t.Cells(7, 1).Value) Then      'hwanboKumak
-            bonSunapKumak = CDbl(t.Cells(7, 1).Value)
+        If IsNumeric(t.Cells(6, 1).Value) Then      '카드수납
+            cardKumak = CDbl(t.Cells(6, 1).Value)
         End If
 
-        If IsNumeric(t.Cells(8, 1).Value) Then      'gabulSunap
-            gaBulKumak = CDbl(t.Cells(8, 1).Value)
+        If IsNumeric(t.Cells(7, 1).Value) Then      '현금영수증
+            cashYongKumak = CDbl(t.Cells(7, 1).Value)
+        End If
+
+        If IsNumeric(t.Cells(8, 1).Value) Then      '현금수납
+            cashKumak = CDbl(t.Cells(8, 1).Value)
         End If
         If IsNumeric(t.Cells(10, 1).Value) Then
-            w5 = CDbl(t.Cells(10, 1).Value)
+            dcKumak = CDbl(t.Cells(10, 1).Value)
         End If
         If IsNumeric(t.Cells(12, 1).Value) Then
-            gaBulMiSoo = CDbl(t.Cells(12, 1).Value)
+            misuKumak = CDbl(t.Cells(12, 1).Value)
         End If
         If IsNumeric(t.Cells(22, 1).Value) Then
             hwanBul = CDbl(t.Cells(12, 1).Value)
         End If
 
         t = Nothing
-        ' Card (row 20) and cash receipt (row 21) already count as received before the split is
-        ' done.
-        ActualSunap = ActualSunap + xAdd3 + xAdd2
+        ' The earlier discount (row 20) and unpaid amount (row 21) already count as received
+        ' before the split is done.
+        ActualSunap = ActualSunap + prevDcKumak + prevMisuKumak
         Select Case Row
             Case 6
                 ' Row 6 has priority, then row 7, then row 8. The trimmed values return ByRef and
                 ' are written back to rows 6 to 8.
-                O2 = sunapKumakCalculate(bonKumak - ActualSunap, w4, bonSunapKumak, gaBulKumak)    'c199
+                sunapKumak = sunapKumakCalculate(bonKumak - ActualSunap, cardKumak, cashYongKumak, cashKumak)    'c199
                 ' Row 10 takes whatever the three amounts leave uncovered.
-                w5 = bonKumak - ActualSunap - O2
-                gaBulMiSoo = 0
+                dcKumak = bonKumak - ActualSunap - sunapKumak
+                misuKumak = 0
             Case 7
-                O2 = sunapKumakCalculate(bonKumak - ActualSunap, bonSunapKumak, w4, gaBulKumak)
-                w5 = bonKumak - ActualSunap - O2
-                gaBulMiSoo = 0
+                sunapKumak = sunapKumakCalculate(bonKumak - ActualSunap, cashYongKumak, cardKumak, cashKumak)
+                dcKumak = bonKumak - ActualSunap - sunapKumak
+                misuKumak = 0
             Case 8
-                O2 = sunapKumakCalculate(bonKumak - ActualSunap, gaBulKumak, w4, bonSunapKumak)
-                w5 = bonKumak - ActualSunap - O2
-                gaBulMiSoo = 0
+                sunapKumak = sunapKumakCalculate(bonKumak - ActualSunap, cashKumak, cardKumak, cashYongKumak)
+                dcKumak = bonKumak - ActualSunap - sunapKumak
+                misuKumak = 0
             ' Row 10 was edited, so the three amounts are only summed, not trimmed. Any shortfall
             ' goes to row 12 and is never below 0.
             Case 10
 
-                O2 = (gaBulKumak + bonSunapKumak + w4)
-                gaBulMiSoo = bonKumak - ActualSunap - (O2 + w5)
-                If gaBulMiSoo < 0 Then
-                    gaBulMiSoo = 0
+                sunapKumak = (cashKumak + cashYongKumak + cardKumak)
+                misuKumak = bonKumak - ActualSunap - (sunapKumak + dcKumak)
+                If misuKumak < 0 Then
+                    misuKumak = 0
                 End If
             ' Row 12 was edited, so rows 10 and 12 keep their entered values.
             Case 12
-                O2 = (gaBulKumak + bonSunapKumak + w4)
+                sunapKumak = (cashKumak + cashYongKumak + cardKumak)
         End Select
         ' The refund is the remainder and goes negative when more is paid than owed.
-        hwanBul = bonKumak - ActualSunap - (O2 + w5 + gaBulMiSoo)
+        hwanBul = bonKumak - ActualSunap - (sunapKumak + dcKumak + misuKumak)
 
-        ' VAT is split out only when Duty is "1"; otherwise rows 17 and 18 stay 0. Example: O2
-        ' 11,000 gives 11,000 / 1.1 = 10,000, so VAT is 1,000 and the net amount is 10,000.
+        ' VAT is split out only when Duty is "1"; otherwise rows 17 and 18 stay 0. Example:
+        ' sunapKumak 11,000 gives 11,000 / 1.1 = 10,000, so VAT is 1,000 and the net amount is
+        ' 10,000.
         If Trim(saR.Duty) = "1" Then     '부가세 사용 
-            xAdd1 = O2 - Round(O2 / 1.1, 0)
-            Q6 = O2 - xAdd1
+            vatKumak = sunapKumak - Round(sunapKumak / 1.1, 0)
+            amountKumak = sunapKumak - vatKumak
         End If
 
         With sprSn.ActiveSheet
             ' "#,###" shows zero as an empty cell. IsNumeric is False on that, so it reads back as
             ' 0.
-            .Cells(6, 1).Text = Format(w4, "#,###")
-            .Cells(7, 1).Text = Format(bonSunapKumak, "#,###")
-            .Cells(8, 1).Text = Format(gaBulKumak, "#,###")
-            .Cells(9, 1).Text = Format(O2, "#,###")
-            .Cells(10, 1).Text = Format(w5, "#,###")
-            .Cells(12, 1).Text = Format(gaBulMiSoo, "#,###")
-            .Cells(17, 1).Text = Format(Q6, "#,###")
-            .Cells(18, 1).Text = Format(xAdd1, "#,###")
+            .Cells(6, 1).Text = Format(cardKumak, "#,###")
+            .Cells(7, 1).Text = Format(cashYongKumak, "#,###")
+            .Cells(8, 1).Text = Format(cashKumak, "#,###")
+            .Cells(9, 1).Text = Format(sunapKumak, "#,###")
+            .Cells(10, 1).Text = Format(dcKumak, "#,###")
+            .Cells(12, 1).Text = Format(misuKumak, "#,###")
+            .Cells(17, 1).Text = Format(amountKumak, "#,###")
+            .Cells(18, 1).Text = Format(vatKumak, "#,###")
             .Cells(22, 1).Text = Format(hwanBul, "#,###")
 
         End With
@@ -522,51 +523,51 @@ Partial Public Class frmSuNap
     ''' (cash button). Totals in rows 9 onward are not recomputed here.
     ''' </summary>
     Private Sub kumakMerge(ByVal Index As Integer)
-        Dim P1 As Double
-        Dim P2 As Double
-        Dim P3 As Double
-        Dim w4 As Double
+        Dim cardKumak As Double
+        Dim cashYongKumak As Double
+        Dim cashKumak As Double
+        Dim sunapKumak As Double
         Dim t As FarPoint.Win.Spread.SheetView
 
         t = sprSn.ActiveSheet
-        P1 = 0
-        If IsNumeric(t.Cells(6, 1).Text) Then           '보증금 수납액
-            P1 = CDbl(t.Cells(6, 1).Text)
+        cardKumak = 0
+        If IsNumeric(t.Cells(6, 1).Text) Then           '카드수납
+            cardKumak = CDbl(t.Cells(6, 1).Text)
         End If
-        P2 = 0
-        If IsNumeric(t.Cells(7, 1).Text) Then           '가불금 수령액
-            P2 = CDbl(t.Cells(7, 1).Text)
+        cashYongKumak = 0
+        If IsNumeric(t.Cells(7, 1).Text) Then           '현금영수증
+            cashYongKumak = CDbl(t.Cells(7, 1).Text)
         End If
-        P3 = 0
-        If IsNumeric(t.Cells(8, 1).Text) Then           '현금카드 부담금 
-            P3 = CDbl(t.Cells(8, 1).Text)
+        cashKumak = 0
+        If IsNumeric(t.Cells(8, 1).Text) Then           '현금수납
+            cashKumak = CDbl(t.Cells(8, 1).Text)
         End If
 
         t = Nothing
         ' With all three at 0 the sheet is left untouched.
-        If P1 = 0 And P2 = 0 And P3 = 0 Then
+        If cardKumak = 0 And cashYongKumak = 0 And cashKumak = 0 Then
             Return
         End If
-        w4 = P1 + P2 + P3
+        sunapKumak = cardKumak + cashYongKumak + cashKumak
         Select Case Index
             Case 0
                 With sprSn.ActiveSheet
                     ' "#,##0" shows 0 instead of a blank here.
-                    .Cells(6, 1).Text = Format(w4, "#,##0")           '카드액
+                    .Cells(6, 1).Text = Format(sunapKumak, "#,##0")           '카드액
                     .Cells(7, 1).Text = 0
                     .Cells(8, 1).Text = 0
                 End With
             Case 1
                 With sprSn.ActiveSheet
                     .Cells(6, 1).Text = 0           '카드액
-                    .Cells(7, 1).Text = Format(w4, "#,##0")
+                    .Cells(7, 1).Text = Format(sunapKumak, "#,##0")
                     .Cells(8, 1).Text = 0
                 End With
             Case Else
                 With sprSn.ActiveSheet
                     .Cells(6, 1).Text = 0          '카드액
                     .Cells(7, 1).Text = 0
-                    .Cells(8, 1).Text = Format(w4, "#,##0")
+                    .Cells(8, 1).Text = Format(sunapKumak, "#,##0")
                 End With
 
         End Select

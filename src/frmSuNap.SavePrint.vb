@@ -107,7 +107,7 @@ Partial Public Class frmSuNap
     ''' Prescription path: unlike mode 2, it prints the prescription whatever the payment code,
     ''' unless Hanbang is set.
     ''' </summary>
-    Private Sub btnCherPrint_Click(sender As Object, e As EventArgs) Handles cmdCherPrint.Click
+    Private Sub cmdCherPrint_Click(sender As Object, e As EventArgs) Handles cmdCherPrint.Click
 
         Dim rtn As Boolean
 

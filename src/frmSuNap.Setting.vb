@@ -16,9 +16,9 @@ Partial Public Class frmSuNap
 
 
     Public Function firstSetting() As Boolean
-        Dim sayu As String = ""
-        Dim appNO As String = ""
-        Dim appYMD As String = ""
+        Dim authGu2 As String = ""
+        Dim checkNo As String = ""
+        Dim authGu1 As String = ""
 
 
         Call LoadLayout(Me, LAYOUT_KEY)
@@ -63,13 +63,13 @@ Partial Public Class frmSuNap
         ' When Setup230 starts with "Y", txtCheckNO and the cash-receipt options are left as they
         ' are.
         If Strings.Left(WSREC.Setup230, 1) <> "Y" Then
-            Call WjEtc10Read(snRec.Chart, appNO, appYMD, sayu)
-            ' With no stored approval number, the resident number is offered as the receipt number
+            Call WjEtc10Read(snRec.Chart, checkNo, authGu1, authGu2)
+            ' With no stored ID number, the resident number is offered as the receipt number
             ' instead.
-            If Trim(appNO) <> "" Then
-                If Val(appYMD) = 1 Then optCashGubun1_2.Checked = True
-                If Val(sayu) <> 1 Then optCashGubun2_2.Checked = True
-                txtCheckNO.Text = appNO
+            If Trim(checkNo) <> "" Then
+                If Val(authGu1) = 1 Then optCashGubun1_2.Checked = True
+                If Val(authGu2) <> 1 Then optCashGubun2_2.Checked = True
+                txtCheckNO.Text = checkNo
             Else
                 txtCheckNO.Text = saR.Jumin
             End If
@@ -174,11 +174,11 @@ Partial Public Class frmSuNap
     Private Function magamGubunSeek() As String
 
         Dim gubun As String
-        Dim weekday_1 As Integer
+        Dim visitWeekday As Integer
 
         ' Weekday uses Sunday = 1, so 7 is Saturday; Sunday takes the weekday branch. Format turns
         ' 20240315 into "2024-03-15" before CDate.
-        weekday_1 = Weekday(CDate(Format(Val(snRec.Ymd), "0000-00-00")))
+        visitWeekday = Weekday(CDate(Format(Val(snRec.Ymd), "0000-00-00")))
 
         ' PMagam holds two times, in characters 1–5 and 7–11.
         Dim NTime As String = Strings.Left(WSREC.PMagam, 5)    '평일 오픈 시간
@@ -191,7 +191,7 @@ Partial Public Class frmSuNap
         gubun = "2"
 
         If WSREC.Local = "M" Or UCase(WSREC.Setup173) = "Y" Then
-            If (weekday_1) <> (7) Then    '평일
+            If (visitWeekday) <> (7) Then    '평일
                 ' Times are compared as zero-padded "HH:mm" strings. With NTime 09:00 and ETime
                 ' 18:00, 19:30 gives "3" and 08:10 gives "1". No "HH:mm" value reaches "24:00", so
                 ' the evening test only checks the lower bound.
@@ -202,7 +202,7 @@ Partial Public Class frmSuNap
                 Else
                     gubun = "1"
                 End If
-            ElseIf (weekday_1) = (7) Then      '토요일
+            ElseIf (visitWeekday) = (7) Then      '토요일
                 If (nowTime) >= NTime And (nowTime) < STime Then
                     gubun = "2"
                 ElseIf (nowTime) >= STime And (nowTime) < "24:00" Then

@@ -19,9 +19,9 @@ Public Class frmIbSuNap
     , ByVal Suname As String, ByVal Ibymd As String, ByVal bsCode As String _
     , ByVal tSaup As String, ByVal tJinchal As String, ByVal tJongbl As String, ByVal tDrg As String _
     , ByVal tKwamok As String, ByVal tJumin As String) As Boolean
-        Dim TongjangNumber As String = ""
-        Dim CheckNum As String = ""
-        Dim JinryoGubun As String = ""
+        Dim CheckNo As String = ""
+        Dim AuthGu1 As String = ""
+        Dim AuthGu2 As String = ""
 
         txtChart.Text = Chart
         txtYuhyung.Text = Yuhyung
@@ -41,19 +41,19 @@ Public Class frmIbSuNap
         Hanbang = (UCase(WKSREC(Saup).kSetup11) = "Y")
 
         If Strings.Left(WSREC.Setup230, 1) <> "Y" Then
-            Call WjEtc10Read(Chart, TongjangNumber, CheckNum, JinryoGubun)
+            Call WjEtc10Read(Chart, CheckNo, AuthGu1, AuthGu2)
 
-            If Val(CheckNum) = 1 Then
+            If Val(AuthGu1) = 1 Then
                 optCashGubun1_2.Checked = True
             End If
 
-            If Val(JinryoGubun) = 1 Then
+            If Val(AuthGu2) = 1 Then
                 optCashGubun2_1.Checked = True
             End If
 
-            txtCheckNO.Text = TongjangNumber
+            txtCheckNO.Text = CheckNo
             ' The patient's ID number is the fallback when no stored ID exists.
-            If Trim(TongjangNumber) = "" Then txtCheckNO.Text = tJumin
+            If Trim(CheckNo) = "" Then txtCheckNO.Text = tJumin
         End If
 
         txtDamdang.Text = USERNAME

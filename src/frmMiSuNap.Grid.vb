@@ -31,7 +31,7 @@ Partial Public Class frmMiSuNap
         Col = e.Column
 
         Select Case Col
-            Case 0
+            Case Sp1.체크
                 snRec.Saup = ""
                 snRec.Jinchal = ""
                 snRec.Yuhyung = ""
@@ -45,7 +45,7 @@ Partial Public Class frmMiSuNap
                     ' snRec.Saup, Jinchal and Yuhyung were cleared above, so the first checked row
                     ' whose value isn't "99" sets each one. Every later checked row that isn't "99" must match it.
                     For nRow As Integer = 0 To .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
-                        If .Cells(nRow, 0).Value = True Then
+                        If .Cells(nRow, Sp1.체크).Value = True Then
                             k_Count = k_Count + 1
                             '단일 사업자, 단일 진료실, 단일 유형만 처리한다
                             If snRec.Saup = "" And .Cells(nRow, .Columns("사업").Index).Value <> "99" Then
@@ -124,7 +124,7 @@ Partial Public Class frmMiSuNap
         Dim RowIndexNotDuty As Integer = 0
         Dim sunapSum As Double
         Dim cashSum As Double
-        Dim cashGubun As Double
+        Dim cashYongSum As Double
         Dim cardSum As Double
 
         Dim sprc As FarPoint.Win.Spread.SheetView
@@ -137,9 +137,9 @@ Partial Public Class frmMiSuNap
                     If .Cells(i, .Columns("Duty").Index).Value = "1" Then
                         RowIndexDuty = RowIndexDuty + 1
                         cashSum = Val(.Cells(i, .Columns("현금수납").Index).Value)
-                        cashGubun = Val(.Cells(i, .Columns("현금영수증").Index).Value)
+                        cashYongSum = Val(.Cells(i, .Columns("현금영수증").Index).Value)
                         cardSum = Val(.Cells(i, .Columns("카드수납").Index).Value)
-                        sunapSum = sunapSum + cashSum + cashGubun + cardSum
+                        sunapSum = sunapSum + cashSum + cashYongSum + cardSum
                     Else
                         RowIndexNotDuty = RowIndexNotDuty + 1
                     End If
@@ -442,7 +442,7 @@ Partial Public Class frmMiSuNap
             For nRow = 0 To .RowCount - 1
 
                 '미납금은 모두 0으로 처리
-                If .Cells(nRow, 0).Value = False Then
+                If .Cells(nRow, Sp1.체크).Value = False Then
                     .Cells(nRow, .Columns("현금수납").Index).Value = Nothing
                     .Cells(nRow, .Columns("현금영수증").Index).Value = Nothing
                     .Cells(nRow, .Columns("카드수납").Index).Value = Nothing
@@ -531,21 +531,21 @@ Partial Public Class frmMiSuNap
     ''' the flow is the same.
     ''' </summary>
     Private Sub cmdCashCardAuth_Click(sender As Object, e As EventArgs) Handles cmdCashCardAuth.Click
-        Dim sGubun As String = ""
+        Dim snbLine As String = ""
         Dim stbLineStr As String = ""
-        Dim sStr As Double = 0
+        Dim snAuto As Double = 0
 
         buttonEnabled(False)
 
         ' If the record can't be built, the buttons are re-enabled and the list is not reloaded.
-        If snbRecodeSetting(1, sGubun) = False Then
+        If snbRecodeSetting(1, snbLine) = False Then
             buttonEnabled(True)
             Exit Sub
         Else
             Call stbLineSetting(stbLineStr)
-            If YongsuSaveStart(sGubun, stbLineStr, "", sStr) = True Then
-                ' The balance table is updated only when sStr is positive after YongsuSaveStart.
-                If sStr > 0 Then Call misuTableUpdate(sStr)
+            If YongsuSaveStart(snbLine, stbLineStr, "", snAuto) = True Then
+                ' The balance table is updated only when snAuto is positive after YongsuSaveStart.
+                If snAuto > 0 Then Call misuTableUpdate(snAuto)
 
                 ' The identity in snbR is written back only when chkChange is checked and
                 ' SinbunNum isn't the fixed number in this check.
@@ -563,19 +563,19 @@ Partial Public Class frmMiSuNap
 
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
-        Dim sGubun As String = ""
+        Dim snbLine As String = ""
         Dim stbLineStr As String = ""
-        Dim sStr As Double = 0
+        Dim snAuto As Double = 0
 
         buttonEnabled(False)
 
-        If snbRecodeSetting(3, sGubun) = False Then
+        If snbRecodeSetting(3, snbLine) = False Then
             buttonEnabled(True)
             Exit Sub
         Else
             Call stbLineSetting(stbLineStr)
-            If YongsuSaveStart(sGubun, stbLineStr, "", sStr) = True Then
-                If sStr > 0 Then Call misuTableUpdate(sStr)
+            If YongsuSaveStart(snbLine, stbLineStr, "", snAuto) = True Then
+                If snAuto > 0 Then Call misuTableUpdate(snAuto)
             End If
             Call listLoad()
         End If
@@ -584,19 +584,19 @@ Partial Public Class frmMiSuNap
     End Sub
 
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
-        Dim sGubun As String = ""
+        Dim snbLine As String = ""
         Dim stbLineStr As String = ""
-        Dim sStr As Double = 0
+        Dim snAuto As Double = 0
 
         buttonEnabled(False)
 
-        If snbRecodeSetting(2, sGubun) = False Then
+        If snbRecodeSetting(2, snbLine) = False Then
             buttonEnabled(True)
             Exit Sub
         Else
             Call stbLineSetting(stbLineStr)
-            If YongsuSaveStart(sGubun, stbLineStr, "", sStr) = True Then
-                If sStr > 0 Then Call misuTableUpdate(sStr)
+            If YongsuSaveStart(snbLine, stbLineStr, "", snAuto) = True Then
+                If snAuto > 0 Then Call misuTableUpdate(snAuto)
             End If
             Call listLoad()
         End If
@@ -619,7 +619,7 @@ Partial Public Class frmMiSuNap
 
         With sprC
             For i = 0 To .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
-                If .Cells(i, 0).Value <> False Then
+                If .Cells(i, Sp1.체크).Value <> False Then
                     ' Dashes are removed so dates compare as digit strings. A blank start (column
                     ' 18) or end (column 19) falls back to the date in column 2.
                     Imd = Replace(.Cells(i, 2).Text, "-", "")

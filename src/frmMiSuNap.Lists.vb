@@ -11,9 +11,9 @@ Partial Public Class frmMiSuNap
     Inherits DevComponents.DotNetBar.OfficeForm
 
     Function firstSetting(misuTotal As Double) As Boolean
-        Dim bkDate As String = ""
-        Dim ckName As String = ""
-        Dim ckGubun As String = ""
+        Dim checkNo As String = ""
+        Dim authGu1 As String = ""
+        Dim authGu2 As String = ""
 
         Suname = wjSunameSeek(snRec.Chart)
         lblChart.Text = snRec.Chart & "( " & Suname & " ) 님의 미수 내역입니다. "
@@ -23,15 +23,15 @@ Partial Public Class frmMiSuNap
         cmbSaup.Text = snRec.Saup & " 사업자"
 
         ' Unless Setup230 starts with "Y", the receipt options are prefilled from the stored
-        ' record. If bkDate is blank, txtCheckNO falls back to wjJuminSeek.
+        ' record. If checkNo is blank, txtCheckNO falls back to wjJuminSeek.
         If Strings.Left(WSREC.Setup230, 1) <> "Y" Then
-            WjEtc10Read(snRec.Chart, bkDate, ckName, ckGubun)
+            WjEtc10Read(snRec.Chart, checkNo, authGu1, authGu2)
             ' Val returns 0 for blank or non-numeric text, which leaves the box unchecked.
-            If Val(ckName) = 1 Then optCashGubun1_2.Checked = True
-            If Val(ckGubun) = 1 Then optCashGubun2_1.Checked = True
+            If Val(authGu1) = 1 Then optCashGubun1_2.Checked = True
+            If Val(authGu2) = 1 Then optCashGubun2_1.Checked = True
 
-            txtCheckNO.Text = bkDate
-            If Trim(bkDate) = "" Then
+            txtCheckNO.Text = checkNo
+            If Trim(checkNo) = "" Then
                 txtCheckNO.Text = wjJuminSeek(snRec.Chart, "")
             End If
         End If

@@ -82,8 +82,8 @@ Partial Public Class frmMiSuNap
             rtnRecord.Yuhyung = Trim(.Cells(Row, 12).Text)
 
             rtnRecord.snYmd = ""
-            If Trim(.Cells(Row, 13).Text) <> "" Then
-                rtnRecord.snYmd = Replace(.Cells(Row, 13).Text, "-", "")
+            If Trim(.Cells(Row, Sp1.수납일자).Text) <> "" Then
+                rtnRecord.snYmd = Replace(.Cells(Row, Sp1.수납일자).Text, "-", "")
             End If
 
             rtnRecord.snAuto = 0
@@ -138,7 +138,7 @@ Partial Public Class frmMiSuNap
             For iRow = 0 To ssLastRow
                 ' Unticked rows are skipped, and so are empty cells, since Nothing compares equal
                 ' to False.
-                If .Cells(iRow, 0).Value = False Then Continue For
+                If .Cells(iRow, Sp1.체크).Value = False Then Continue For
 
                 misuInfo = spreadToMisuStructure(iRow)
                 ' The old receipt link and status must be kept before the record is overwritten.
@@ -235,7 +235,7 @@ Partial Public Class frmMiSuNap
                 ' Rows of the other type are unticked, their cash, cash-receipt, card and discount
                 ' amounts are cleared, and the row is locked so it cannot be paid in this pass.
                 If .Cells(r, 1).Value <> chkText Then
-                    .Cells(r, 0).Value = False
+                    .Cells(r, Sp1.체크).Value = False
                     .Cells(r, 4, r, 7).Value = ""
                     .Cells(r, 0, r, 3).LockBackColor = Color.LightGray
                     .Rows(r).Locked = True

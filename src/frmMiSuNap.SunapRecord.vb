@@ -8,7 +8,7 @@ Partial Public Class frmMiSuNap
     Private Function snbRecodeSetting(btnGubun As Integer, ByRef snbLine As String) As Boolean
 
         Dim dret As Integer = 0
-        Dim CardAuth As Boolean = False
+        Dim cashYongAuth As Boolean = False
 
 
         With snbR
@@ -68,7 +68,7 @@ Partial Public Class frmMiSuNap
                 Case 1
                     ' Only button 1 runs the cash and card approval check; a False result stops
                     ' the settlement.
-                    If Not CashCardAuthCheck(.CashYongKumak, .Card, CardAuth, .CardAuth) Then
+                    If Not CashCardAuthCheck(.CashYongKumak, .Card, cashYongAuth, .CardAuth) Then
                         Return False
                     End If
                 Case Else

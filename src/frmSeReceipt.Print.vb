@@ -365,72 +365,72 @@ Partial Public Class frmSeReceipt
     End Sub
 
     Private Sub TxtInKumak_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtInKumak.KeyDown
-        Dim cFlag As Double
+        Dim dKumak As Double
         If e.KeyCode = 13 Then
             ' Commas are stripped first because Val stops at the first comma. "1,500" gives 1500,
             ' while blank or non-numeric text gives 0 and is replaced with "0".
-            cFlag = Val(Replace(TxtInKumak.Text, ",", ""))
-            If cFlag = 0 Then
+            dKumak = Val(Replace(TxtInKumak.Text, ",", ""))
+            If dKumak = 0 Then
                 TxtInKumak.Text = 0
             End If
             TxtInKumakCard.Focus()
         End If
     End Sub
     Private Sub TxtInKumakCard_keydown(sender As Object, e As KeyEventArgs) Handles TxtInKumakCard.KeyDown
-        Dim cFlag As Double
+        Dim dKumak As Double
         If e.KeyCode = 13 Then
-            cFlag = Val(Replace(TxtInKumakCard.Text, ",", ""))
-            If cFlag = 0 Then
+            dKumak = Val(Replace(TxtInKumakCard.Text, ",", ""))
+            If dKumak = 0 Then
                 TxtInKumakCard.Text = 0
             End If
             txtAccKumak.Focus()
         End If
     End Sub
     Private Sub txtAccKumak_keydown(sender As Object, e As KeyEventArgs) Handles txtAccKumak.KeyDown
-        Dim cFlag As Double
+        Dim dKumak As Double
         If e.KeyCode = 13 Then
-            cFlag = Val(Replace(txtAccKumak.Text, ",", ""))
-            If cFlag = 0 Then
+            dKumak = Val(Replace(txtAccKumak.Text, ",", ""))
+            If dKumak = 0 Then
                 txtAccKumak.Text = 0
             End If
             TxtUser.Focus()
         End If
     End Sub
     Private Sub TxtHbKumak_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtHbKumak.KeyDown
-        Dim cFlag As Double
+        Dim dKumak As Double
         If e.KeyCode = 13 Then
-            cFlag = Val(Replace(TxtHbKumak.Text, ",", ""))
-            If cFlag = 0 Then
+            dKumak = Val(Replace(TxtHbKumak.Text, ",", ""))
+            If dKumak = 0 Then
                 TxtHbKumak.Text = 0
             End If
             TxtHbUser.Focus()
         End If
     End Sub
     Private Sub TxtInKumak_Leave(sender As Object, e As EventArgs) Handles TxtInKumak.Leave
-        Dim cFlag As Double
-        cFlag = Val(Replace(TxtInKumak.Text, ",", ""))
-        If cFlag = 0 Then
+        Dim dKumak As Double
+        dKumak = Val(Replace(TxtInKumak.Text, ",", ""))
+        If dKumak = 0 Then
             TxtInKumak.Text = 0
         End If
     End Sub
     Private Sub TxtInKumakCard_Leave(sender As Object, e As EventArgs) Handles TxtInKumakCard.Leave
-        Dim cFlag As Double
-        cFlag = Val(Replace(TxtInKumakCard.Text, ",", ""))
-        If cFlag = 0 Then
+        Dim dKumak As Double
+        dKumak = Val(Replace(TxtInKumakCard.Text, ",", ""))
+        If dKumak = 0 Then
             TxtInKumakCard.Text = 0
         End If
     End Sub
     Private Sub txtAccKumak_Leave(sender As Object, e As EventArgs) Handles txtAccKumak.Leave
-        Dim cFlag As Double
-        cFlag = Val(Replace(txtAccKumak.Text, ",", ""))
-        If cFlag = 0 Then
+        Dim dKumak As Double
+        dKumak = Val(Replace(txtAccKumak.Text, ",", ""))
+        If dKumak = 0 Then
             txtAccKumak.Text = 0
         End If
     End Sub
     Private Sub TxtHbKumak_Leave(sender As Object, e As EventArgs) Handles TxtHbKumak.Leave
-        Dim cFlag As Double
-        cFlag = Val(Replace(TxtHbKumak.Text, ",", ""))
-        If cFlag = 0 Then
+        Dim dKumak As Double
+        dKumak = Val(Replace(TxtHbKumak.Text, ",", ""))
+        If dKumak = 0 Then
             TxtHbKumak.Text = 0
         End If
     End Sub

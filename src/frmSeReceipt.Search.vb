@@ -113,7 +113,7 @@ Partial Public Class frmSeReceipt
     Private Sub WjSeek(ByVal Chart As String, Optional ByVal Yuhyung As String = "")
         Dim tempDT As DataTable = Nothing
         Dim strQuery As String = ""
-        Dim strHosUnit As String = ""
+        Dim strJongbl As String = ""
         Dim strName As String = ""
         Dim strJumin As String = ""
         Dim lstemp As String = ""
@@ -137,7 +137,7 @@ Partial Public Class frmSeReceipt
             ' Yuhyung is replaced by the stored type, so the type box always shows the row that
             ' was found.
             Yuhyung = Trim(tempDT.Rows(0).Item("bh_yuhyung") & "")
-            strHosUnit = Trim(tempDT.Rows(0).Item("bh_jongbl") & "")
+            strJongbl = Trim(tempDT.Rows(0).Item("bh_jongbl") & "")
             tempDT = Nothing
             TxtChart.Text = Chart
         End If
@@ -155,7 +155,7 @@ Partial Public Class frmSeReceipt
             Case "09"
                 txtYuhyung.Text = "09 보험100%"
         End Select
-        Select Case Trim(strHosUnit)
+        Select Case Trim(strJongbl)
             Case "1"
                 txtJongbl.Text = "1. 1종"
             Case "2"

@@ -1074,9 +1074,9 @@ L0:
   ''' ByRef so the method can set it.
   ''' </summary>
   Public Function YongsuSaveStart(snbLine As String, stbLine As String, slbLine As String, ByRef snAuto As Double) As Boolean
-    Dim o As Object = DllReflection("pelnodexAccounting.dll", "clsBill")
+    Dim bill As Object = DllReflection("pelnodexAccounting.dll", "clsBill")
     ' Late-bound call: the method name and argument list are only checked at run time.
-    Return o.saveStart(myCon, WSREC, WKSREC, snbLine, stbLine, slbLine, snAuto, usrR, Hanbang, BasePath)
+    Return bill.saveStart(myCon, WSREC, WKSREC, snbLine, stbLine, slbLine, snAuto, usrR, Hanbang, BasePath)
   End Function
 
   ''' <summary>
@@ -1262,7 +1262,7 @@ L0:
       ' on wj.
       If rs.Rows.Count > 0 Then
 
-        rx = CType(rs.Select(), DataRow())
+        rx = rs.Select()
         .Auto = Trim(rx(0)("wj_auto"))
         .Chart = Chart
         .Suname = Trim(rx(0)("wj_suname") & "")
@@ -1369,7 +1369,7 @@ L0:
     rs = My_SELECT(myCon, strSql, WSREC.DBDir)
 
     If rs.Rows.Count > 0 Then
-      Dim rx() As DataRow = CType(rs.Select(), DataRow())
+      Dim rx() As DataRow = rs.Select()
       ' Only rows marked by wjUpdate (etc9 = "1") are read.
       If Trim(rx(0)("wj_etc9") & "") = "1" Then
         Etc10 = Trim(rx(0)("wj_etc10") & "")
@@ -1439,7 +1439,7 @@ L0:
       Return ("")
     End If
 
-    rx = CType(rs.Select(), DataRow())
+    rx = rs.Select()
     Return (Trim(rx(0)("doctor_myung") & ""))
   End Function
 

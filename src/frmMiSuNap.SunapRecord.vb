@@ -103,15 +103,14 @@ Partial Public Class frmMiSuNap
                                   "  `No` => 국세청 대표 번호(010-000-1234)로 승인" & vbCrLf &
                                   "  `Cancel` => 수납취소 )", MsgBoxStyle.YesNoCancel, "샘 플 시 스 템 (주)")
 
-                        ' MsgBox returns 2 for Cancel, which abandons the settlement before any
-                        ' cash is moved.
-                        If dret = 2 Then Return False
+                        ' Cancel abandons the settlement before any cash is moved.
+                        If dret = MsgBoxResult.Cancel Then Return False
 
                         .CashYongKumak = .CashYongKumak + .Cash
                         .Cash = 0
-                        ' MsgBox returns 7 for No, which puts the number named in the prompt into
-                        ' the identity field that is read below.
-                        If dret = 7 Then
+                        ' No puts the number named in the prompt into the identity field that is
+                        ' read below.
+                        If dret = MsgBoxResult.No Then
                             txtCheckNO.Text = "0100001234"
                         End If
                         .CashYongGubun = "0"

@@ -366,7 +366,7 @@ Partial Public Class frmSeReceipt
 
     Private Sub TxtInKumak_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtInKumak.KeyDown
         Dim dKumak As Double
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             ' Commas are stripped first because Val stops at the first comma. "1,500" gives 1500,
             ' while blank or non-numeric text gives 0 and is replaced with "0".
             dKumak = Val(Replace(TxtInKumak.Text, ",", ""))
@@ -378,7 +378,7 @@ Partial Public Class frmSeReceipt
     End Sub
     Private Sub TxtInKumakCard_keydown(sender As Object, e As KeyEventArgs) Handles TxtInKumakCard.KeyDown
         Dim dKumak As Double
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             dKumak = Val(Replace(TxtInKumakCard.Text, ",", ""))
             If dKumak = 0 Then
                 TxtInKumakCard.Text = 0
@@ -388,7 +388,7 @@ Partial Public Class frmSeReceipt
     End Sub
     Private Sub txtAccKumak_keydown(sender As Object, e As KeyEventArgs) Handles txtAccKumak.KeyDown
         Dim dKumak As Double
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             dKumak = Val(Replace(txtAccKumak.Text, ",", ""))
             If dKumak = 0 Then
                 txtAccKumak.Text = 0
@@ -398,7 +398,7 @@ Partial Public Class frmSeReceipt
     End Sub
     Private Sub TxtHbKumak_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtHbKumak.KeyDown
         Dim dKumak As Double
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             dKumak = Val(Replace(TxtHbKumak.Text, ",", ""))
             If dKumak = 0 Then
                 TxtHbKumak.Text = 0
@@ -440,19 +440,19 @@ Partial Public Class frmSeReceipt
         ' Enter moves focus through the fields in this order: cash, card, txtAccKumak, user,
         ' refund, refund user, memo. It also goes from txtYuhyung to txtBsCode, then txtJongbl,
         ' then cash.
-        If e.KeyCode = 13 Then TxtHbKumak.Focus()
+        If e.KeyCode = Keys.Return Then TxtHbKumak.Focus()
     End Sub
     Private Sub TxtHbUser_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtHbUser.KeyDown
-        If e.KeyCode = 13 Then txtMemo.Focus()
+        If e.KeyCode = Keys.Return Then txtMemo.Focus()
     End Sub
     Private Sub txtYuhyung_KeyDown(sender As Object, e As KeyEventArgs) Handles txtYuhyung.KeyDown
-        If e.KeyCode = 13 Then txtBsCode.Focus()
+        If e.KeyCode = Keys.Return Then txtBsCode.Focus()
     End Sub
     Private Sub txtBsCode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBsCode.KeyDown
-        If e.KeyCode = 13 Then txtJongbl.Focus()
+        If e.KeyCode = Keys.Return Then txtJongbl.Focus()
     End Sub
     Private Sub txtJongbl_KeyDown(sender As Object, e As KeyEventArgs) Handles txtJongbl.KeyDown
-        If e.KeyCode = 13 Then TxtInKumak.Focus()
+        If e.KeyCode = Keys.Return Then TxtInKumak.Focus()
     End Sub
     Private Sub btnMessageSave_Click(sender As Object, e As EventArgs) Handles btnMessageSave.Click
         ' A blank message is refused so the stored footer is never cleared to empty.

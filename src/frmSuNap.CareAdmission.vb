@@ -38,7 +38,7 @@ Partial Public Class frmSuNap
             End If
 
             If Trim(.skCode) = "" Then
-                MsgBox("의료급여 환자는 주상병코드를 입력해야합니다.!!", 64, "가 나 정 보 (주)")
+                MsgBox("의료급여 환자는 주상병코드를 입력해야합니다.!!", vbInformation, "가 나 정 보 (주)")
                 careAdmission = False
                 Exit Function
             End If

@@ -15,7 +15,7 @@ Partial Public Class frmSuNap
 
         With careR
             If .Auto = 0 Or Trim(.Gubun) <> "1" Then
-                MsgBox("승인된 의료급여 진료확인 내역이 없습니다.!!", 64, "가 나 정 보 (주)")
+                MsgBox("승인된 의료급여 진료확인 내역이 없습니다.!!", vbInformation, "가 나 정 보 (주)")
                 Exit Sub
             End If
 

@@ -107,7 +107,7 @@ Partial Public Class frmSuNap
                         .CashYongKumak += .Cash
                         .Cash = 0
                         '# 만약 사용자가 '아니오'를 하게되면 국세청 대표 번호를 신분확인번호로 설정하고 결제를 한다
-                        If nAns = 7 Then txtCheckNO.Text = "0100001234"
+                        If nAns = MsgBoxResult.No Then txtCheckNO.Text = "0100001234"
 
                         .CashYongGubun = "0"
                         .sPinYn = "1"    '# 소득 공제용
